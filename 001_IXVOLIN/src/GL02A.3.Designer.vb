@@ -1,0 +1,54 @@
+Partial Class GL02A
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TbxDRCR9 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TbxAccName2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TbxDRCR8 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TbxWeight4 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TbxDRCR7 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TbxAmount2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TbxDRCR6 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TbxWeight3 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TbxSec10 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TbxDRCR5 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TbxSec9 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TbxAccName1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TbxSec8 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TbxDRCR4 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TbxSec7 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TbxWeight2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TbxSec6 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TbxDRCR3 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TbxSec5 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TbxAmount1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TbxSec4 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TbxDRCR2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TbxSec3 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TbxWeight1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TbxSec2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TbxDRCR1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents TbxTotalWeight As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents BtnDel As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents XtraScrollableControl1 As DevExpress.XtraEditors.XtraScrollableControl
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents TbxAccName14 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TbxAmount14 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TbxSec14 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TbxWeight14 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TbxDRCR14 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents TbxAccName13 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents TbxAccName12 As DevExpress.XtraEditors.TextEdit
+End Class

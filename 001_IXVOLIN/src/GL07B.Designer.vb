@@ -1,0 +1,108 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class GL07B
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.PnlTitle = New DevExpress.XtraEditors.PanelControl
+        Me.LblTitle = New DevExpress.XtraEditors.LabelControl
+        Me.ReportCtl1 = New IXVOLIN.ReportCtl
+        Me.AcMonthYear1 = New IXVOLIN.ACMonthYear
+        CType(Me.PnlTitle, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PnlTitle.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'PnlTitle
+        '
+        Me.PnlTitle.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+                    Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.PnlTitle.Appearance.BackColor = System.Drawing.Color.SteelBlue
+        Me.PnlTitle.Appearance.BackColor2 = System.Drawing.Color.LightSteelBlue
+        Me.PnlTitle.Appearance.BorderColor = System.Drawing.Color.Black
+        Me.PnlTitle.Appearance.ForeColor = System.Drawing.Color.White
+        Me.PnlTitle.Appearance.Options.UseBackColor = True
+        Me.PnlTitle.Appearance.Options.UseBorderColor = True
+        Me.PnlTitle.Appearance.Options.UseForeColor = True
+        Me.PnlTitle.BorderStyle = DevExpress.XtraEditors.Controls.BorderStyles.Simple
+        Me.PnlTitle.Controls.Add(Me.LblTitle)
+        Me.PnlTitle.Location = New System.Drawing.Point(12, 12)
+        Me.PnlTitle.LookAndFeel.Style = DevExpress.LookAndFeel.LookAndFeelStyle.Flat
+        Me.PnlTitle.LookAndFeel.UseDefaultLookAndFeel = False
+        Me.PnlTitle.Name = "PnlTitle"
+        Me.PnlTitle.Size = New System.Drawing.Size(838, 47)
+        Me.PnlTitle.TabIndex = 1
+        Me.PnlTitle.Text = "PanelControl1"
+        '
+        'LblTitle
+        '
+        Me.LblTitle.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+                    Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.LblTitle.Appearance.Font = New System.Drawing.Font("FreesiaUPC", 24.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
+        Me.LblTitle.Appearance.ForeColor = System.Drawing.Color.White
+        Me.LblTitle.Appearance.Options.UseFont = True
+        Me.LblTitle.Appearance.Options.UseForeColor = True
+        Me.LblTitle.AutoSizeMode = DevExpress.XtraEditors.LabelAutoSizeMode.Horizontal
+        Me.LblTitle.Location = New System.Drawing.Point(15, 5)
+        Me.LblTitle.Name = "LblTitle"
+        Me.LblTitle.Size = New System.Drawing.Size(663, 37)
+        Me.LblTitle.TabIndex = 0
+        Me.LblTitle.Text = "GL07B พิมพ์ ผังบัญชี"
+        '
+        'ReportCtl1
+        '
+        Me.ReportCtl1.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+                    Or System.Windows.Forms.AnchorStyles.Left) _
+                    Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ReportCtl1.Location = New System.Drawing.Point(12, 65)
+        Me.ReportCtl1.Name = "ReportCtl1"
+        Me.ReportCtl1.Size = New System.Drawing.Size(992, 617)
+        Me.ReportCtl1.TabIndex = 3
+        '
+        'AcMonthYear1
+        '
+        Me.AcMonthYear1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.AcMonthYear1.BackColor = System.Drawing.Color.Transparent
+        Me.AcMonthYear1.Location = New System.Drawing.Point(855, 12)
+        Me.AcMonthYear1.Name = "AcMonthYear1"
+        Me.AcMonthYear1.Size = New System.Drawing.Size(149, 47)
+        Me.AcMonthYear1.TabIndex = 2
+        '
+        'GL07B
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(1016, 694)
+        Me.Controls.Add(Me.ReportCtl1)
+        Me.Controls.Add(Me.AcMonthYear1)
+        Me.Controls.Add(Me.PnlTitle)
+        Me.Name = "GL07B"
+        Me.Text = "GL07B"
+        Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
+        CType(Me.PnlTitle, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PnlTitle.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents PnlTitle As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents LblTitle As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents AcMonthYear1 As IXVOLIN.ACMonthYear
+    Friend WithEvents ReportCtl1 As IXVOLIN.ReportCtl
+End Class
