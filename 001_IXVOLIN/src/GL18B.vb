@@ -1,8 +1,7 @@
 Public Class GL18B
     Dim sqlconn As New SqlClient.SqlConnection
     Private Sub GL18B_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        ' Closing this form re-enables the NavGL18C menu item on MainMenu.
-        MainMenu.NavGL18C.Enabled = True
+        MainMenu.NavGL18B.Enabled = True
     End Sub
 
     Private Sub GL18B_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

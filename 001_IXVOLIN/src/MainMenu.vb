@@ -43,6 +43,9 @@ Public Class MainMenu
             End
         End If
         ' This is reached only when AuthenStatus is true.
+        GetACCMonthYear()
+        AcMonthYear1.LblMonth.Text = ACC_MONTH
+        AcMonthYear1.LblYear.Text = ACC_YEAR
         Show()
         ' Menu groups are hidden here, after Show, and depend on LoginLevel as set by the login
         ' dialog.
@@ -227,9 +230,9 @@ Public Class MainMenu
         NavGL05G.Enabled = False
     End Sub
     Private Sub NavGL17A_LinkClicked(ByVal sender As System.Object, ByVal e As DevExpress.XtraNavBar.NavBarLinkEventArgs) Handles NavGL17A.LinkClicked
-        Dim FormGL05A As New GL05A
-        FormGL05A.Show()
-        NavGL05A.Enabled = False
+        Dim FormGL17A As New GL17A
+        FormGL17A.Show()
+        NavGL17A.Enabled = False
     End Sub
     Private Sub NavGL17B_LinkClicked(ByVal sender As System.Object, ByVal e As DevExpress.XtraNavBar.NavBarLinkEventArgs) Handles NavGL17B.LinkClicked
         Dim FormGL17B As New GL17B

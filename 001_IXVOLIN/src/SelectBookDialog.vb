@@ -12,7 +12,7 @@ Public Class SelectBookDialog
 
             Dim sqlcomm As SqlCommand
             sqlcomm = sqlconn.CreateCommand
-            sqlcomm.CommandText = "select book_no, book_name_tha, book_name_eng from gl_journal_type"
+            sqlcomm.CommandText = "select book_no, book_name_tha, book_name_eng from gl_journal_type order by book_no"
             Dim rd As SqlDataReader
             rd = sqlcomm.ExecuteReader
 

@@ -1,0 +1,18 @@
+''' <summary>
+''' Typed report class for the GL17D layout (yearly cost of production). GL17D.vb sets its parameters by name
+''' (Language, YEAR, BMONTH, EMONTH) before handing it to the viewer.
+''' </summary>
+Public Class GL17D_Report
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+
+    Public Overrides Property ResourceName() As String
+        Get
+            ' Must match the embedded .rpt resource name. Values assigned to the setter are discarded.
+            Return "GL17D_Report.rpt"
+        End Get
+        Set(ByVal value As String)
+            ' Do nothing
+        End Set
+    End Property
+
+End Class

@@ -1,0 +1,52 @@
+Imports System.Data.SqlClient
+Imports IXVOLIN
+
+''' <summary>
+''' Points the program's settings at a database of the SQL Server stand-in, as the server picker and
+''' the login would, and runs the tests' own setup and checks through SqlClient.
+''' </summary>
+Public Module Db
+    Public Const Main As String = "LORROZA_ACCOUNT"
+    Public Const Ev As String = "LORROZA_ACCOUNT_EV"
+
+    Public Sub Use(ByVal database As String, Optional ByVal user As String = "TESTER")
+        Configuration.CFDescription = database
+        Configuration.CFDataSource = "127.0.0.1,14330"
+        Configuration.CFDatabase = database
+        Configuration.CFUser = "ixvolin"
+        Configuration.CFPasswd = "ixvolin"
+        Configuration.CF_ACC_BRANCH_CODE = If(database = Main, "M", "E")
+        Configuration.LoginUser = user
+    End Sub
+
+    Private Function Command(ByVal cn As SqlConnection, ByVal sql As String, ByVal args() As Object) As SqlCommand
+        Dim cm As SqlCommand = cn.CreateCommand()
+        cm.CommandText = sql
+        For i As Integer = 0 To args.Length - 1
+            cm.Parameters.AddWithValue("@p" & i, If(args(i), DBNull.Value))
+        Next
+        Return cm
+    End Function
+
+    ''' <summary>Runs a statement on the current database; values go in as @p0, @p1, ...</summary>
+    Public Function Exec(ByVal sql As String, ByVal ParamArray args() As Object) As Integer
+        Using cn As New SqlConnection(Configuration.GetSqlConnString())
+            cn.Open()
+            Return Command(cn, sql, args).ExecuteNonQuery()
+        End Using
+    End Function
+
+    Public Function Query(ByVal sql As String, ByVal ParamArray args() As Object) As DataTable
+        Using cn As New SqlConnection(Configuration.GetSqlConnString())
+            cn.Open()
+            Dim table As New DataTable()
+            Call New SqlDataAdapter(Command(cn, sql, args)).Fill(table)
+            Return table
+        End Using
+    End Function
+
+    Public Function Scalar(ByVal sql As String, ByVal ParamArray args() As Object) As Object
+        Dim table As DataTable = Query(sql, args)
+        Return If(table.Rows.Count = 0, Nothing, table.Rows(0)(0))
+    End Function
+End Module
