@@ -11,7 +11,7 @@ Public Module Db
 
     Public Sub Use(ByVal database As String, Optional ByVal user As String = "TESTER")
         Configuration.CFDescription = database
-        Configuration.CFDataSource = "127.0.0.1,14330"
+        Configuration.CFDataSource = "127.0.0.1," & If(Environment.GetEnvironmentVariable("IXVOLIN_TDS_PORT"), "14330")
         Configuration.CFDatabase = database
         Configuration.CFUser = "ixvolin"
         Configuration.CFPasswd = "ixvolin"
