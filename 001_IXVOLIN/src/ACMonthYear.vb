@@ -13,10 +13,10 @@ Public Class ACMonthYear
     Public Sub New()
         LblMonthCaption.Text = "เดือน :"
         LblMonthCaption.Location = New System.Drawing.Point(8, 6)
-        LblMonth.Location = New System.Drawing.Point(60, 6)
+        LblMonth.Location = New System.Drawing.Point(90, 6)
         LblYearCaption.Text = "ปี :"
         LblYearCaption.Location = New System.Drawing.Point(8, 26)
-        LblYear.Location = New System.Drawing.Point(60, 26)
+        LblYear.Location = New System.Drawing.Point(90, 26)
         LblMonth.Text = ACC_MONTH
         LblYear.Text = ACC_YEAR
         Me.Controls.AddRange(New System.Windows.Forms.Control() {LblMonthCaption, LblMonth, LblYearCaption, LblYear})

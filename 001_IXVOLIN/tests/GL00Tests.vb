@@ -11,11 +11,14 @@ Public Class GL00Tests
                               screen.TbxNewYear.Text = "2030"
                               screen.BtnSave.PerformClick()
                           End Sub
-        Ui.Run(Sub() Menu.ClickLink(Menu.Main.NavGL00))
+        Dim shown As String = ""
+        Ui.Run(Sub()
+                   Menu.ClickLink(Menu.Main.NavGL00)
+                   shown = Menu.Main.AcMonthYear1.LblMonth.Text & "/" & Menu.Main.AcMonthYear1.LblYear.Text
+               End Sub)
         Assert.Equal(7, GlobalFunction.ACC_MONTH)
         Assert.Equal(2030, GlobalFunction.ACC_YEAR)
-        Assert.Equal("7", Menu.Main.AcMonthYear1.LblMonth.Text)
-        Assert.Equal("2030", Menu.Main.AcMonthYear1.LblYear.Text)
+        Assert.Equal("7/2030", shown)
         Assert.Equal("7|2030", Db.Scalar("SELECT dbo.GET_CURRENT_MONTH() || '|' || dbo.GET_CURRENT_YEAR()"))
         Assert.Empty(Ui.Messages)
     End Sub

@@ -71,8 +71,10 @@ Public Module Ui
                 Messages.Add(MessageText(f))
                 f.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DefaultAnswer(f))
             ElseIf f.Modal AndAlso ModalHandler IsNot Nothing Then
+                ' Run outside the timer's tick, so that message boxes the handler causes are answered.
                 seen.Add(f)
-                ModalHandler(f)
+                Dim handler As Action(Of Form) = ModalHandler
+                f.BeginInvoke(New MethodInvoker(Sub() handler(f)))
             End If
         Next
     End Sub

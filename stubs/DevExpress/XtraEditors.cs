@@ -29,9 +29,11 @@ namespace DevExpress.XtraEditors
             string text = box.Text.Remove(box.SelectionStart, box.SelectionLength).Insert(box.SelectionStart, c.ToString());
             if (mask.MaskType == MaskType.Numeric)
             {
+                // A sign, digits and group separators, then a decimal part if the mask has one.
                 var nf = CultureInfo.CurrentCulture.NumberFormat;
-                return char.IsDigit(c) || c.ToString() == nf.NegativeSign || c.ToString() == nf.NumberDecimalSeparator
-                    || c.ToString() == nf.NumberGroupSeparator;
+                string pattern = "^" + Regex.Escape(nf.NegativeSign) + "?[0-9" + Regex.Escape(nf.NumberGroupSeparator) + "]*";
+                if (DecimalsAllowed(mask.EditMask)) pattern += "(" + Regex.Escape(nf.NumberDecimalSeparator) + "[0-9]*)?";
+                return Regex.IsMatch(text, pattern + "$");
             }
             if (mask.MaskType == MaskType.RegEx)
             {
@@ -39,6 +41,14 @@ namespace DevExpress.XtraEditors
                 return m == null || m.CanComplete(text);
             }
             return true;
+        }
+
+        // "N", "n", "f2" allow decimals ("n0" not); a custom mask such as "0##,###;" only if it has a point.
+        private static bool DecimalsAllowed(string editMask)
+        {
+            var standard = Regex.Match(editMask ?? "", @"^[A-Za-z](\d*)$");
+            if (standard.Success) return standard.Groups[1].Value != "0";
+            return (editMask ?? "").Contains(".");
         }
 
         // Whether text is acceptable when the editor is left.
@@ -67,6 +77,13 @@ namespace DevExpress.XtraEditors
             if (string.IsNullOrEmpty(format) && Regex.IsMatch(p.Mask.EditMask ?? "", @"^[A-Za-z]\d*$")) format = p.Mask.EditMask;
             if (string.IsNullOrEmpty(format)) format = "#,##0.##########";
             return value.ToString(format, CultureInfo.CurrentCulture);
+        }
+
+        // The form still closes while box holds refused input (the failed validation would cancel the close).
+        internal static void LetFormClose(TextBox box, Func<bool> refused)
+        {
+            var form = box.FindForm();
+            if (form != null) form.FormClosing += (s, e) => { if (refused()) e.Cancel = false; };
         }
 
         // Enter moves on like Tab.
@@ -301,7 +318,7 @@ namespace DevExpress.XtraEditors
     public class TextEdit : TextBox
     {
         private object editValue;
-        private bool settingText;
+        private bool settingText, maskRefused;
 
         public TextEdit()
         {
@@ -314,7 +331,6 @@ namespace DevExpress.XtraEditors
         private bool Numeric => Properties.Mask.MaskType == MaskType.Numeric;
 
         // Nothing when the box is empty; a Decimal for a Numeric mask; else the text (or the value code set).
-        [Bindable(true)]
         public object EditValue
         {
             get
@@ -380,8 +396,15 @@ namespace DevExpress.XtraEditors
         // Text the user typed must match the whole mask before focus may leave.
         protected override void OnValidating(CancelEventArgs e)
         {
-            if (Modified && !ReadOnly && Enabled && !MaskLogic.Complete(Properties.Mask, Text)) e.Cancel = true;
+            maskRefused = Modified && !ReadOnly && Enabled && !MaskLogic.Complete(Properties.Mask, Text);
+            if (maskRefused) e.Cancel = true;
             base.OnValidating(e);
+        }
+
+        protected override void OnHandleCreated(EventArgs e)
+        {
+            base.OnHandleCreated(e);
+            MaskLogic.LetFormClose(this, () => maskRefused);
         }
     }
 
@@ -570,6 +593,7 @@ namespace DevExpress.XtraEditors
     {
         private readonly Button dropButton = new Button { Dock = DockStyle.Right, Width = 18, TabStop = false, Text = "▾", Visible = false };
         private Form popupForm;
+        private bool maskRefused;
 
         public PopupContainerEdit()
         {
@@ -652,8 +676,15 @@ namespace DevExpress.XtraEditors
         // Text the user typed must match the whole mask before focus may leave.
         protected override void OnValidating(CancelEventArgs e)
         {
-            if (Modified && !ReadOnly && Enabled && !MaskLogic.Complete(Properties.Mask, Text)) e.Cancel = true;
+            maskRefused = Modified && !ReadOnly && Enabled && !MaskLogic.Complete(Properties.Mask, Text);
+            if (maskRefused) e.Cancel = true;
             base.OnValidating(e);
+        }
+
+        protected override void OnHandleCreated(EventArgs e)
+        {
+            base.OnHandleCreated(e);
+            MaskLogic.LetFormClose(this, () => maskRefused);
         }
 
         protected override void Dispose(bool disposing)

@@ -62,7 +62,7 @@ namespace DevExpress.XtraEditors.Repository
         public string ValueMember { get; set; } = "";
         public string DisplayMember { get; set; } = "";
         public LookUpColumnInfoCollection Columns { get; } = new LookUpColumnInfoCollection();
-        public string NullText { get; set; } = "[EditValue is null]";
+        public string NullText { get; set; } = "";
         public EditorButtonCollection Buttons { get; } = new EditorButtonCollection();
     }
 

@@ -95,7 +95,7 @@ namespace DevExpress.XtraGrid
         {
             get
             {
-                if (list == null && dataSource != null) Bind();
+                if (list == null && dataSource != null && ResolveList() != null) Bind();
                 return list;
             }
         }
@@ -268,12 +268,19 @@ namespace DevExpress.XtraGrid
             if (Table.CanFocus) Table.Focus();
         }
 
-        // Enter with OptionsNavigation.EnterMoveNextColumn: post the edit and go to the next focusable
-        // cell, the first one of the next row after the last.
-        internal bool EnterMoveNext()
+        // Enter posts an open edit (or opens the cell's editor) and stays on the row; with
+        // OptionsNavigation.EnterMoveNextColumn it then goes to the next focusable cell, the first one of
+        // the next row after the last.
+        internal void EnterKey()
         {
-            if (View == null || !View.EnterMoveNextColumn || Table.CurrentCell == null) return false;
-            if (!Table.EndEdit()) return true;
+            if (View == null || Table.CurrentCell == null) return;
+            if (!View.EnterMoveNextColumn)
+            {
+                if (Table.IsCurrentCellInEditMode) { if (Table.EndEdit()) EndRowEdit(); }
+                else if (!Table.CurrentCell.ReadOnly) Table.BeginEdit(true);
+                return;
+            }
+            if (!Table.EndEdit()) return;
             EndRowEdit();
             int row = Table.CurrentCell.RowIndex;
             int column = Table.NextFocusableColumn(Table.CurrentCell.ColumnIndex);
@@ -283,7 +290,6 @@ namespace DevExpress.XtraGrid
                 column = Table.NextFocusableColumn(-1);
             }
             if (column >= 0) Table.MoveTo(column, row);
-            return true;
         }
 
         // The navigator's buttons.
@@ -435,7 +441,11 @@ namespace DevExpress.XtraGrid
             try
             {
                 owner.OnTableKeyDown(e);
-                if (!e.Handled && e.KeyData == Keys.Enter && owner.EnterMoveNext()) e.Handled = true;
+                if (!e.Handled && e.KeyData == Keys.Enter)
+                {
+                    owner.EnterKey();
+                    e.Handled = true;
+                }
                 if (!e.Handled) base.OnKeyDown(e);
             }
             finally { userInput--; }
@@ -450,7 +460,8 @@ namespace DevExpress.XtraGrid
                 {
                     var e = new KeyEventArgs(keyData);
                     owner.OnTableKeyDown(e);
-                    if (e.Handled || owner.EnterMoveNext()) return true;
+                    if (!e.Handled) owner.EnterKey();
+                    return true;
                 }
                 return base.ProcessDialogKey(keyData);
             }
