@@ -106,12 +106,12 @@ Public Class GL08
 	Private Sub GridView1_ValidatingEditor(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.BaseContainerValidateEditorEventArgs) Handles GridView1.ValidatingEditor
 
 		Dim dr As DataRow = Nothing
-		' The new-item row has no index in DataTable1.Rows yet, so its DataRow has to come from
-		' the view.
+		' The DataRow comes from the view: its row handles are not indexes into DataTable1.Rows,
+		' which also keeps removed rows until SAVE.
 		If GridView1.FocusedRowHandle = DevExpress.XtraGrid.GridControl.NewItemRowHandle Then
 			dr = GridView1.GetDataRow(GridView1.FocusedRowHandle)
 		Else
-			dr = DataTable1.Rows(GridView1.GetDataSourceRowIndex(GridView1.FocusedRowHandle))
+			dr = GridView1.GetDataRow(GridView1.FocusedRowHandle)
 		End If
 
 		If GridView1.FocusedColumn Is GridView1.Columns("ACC_NO") Then

@@ -270,8 +270,6 @@ Public Class GL10
             Exit Sub
         End If
 
-        ' When the table has no rows, the click adds nothing and shows no message.
-        If GL_SALES_JOURNAL_MAPPING.Rows.Count > 0 Then
             '-- add a new row into DataTable
             Dim checkingString As String = "CUST_CODE = '" & tbxCustCode.Text.Trim.Replace("'", "''") & "' AND CUST_NAME = '" & tbxCustName.Text.Trim.Replace("'", "''") & "'"
 
@@ -302,7 +300,6 @@ Public Class GL10
             Else
                 MessageBox.Show("มีรหัสลูกค้านี้อยู่แล้วในรายการ", "ข้อมูลซ้ำ", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
-        End If
     End Sub
 
 
