@@ -17,7 +17,7 @@ Partial Public Class GL02A
         Me.TbxDESC3.Text = ""
         Me.TbxTOTAL_DEBIT.EditValue = Nothing
         Me.TbxTOTAL_CREDIT.EditValue = Nothing
-        Me.TbxTOTAL_CREDIT.BackColor = System.Drawing.Color.White
+        Me.TbxTOTAL_DEBIT.BackColor = System.Drawing.Color.White
         Me.TbxTOTAL_CREDIT.BackColor = System.Drawing.Color.White
 
         Me.LueACNo1.Text = ""

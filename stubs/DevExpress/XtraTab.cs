@@ -1,4 +1,5 @@
 // Stand-in for DevExpress.XtraTab (DevExpress WinForms): the tab control and its pages, on WinForms TabControl.
+using System;
 using System.ComponentModel;
 using System.Drawing;
 using System.Windows.Forms;
@@ -22,13 +23,22 @@ namespace DevExpress.XtraTab
         public XtraTabPage SelectedTabPage
         {
             get => SelectedTab as XtraTabPage;
-            set => SelectedTab = value;
+            set => KeepFocus(() => SelectedTab = value);
         }
 
         public int SelectedTabPageIndex
         {
             get => SelectedIndex;
-            set => SelectedIndex = value;
+            set => KeepFocus(() => SelectedIndex = value);
+        }
+
+        // A page switched by code leaves the focus where it is (Mono's TabControl focuses itself, which
+        // would raise Leave on the focused box outside the tabs): the control cannot take focus meanwhile.
+        private void KeepFocus(Action select)
+        {
+            if (ContainsFocus || !Enabled) { select(); return; }
+            Enabled = false;
+            try { select(); } finally { Enabled = true; }
         }
 
         void ISupportInitialize.BeginInit() { }
