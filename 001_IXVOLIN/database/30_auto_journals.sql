@@ -4,48 +4,49 @@
 -- 1 purchase journal (GL02F). Each voucher is dated the last day of its month. Amounts are signed
 -- the ledger's way: debit positive, credit negative.
 --
--- The accounts that no mapping screen keeps are read from GL_LOV_MASTER, TYPE 'GLACC', SUBTYPE NULL,
--- ITEM_VALUE = account number:
---   SALES_REVENUE    sales revenue, credited by GL02D/GL02E when GL_SALES_JOURNAL_MAPPING.ACC_REVENUE_NO
---                    is empty (GL10 leaves it empty)
---   SALES_VAT        output VAT, credited by GL02D/GL02E
---   PURCHASE_VAT     input VAT, debited by GL02F
---   PURCHASE_PAYABLE accounts payable, credited by GL02F
--- (35_closing.sql reads RETAINED_EARNINGS the same way.)
+-- Accounts: the customer's or vendor's own account comes from its mapping screen (GL10 keeps
+-- GL_SALES_JOURNAL_MAPPING.ACC_RECEIVABLE_NO, GL08 keeps PS_PURCHASE_MAPPING.ACC_NO); the account of
+-- what was sold or bought (revenue, purchases) comes with the sales or purchase rows (ACC_NO), as no
+-- screen keeps it (GL10 always writes ACC_REVENUE_NO NULL).
 
--- Sales per customer and month: filled by the sales part of the larger program; GL02D reads it.
+-- Sales per customer, revenue account and month: filled by the sales part of the larger program;
+-- GL02D reads it. TOTAL_VAT is only shown in GL_SALES_JOURNAL_HISTORY (no account takes it).
 CREATE TABLE IF NOT EXISTS SL_SALES_SUMMARY (
     ACC_YEAR  integer       NOT NULL,
     ACC_MONTH integer       NOT NULL,
     CUST_CODE varchar(20)   NOT NULL,
+    ACC_NO    varchar(20)   NOT NULL,
     TOTAL_WT  numeric(18,2) NOT NULL DEFAULT 0,
     TOTAL_AMT numeric(18,2) NOT NULL DEFAULT 0,
     TOTAL_VAT numeric(18,2) NOT NULL DEFAULT 0,
-    PRIMARY KEY (ACC_YEAR, ACC_MONTH, CUST_CODE)
+    PRIMARY KEY (ACC_YEAR, ACC_MONTH, CUST_CODE, ACC_NO)
 );
 
--- Debit notes ('D') and credit notes ('C') of the month, amounts positive: filled by the sales part
--- of the larger program; GL02E makes one voucher per note, numbered with the note's DOC_NO.
+-- Debit notes ('D') and credit notes ('C') of the month with their revenue account, amounts
+-- positive: filled by the sales part of the larger program; GL02E makes one voucher per note,
+-- numbered with the note's DOC_NO.
 CREATE TABLE IF NOT EXISTS SL_DEBIT_CREDIT_NOTE (
     ACC_YEAR   integer       NOT NULL,
     ACC_MONTH  integer       NOT NULL,
     DOC_NO     varchar(30)   NOT NULL,
     DN_CN_FLAG varchar(1)    NOT NULL,
     CUST_CODE  varchar(20)   NOT NULL,
+    ACC_NO     varchar(20)   NOT NULL,
     TOTAL_WT   numeric(18,2) NOT NULL DEFAULT 0,
     TOTAL_AMT  numeric(18,2) NOT NULL DEFAULT 0,
     TOTAL_VAT  numeric(18,2) NOT NULL DEFAULT 0,
     PRIMARY KEY (ACC_YEAR, ACC_MONTH, DOC_NO)
 );
 
--- Purchases per vendor and month: filled by the purchase part of the larger program; GL02F reads it.
+-- Purchases per vendor, purchase account and month: filled by the purchase part of the larger
+-- program; GL02F reads it.
 CREATE TABLE IF NOT EXISTS PS_PURCHASE_SUMMARY (
     ACC_YEAR  integer       NOT NULL,
     ACC_MONTH integer       NOT NULL,
     VCODE     varchar(20)   NOT NULL,
+    ACC_NO    varchar(20)   NOT NULL,
     TOTAL_AMT numeric(18,2) NOT NULL DEFAULT 0,
-    TOTAL_VAT numeric(18,2) NOT NULL DEFAULT 0,
-    PRIMARY KEY (ACC_YEAR, ACC_MONTH, VCODE)
+    PRIMARY KEY (ACC_YEAR, ACC_MONTH, VCODE, ACC_NO)
 );
 
 -- Month-end inventory value per GL account: filled by the inventory part of the larger program;
@@ -101,14 +102,6 @@ BEGIN
     END IF;
     RETURN v_branch;
 END
-$$;
-
--- An account setting (GL_LOV_MASTER 'GLACC'); NULL when not set.
-CREATE OR REPLACE FUNCTION GL02_ACC_SETTING(p_item_name varchar) RETURNS varchar
-LANGUAGE sql STABLE SET search_path FROM CURRENT AS $$
-    SELECT nullif(trim(L.ITEM_VALUE), '')
-      FROM GL_LOV_MASTER L
-     WHERE L.TYPE = 'GLACC' AND L.SUBTYPE IS NULL AND L.ITEM_NAME = $1
 $$;
 
 -- Writes one voucher: header and lines. p_amount holds the signed amounts (debit > 0, credit < 0) of
@@ -200,11 +193,12 @@ BEGIN
 END
 $$;
 
--- GL02D: one sales voucher (book 2) per customer of the range with sales in the month:
--- DR receivable (GL_SALES_JOURNAL_MAPPING) amount + VAT, CR revenue amount (with the weight),
--- CR output VAT. TRANS_NO = pattern (the grid's "Prefix") + running number zero-padded to the digit
--- count, counting up from the start number in customer-code order. Each voucher is recorded in
--- GL_SALES_JOURNAL_HISTORY. Vouchers of an earlier run for the same customers and month are replaced.
+-- GL02D: one sales voucher (book 2) per customer of the range with sales in the month: DR the
+-- customer's receivable (GL_SALES_JOURNAL_MAPPING, GL10) with the total, CR each revenue account of
+-- the sales rows with its amount and weight. TRANS_NO = pattern (the grid's "Prefix") + running
+-- number zero-padded to the digit count, counting up from the start number in customer-code order.
+-- Each voucher is recorded in GL_SALES_JOURNAL_HISTORY. Vouchers of an earlier run for the same
+-- customers and month are replaced.
 CREATE OR REPLACE FUNCTION GL02D_EXEC(
     p_branch_code     varchar,
     p_acc_year        integer,
@@ -218,11 +212,9 @@ CREATE OR REPLACE FUNCTION GL02D_EXEC(
 ) RETURNS void
 LANGUAGE plpgsql SET search_path FROM CURRENT AS $$
 DECLARE
-    v_no      bigint;
-    v_trans   varchar;
-    v_rev     varchar;
-    v_vat_acc varchar;
-    r         record;
+    v_no    bigint;
+    v_trans varchar;
+    r       record;
 BEGIN
     PERFORM GL02_CHECK_OPEN(p_acc_year, p_acc_month);
     IF coalesce(p_branch_code, '') = '' THEN
@@ -247,29 +239,22 @@ BEGIN
     PERFORM GL02_DROP_HISTORY(p_branch_code, p_acc_year, p_acc_month, 2, p_cust_code_from, p_cust_code_to);
 
     FOR r IN
-        SELECT S.CUST_CODE, C.CUST_NAME, S.TOTAL_WT, S.TOTAL_AMT, S.TOTAL_VAT,
-               M.ACC_RECEIVABLE_NO, M.ACC_REVENUE_NO
+        SELECT S.CUST_CODE, max(C.CUST_NAME) AS CUST_NAME, sum(S.TOTAL_WT) AS WT, sum(S.TOTAL_AMT) AS AMT,
+               sum(S.TOTAL_VAT) AS VAT, array_agg(S.ACC_NO ORDER BY S.ACC_NO) AS ACCS,
+               array_agg(-S.TOTAL_AMT ORDER BY S.ACC_NO) AS AMTS, array_agg(S.TOTAL_WT ORDER BY S.ACC_NO) AS WTS,
+               (SELECT M.ACC_RECEIVABLE_NO FROM GL_SALES_JOURNAL_MAPPING M
+                 WHERE M.CUST_CODE = S.CUST_CODE AND M.ACC_YEAR = p_acc_year
+                 ORDER BY M.ITEM_NO LIMIT 1) AS AR
           FROM SL_SALES_SUMMARY S
           LEFT JOIN CS_CUSTOMER C ON C.CUST_CODE = S.CUST_CODE
-          LEFT JOIN LATERAL (SELECT M1.ACC_RECEIVABLE_NO, M1.ACC_REVENUE_NO
-                               FROM GL_SALES_JOURNAL_MAPPING M1
-                              WHERE M1.CUST_CODE = S.CUST_CODE AND M1.ACC_YEAR = S.ACC_YEAR
-                              ORDER BY M1.ITEM_NO LIMIT 1) M ON true
          WHERE S.ACC_YEAR = p_acc_year AND S.ACC_MONTH = p_acc_month
            AND S.CUST_CODE >= p_cust_code_from AND S.CUST_CODE <= p_cust_code_to
-           AND (S.TOTAL_AMT <> 0 OR S.TOTAL_VAT <> 0)
+           AND S.TOTAL_AMT <> 0
+         GROUP BY S.CUST_CODE
          ORDER BY S.CUST_CODE
     LOOP
-        IF coalesce(r.ACC_RECEIVABLE_NO, '') = '' THEN
+        IF coalesce(r.AR, '') = '' THEN
             RAISE EXCEPTION 'ไม่พบบัญชีลูกหนี้ของลูกค้า % ปี % (GL10 Sales Journal Mapping)', r.CUST_CODE, p_acc_year;
-        END IF;
-        v_rev := coalesce(nullif(trim(r.ACC_REVENUE_NO), ''), GL02_ACC_SETTING('SALES_REVENUE'));
-        IF v_rev IS NULL THEN
-            RAISE EXCEPTION 'ยังไม่ได้กำหนดบัญชีรายได้จากการขาย (GL_LOV_MASTER GLACC / SALES_REVENUE)';
-        END IF;
-        v_vat_acc := GL02_ACC_SETTING('SALES_VAT');
-        IF r.TOTAL_VAT <> 0 AND v_vat_acc IS NULL THEN
-            RAISE EXCEPTION 'ยังไม่ได้กำหนดบัญชีภาษีขาย (GL_LOV_MASTER GLACC / SALES_VAT)';
         END IF;
         IF length(v_no::text) > p_running_digit THEN
             RAISE EXCEPTION 'เลขที่ % เกินจำนวนหลักที่กำหนด (% หลัก)', v_no, p_running_digit;
@@ -278,14 +263,13 @@ BEGIN
 
         PERFORM GL02_AUTO_VOUCHER(p_branch_code, p_acc_year, p_acc_month, 2, v_trans, r.CUST_CODE,
                                   r.CUST_NAME, 'GL02D AUTOMATIC SALES JOURNAL',
-                                  ARRAY[r.ACC_RECEIVABLE_NO, v_rev, v_vat_acc]::varchar[],
-                                  ARRAY[r.TOTAL_AMT + r.TOTAL_VAT, -r.TOTAL_AMT, -r.TOTAL_VAT]::numeric[],
-                                  ARRAY[0, r.TOTAL_WT, 0]::numeric[], p_user_id);
+                                  ARRAY[r.AR]::varchar[] || r.ACCS, ARRAY[r.AMT] || r.AMTS,
+                                  ARRAY[0::numeric] || r.WTS, p_user_id);
 
         INSERT INTO GL_SALES_JOURNAL_HISTORY (ACC_YEAR, ACC_MONTH, CUST_CODE, TRANS_NO, TOTAL_WT, TOTAL_AMT,
                                               TOTAL_VAT, RUNNING_PATTERN, RUNNING_DIGIT, RUNNING_BEGIN,
                                               BRANCH_CODE, BOOK_NO)
-        VALUES (p_acc_year, p_acc_month, r.CUST_CODE, v_trans, r.TOTAL_WT, r.TOTAL_AMT, r.TOTAL_VAT,
+        VALUES (p_acc_year, p_acc_month, r.CUST_CODE, v_trans, r.WT, r.AMT, r.VAT,
                 p_running_pattern, p_running_digit, trim(p_running_begin), p_branch_code, 2);
         v_no := v_no + 1;
     END LOOP;
@@ -293,9 +277,10 @@ END
 $$;
 
 -- GL02E: one voucher (general journal, book 7) per debit/credit note of the month, numbered with the
--- note's DOC_NO, in the user's branch. A debit note: DR receivable amount + VAT, CR revenue, CR output
--- VAT; a credit note the other way round. Each voucher is recorded in GL_SALES_JOURNAL_HISTORY (a
--- credit note's totals negative). Vouchers of an earlier run for the month are replaced.
+-- note's DOC_NO, in the user's branch. A debit note: DR the customer's receivable (GL10), CR the
+-- note's revenue account (with the weight); a credit note the other way round. Each voucher is
+-- recorded in GL_SALES_JOURNAL_HISTORY (a credit note's totals negative). Vouchers of an earlier run
+-- for the month are replaced.
 CREATE OR REPLACE FUNCTION GL02E_EXEC(
     p_acc_year  integer,
     p_acc_month integer,
@@ -303,11 +288,9 @@ CREATE OR REPLACE FUNCTION GL02E_EXEC(
 ) RETURNS void
 LANGUAGE plpgsql SET search_path FROM CURRENT AS $$
 DECLARE
-    v_branch  varchar;
-    v_sign    integer;
-    v_rev     varchar;
-    v_vat_acc varchar;
-    r         record;
+    v_branch varchar;
+    v_sign   integer;
+    r        record;
 BEGIN
     PERFORM GL02_CHECK_OPEN(p_acc_year, p_acc_month);
     v_branch := GL02_USER_BRANCH(p_user_id);
@@ -318,16 +301,13 @@ BEGIN
     PERFORM GL02_DROP_HISTORY(v_branch, p_acc_year, p_acc_month, 7, NULL, NULL);
 
     FOR r IN
-        SELECT N.DOC_NO, N.DN_CN_FLAG, N.CUST_CODE, C.CUST_NAME, N.TOTAL_WT, N.TOTAL_AMT, N.TOTAL_VAT,
-               M.ACC_RECEIVABLE_NO, M.ACC_REVENUE_NO
+        SELECT N.DOC_NO, N.DN_CN_FLAG, N.CUST_CODE, C.CUST_NAME, N.ACC_NO, N.TOTAL_WT, N.TOTAL_AMT, N.TOTAL_VAT,
+               (SELECT M.ACC_RECEIVABLE_NO FROM GL_SALES_JOURNAL_MAPPING M
+                 WHERE M.CUST_CODE = N.CUST_CODE AND M.ACC_YEAR = p_acc_year
+                 ORDER BY M.ITEM_NO LIMIT 1) AS AR
           FROM SL_DEBIT_CREDIT_NOTE N
           LEFT JOIN CS_CUSTOMER C ON C.CUST_CODE = N.CUST_CODE
-          LEFT JOIN LATERAL (SELECT M1.ACC_RECEIVABLE_NO, M1.ACC_REVENUE_NO
-                               FROM GL_SALES_JOURNAL_MAPPING M1
-                              WHERE M1.CUST_CODE = N.CUST_CODE AND M1.ACC_YEAR = N.ACC_YEAR
-                              ORDER BY M1.ITEM_NO LIMIT 1) M ON true
-         WHERE N.ACC_YEAR = p_acc_year AND N.ACC_MONTH = p_acc_month
-           AND (N.TOTAL_AMT <> 0 OR N.TOTAL_VAT <> 0)
+         WHERE N.ACC_YEAR = p_acc_year AND N.ACC_MONTH = p_acc_month AND N.TOTAL_AMT <> 0
          ORDER BY N.DOC_NO
     LOOP
         IF r.DN_CN_FLAG = 'D' THEN
@@ -337,24 +317,15 @@ BEGIN
         ELSE
             RAISE EXCEPTION 'เอกสาร % : DN_CN_FLAG ต้องเป็น D หรือ C (is "%")', r.DOC_NO, r.DN_CN_FLAG;
         END IF;
-        IF coalesce(r.ACC_RECEIVABLE_NO, '') = '' THEN
+        IF coalesce(r.AR, '') = '' THEN
             RAISE EXCEPTION 'ไม่พบบัญชีลูกหนี้ของลูกค้า % ปี % (GL10 Sales Journal Mapping)', r.CUST_CODE, p_acc_year;
-        END IF;
-        v_rev := coalesce(nullif(trim(r.ACC_REVENUE_NO), ''), GL02_ACC_SETTING('SALES_REVENUE'));
-        IF v_rev IS NULL THEN
-            RAISE EXCEPTION 'ยังไม่ได้กำหนดบัญชีรายได้จากการขาย (GL_LOV_MASTER GLACC / SALES_REVENUE)';
-        END IF;
-        v_vat_acc := GL02_ACC_SETTING('SALES_VAT');
-        IF r.TOTAL_VAT <> 0 AND v_vat_acc IS NULL THEN
-            RAISE EXCEPTION 'ยังไม่ได้กำหนดบัญชีภาษีขาย (GL_LOV_MASTER GLACC / SALES_VAT)';
         END IF;
 
         PERFORM GL02_AUTO_VOUCHER(v_branch, p_acc_year, p_acc_month, 7, r.DOC_NO, r.CUST_CODE, r.CUST_NAME,
                                   CASE WHEN v_sign = 1 THEN 'GL02E DEBIT NOTE' ELSE 'GL02E CREDIT NOTE' END,
-                                  ARRAY[r.ACC_RECEIVABLE_NO, v_rev, v_vat_acc]::varchar[],
-                                  ARRAY[v_sign * (r.TOTAL_AMT + r.TOTAL_VAT), -v_sign * r.TOTAL_AMT,
-                                        -v_sign * r.TOTAL_VAT]::numeric[],
-                                  ARRAY[0, r.TOTAL_WT, 0]::numeric[], p_user_id);
+                                  ARRAY[r.AR, r.ACC_NO]::varchar[],
+                                  ARRAY[v_sign * r.TOTAL_AMT, -v_sign * r.TOTAL_AMT]::numeric[],
+                                  ARRAY[0, r.TOTAL_WT]::numeric[], p_user_id);
 
         INSERT INTO GL_SALES_JOURNAL_HISTORY (ACC_YEAR, ACC_MONTH, CUST_CODE, TRANS_NO, TOTAL_WT, TOTAL_AMT,
                                               TOTAL_VAT, RUNNING_PATTERN, RUNNING_DIGIT, RUNNING_BEGIN,
@@ -365,10 +336,10 @@ BEGIN
 END
 $$;
 
--- GL02F check: the rows that block the month's purchase journal. A vendor with purchases in the
--- month that has no account in PS_PURCHASE_MAPPING for the year (ACC_NO NULL), more than one, or one
--- that is not a posting account of the year's chart; and the GL_LOV_MASTER accounts GL02F needs
--- (VCODE '', VNAME = the setting) when unset or not in the chart. No row: the month can be posted.
+-- GL02F check: the rows that block the month's purchase journal, for each vendor with purchases in
+-- the month: no account in PS_PURCHASE_MAPPING for the year (ACC_NO NULL), more than one, a mapped
+-- account or a purchase account that is not a posting account of the year's chart. No row: the
+-- month can be posted.
 CREATE OR REPLACE FUNCTION GL02F_CHECK(
     p_acc_year  integer,
     p_acc_month integer,
@@ -380,45 +351,38 @@ BEGIN
     PERFORM GL02_CHECK_OPEN(p_acc_year, p_acc_month);
     RETURN QUERY
     WITH P AS (
-        SELECT S.VCODE, sum(S.TOTAL_VAT) AS VAT
+        SELECT S.VCODE, S.ACC_NO
           FROM PS_PURCHASE_SUMMARY S
-         WHERE S.ACC_YEAR = p_acc_year AND S.ACC_MONTH = p_acc_month
-           AND (S.TOTAL_AMT <> 0 OR S.TOTAL_VAT <> 0)
-         GROUP BY S.VCODE
+         WHERE S.ACC_YEAR = p_acc_year AND S.ACC_MONTH = p_acc_month AND S.TOTAL_AMT <> 0
     ), M AS (
-        SELECT P.VCODE, nullif(trim(PM.ACC_NO), '')::varchar AS ACC_NO,
-               count(*) OVER (PARTITION BY P.VCODE) AS N
-          FROM P
+        SELECT V.VCODE, nullif(trim(PM.ACC_NO), '')::varchar AS ACC_NO,
+               count(*) OVER (PARTITION BY V.VCODE) AS N
+          FROM (SELECT DISTINCT P.VCODE FROM P) V
           LEFT JOIN (SELECT DISTINCT M1.VCODE, M1.ACC_NO FROM PS_PURCHASE_MAPPING M1
-                      WHERE M1.YEAR = p_acc_year) PM ON PM.VCODE = P.VCODE
-    ), SETTING AS (
-        SELECT 'PURCHASE_PAYABLE'::varchar AS ITEM, GL02_ACC_SETTING('PURCHASE_PAYABLE') AS ACC_NO
-         WHERE EXISTS (SELECT 1 FROM P)
-        UNION ALL
-        SELECT 'PURCHASE_VAT', GL02_ACC_SETTING('PURCHASE_VAT')
-         WHERE EXISTS (SELECT 1 FROM P WHERE P.VAT <> 0)
+                      WHERE M1.YEAR = p_acc_year) PM ON PM.VCODE = V.VCODE
+    ), BAD AS (
+        SELECT M.VCODE, M.ACC_NO FROM M
+         WHERE M.ACC_NO IS NULL OR M.N > 1
+            OR NOT EXISTS (SELECT 1 FROM GL_CHART C
+                            WHERE C.ACC_YEAR = p_acc_year AND C.ACC_NO = M.ACC_NO AND C.ACC_TYPE = '0')
+        UNION
+        SELECT P.VCODE, P.ACC_NO FROM P
+         WHERE NOT EXISTS (SELECT 1 FROM GL_CHART C
+                            WHERE C.ACC_YEAR = p_acc_year AND C.ACC_NO = P.ACC_NO AND C.ACC_TYPE = '0')
     )
-    SELECT M.VCODE, coalesce(V.VNAME, (SELECT max(M2.VNAME) FROM PS_PURCHASE_MAPPING M2
-                                         WHERE M2.YEAR = p_acc_year AND M2.VCODE = M.VCODE))::varchar,
-           M.ACC_NO
-      FROM M
-      LEFT JOIN PS_VENDER V ON V.VCODE = M.VCODE
-     WHERE M.ACC_NO IS NULL OR M.N > 1
-        OR NOT EXISTS (SELECT 1 FROM GL_CHART C
-                        WHERE C.ACC_YEAR = p_acc_year AND C.ACC_NO = M.ACC_NO AND C.ACC_TYPE = '0')
-    UNION ALL
-    SELECT ''::varchar, ('GL_LOV_MASTER GLACC / ' || S.ITEM)::varchar, S.ACC_NO
-      FROM SETTING S
-     WHERE NOT EXISTS (SELECT 1 FROM GL_CHART C
-                        WHERE C.ACC_YEAR = p_acc_year AND C.ACC_NO = S.ACC_NO AND C.ACC_TYPE = '0')
+    SELECT B.VCODE, coalesce(V.VNAME, (SELECT max(M2.VNAME) FROM PS_PURCHASE_MAPPING M2
+                                        WHERE M2.YEAR = p_acc_year AND M2.VCODE = B.VCODE))::varchar,
+           B.ACC_NO
+      FROM BAD B
+      LEFT JOIN PS_VENDER V ON V.VCODE = B.VCODE
      ORDER BY 1, 3;
 END
 $$;
 
 -- GL02F: one purchase voucher (book 1) per vendor with purchases in the month, in the user's branch,
--- numbered with the vendor code: DR the vendor's account (PS_PURCHASE_MAPPING) amount, DR input VAT,
--- CR accounts payable amount + VAT. Refuses while GL02F_CHECK finds a problem, and a vendor whose
--- voucher already exists (the month was processed).
+-- numbered with the vendor code: DR each purchase account of the purchase rows with its amount, CR
+-- the vendor's account (PS_PURCHASE_MAPPING, GL08) with the total. Refuses while GL02F_CHECK finds a
+-- problem, and a vendor whose voucher already exists (the month was processed).
 CREATE OR REPLACE FUNCTION GL02F_EXEC(
     p_acc_year  integer,
     p_acc_month integer,
@@ -440,22 +404,20 @@ BEGIN
     END IF;
 
     FOR r IN
-        SELECT S.VCODE, V.VNAME, sum(S.TOTAL_AMT) AS AMT, sum(S.TOTAL_VAT) AS VAT,
+        SELECT S.VCODE, max(V.VNAME) AS VNAME, sum(S.TOTAL_AMT) AS AMT,
+               array_agg(S.ACC_NO ORDER BY S.ACC_NO) AS ACCS, array_agg(S.TOTAL_AMT ORDER BY S.ACC_NO) AS AMTS,
                (SELECT max(M.ACC_NO) FROM PS_PURCHASE_MAPPING M
-                 WHERE M.YEAR = p_acc_year AND M.VCODE = S.VCODE) AS ACC_NO
+                 WHERE M.YEAR = p_acc_year AND M.VCODE = S.VCODE) AS AP
           FROM PS_PURCHASE_SUMMARY S
           LEFT JOIN PS_VENDER V ON V.VCODE = S.VCODE
-         WHERE S.ACC_YEAR = p_acc_year AND S.ACC_MONTH = p_acc_month
-           AND (S.TOTAL_AMT <> 0 OR S.TOTAL_VAT <> 0)
-         GROUP BY S.VCODE, V.VNAME
+         WHERE S.ACC_YEAR = p_acc_year AND S.ACC_MONTH = p_acc_month AND S.TOTAL_AMT <> 0
+         GROUP BY S.VCODE
          ORDER BY S.VCODE
     LOOP
         PERFORM GL02_AUTO_VOUCHER(v_branch, p_acc_year, p_acc_month, 1, r.VCODE, r.VCODE, r.VNAME,
                                   'GL02F AUTOMATIC PURCHASE JOURNAL',
-                                  ARRAY[r.ACC_NO, GL02_ACC_SETTING('PURCHASE_VAT'),
-                                        GL02_ACC_SETTING('PURCHASE_PAYABLE')]::varchar[],
-                                  ARRAY[r.AMT, r.VAT, -(r.AMT + r.VAT)]::numeric[],
-                                  ARRAY[0, 0, 0]::numeric[], p_user_id);
+                                  r.ACCS || ARRAY[r.AP]::varchar[], r.AMTS || ARRAY[-r.AMT],
+                                  ARRAY[]::numeric[], p_user_id);
     END LOOP;
 END
 $$;
