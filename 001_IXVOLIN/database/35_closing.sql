@@ -3,10 +3,8 @@
 -- functions never commit or roll back, and refuse with RAISE EXCEPTION so that the client rolls back.
 --
 -- Balances: GL_CHART_DATA AC01..AC12 = debit minus credit of the month's journal lines (credit
--- negative, as AC00). Year-end: accounts whose number starts with 1, 2 or 3 (balance sheet) carry
--- their closing balance into next year's AC00; the other accounts (4.. profit and loss) start next
--- year at 0 and their net total goes to the retained-earnings account, GL_LOV_MASTER TYPE 'GLACC',
--- SUBTYPE NULL, ITEM_NAME 'RETAINED_EARNINGS' (ITEM_VALUE = account number; see 30_auto_journals.sql).
+-- negative, as AC00). Year-end: every account carries its closing balance (AC00 + AC01..AC12) into
+-- next year's AC00; the user corrects an opening balance with GL06B / GL07C.
 
 -- The closing flag per screen code: CLOSE_FLAG 'Y' while a closing process holds it.
 CREATE TABLE IF NOT EXISTS GL_CLOSE_FLAG (
@@ -146,7 +144,7 @@ $$;
 
 -- Year-end (month 12, November and December locked): copies the year's chart to next year (accounts
 -- already there are kept) and sets next year's AC00 of every account of the year's chart for the
--- branch (rows are added where missing; their months are left as they are).
+-- branch to its closing balance (rows are added where missing; their months are left as they are).
 CREATE OR REPLACE FUNCTION GL06_PROCESS_YEARLY(
     p_branch_code varchar,
     p_acc_year    integer,
@@ -154,9 +152,6 @@ CREATE OR REPLACE FUNCTION GL06_PROCESS_YEARLY(
     p_user_id     varchar
 ) RETURNS void
 LANGUAGE plpgsql SET search_path FROM CURRENT AS $$
-DECLARE
-    v_re  varchar;
-    v_pl  numeric;
 BEGIN
     IF coalesce(p_branch_code, '') = '' THEN
         RAISE EXCEPTION 'GL06_PROCESS_YEARLY: branch code is required';
@@ -172,20 +167,6 @@ BEGIN
         RAISE EXCEPTION 'ไม่พบผังบัญชีปี % (GL_CHART on % was not found)', p_acc_year, p_acc_year;
     END IF;
 
-    SELECT coalesce(sum(D.AC00 + D.AC01 + D.AC02 + D.AC03 + D.AC04 + D.AC05 + D.AC06
-                        + D.AC07 + D.AC08 + D.AC09 + D.AC10 + D.AC11 + D.AC12), 0) INTO v_pl
-      FROM GL_CHART_DATA D
-      JOIN GL_CHART C ON C.ACC_YEAR = D.ACC_YEAR AND C.ACC_NO = D.ACC_NO
-     WHERE D.BRANCH_CODE = p_branch_code AND D.ACC_YEAR = p_acc_year AND left(D.ACC_NO, 1) NOT IN ('1', '2', '3');
-    SELECT nullif(trim(L.ITEM_VALUE), '') INTO v_re
-      FROM GL_LOV_MASTER L
-     WHERE L.TYPE = 'GLACC' AND L.SUBTYPE IS NULL AND L.ITEM_NAME = 'RETAINED_EARNINGS';
-    IF v_pl <> 0 AND (v_re IS NULL OR left(v_re, 1) NOT IN ('1', '2', '3')
-                      OR NOT EXISTS (SELECT 1 FROM GL_CHART C WHERE C.ACC_YEAR = p_acc_year AND C.ACC_NO = v_re)) THEN
-        RAISE EXCEPTION 'ไม่พบบัญชีกำไร(ขาดทุน)สะสม % ในผังบัญชีปี % (GL_LOV_MASTER GLACC / RETAINED_EARNINGS)',
-            coalesce(v_re, '(ยังไม่ได้กำหนด)'), p_acc_year;
-    END IF;
-
     INSERT INTO GL_CHART (ACC_YEAR, ACC_NO, ACC_NAME_THA, ACC_NAME_ENG, ACC_TYPE, ACC_BALANCE, ACC_LEVEL,
                           ACC_SUMMARY, ACC_DESC1, ACC_DESC2, USER_ID, UPDATE_DATE)
     SELECT p_acc_year + 1, C.ACC_NO, C.ACC_NAME_THA, C.ACC_NAME_ENG, C.ACC_TYPE, C.ACC_BALANCE, C.ACC_LEVEL,
@@ -196,11 +177,8 @@ BEGIN
 
     INSERT INTO GL_CHART_DATA (BRANCH_CODE, ACC_YEAR, ACC_NO, AC00, USER_ID, UPDATE_DATE)
     SELECT p_branch_code, p_acc_year + 1, C.ACC_NO,
-           CASE WHEN left(C.ACC_NO, 1) IN ('1', '2', '3')
-                THEN coalesce(D.AC00 + D.AC01 + D.AC02 + D.AC03 + D.AC04 + D.AC05 + D.AC06
-                              + D.AC07 + D.AC08 + D.AC09 + D.AC10 + D.AC11 + D.AC12, 0)
-                ELSE 0 END
-           + CASE WHEN C.ACC_NO = v_re THEN v_pl ELSE 0 END,
+           coalesce(D.AC00 + D.AC01 + D.AC02 + D.AC03 + D.AC04 + D.AC05 + D.AC06
+                    + D.AC07 + D.AC08 + D.AC09 + D.AC10 + D.AC11 + D.AC12, 0),
            p_user_id, localtimestamp
       FROM GL_CHART C
       LEFT JOIN GL_CHART_DATA D
