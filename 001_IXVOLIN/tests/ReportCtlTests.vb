@@ -57,21 +57,23 @@ Public Class ReportCtlTests
         GlobalFunction.ACC_MONTH = Month
         Ui.Reset()
         Dim y = Year.ToString(), m = Month.ToString()
-        Dim cases = New List(Of Tuple(Of DevExpress.XtraNavBar.NavBarItem, String(), String)) From {
-            Tuple.Create(Menu.Main.NavGL05A, {y, m, m, "E", "1", "1"}, Gl05(y, m, "GL05A", "TYPE = 1")),
-            Tuple.Create(Menu.Main.NavGL05B, {y, m, m, "E", "1"}, Gl05(y, m, "GL05B")),
-            Tuple.Create(Menu.Main.NavGL05C, {y, m, m, "E", "1"}, Gl05(y, m, "GL05C")),
-            Tuple.Create(Menu.Main.NavGL05D, {y, m, m, "E", "1"}, Gl05(y, m, "GL05D")),
-            Tuple.Create(Menu.Main.NavGL05E, {y, m, m, "E", "1"}, Gl05(y, m, "GL05E")),
-            Tuple.Create(Menu.Main.NavGL05F, {y, m, m, "E", "1"}, Gl05(y, m, "GL05F")),
-            Tuple.Create(Menu.Main.NavGL05G, {y, m, "E", "", "", "1"},
-                         Lines("GL05G_Report.rpt", "BOOKYEAR = " & y, "BOOKMONTH = " & m, "BRANCHCODE = E", "ACCNOFROM = 0", "ACCNOTO = 0", "OPTLANGUAGE = 1")),
-            Tuple.Create(Menu.Main.NavGL07B, {y, "", ""},
-                         Lines("GL07B_Report.rpt", "ACCYEAR = " & y, "ACCNOFROM = 0", "ACCNOTO = 0")),
-            Tuple.Create(Menu.Main.NavGL17G, {y, "E", "", "", "1"},
-                         Lines("GL17G_Report.rpt", "@BOOK_YEAR = " & y, "@BRANCHCODE = E", "@ACCNOFROM = 0", "@ACCNOTO = 0", "OPTLANGUAGE = 1"))}
-        For Each c In cases
-            Ui.Run(Sub()
+        ' The menu is reached on the UI thread only: My.Forms keeps one MainMenu per thread.
+        Ui.Run(Sub()
+                   Dim nav = Menu.Main
+                   Dim cases = New List(Of Tuple(Of DevExpress.XtraNavBar.NavBarItem, String(), String)) From {
+                       Tuple.Create(nav.NavGL05A, {y, m, m, "E", "1", "1"}, Gl05(y, m, "GL05A", "TYPE = 1")),
+                       Tuple.Create(nav.NavGL05B, {y, m, m, "E", "1"}, Gl05(y, m, "GL05B")),
+                       Tuple.Create(nav.NavGL05C, {y, m, m, "E", "1"}, Gl05(y, m, "GL05C")),
+                       Tuple.Create(nav.NavGL05D, {y, m, m, "E", "1"}, Gl05(y, m, "GL05D")),
+                       Tuple.Create(nav.NavGL05E, {y, m, m, "E", "1"}, Gl05(y, m, "GL05E")),
+                       Tuple.Create(nav.NavGL05F, {y, m, m, "E", "1"}, Gl05(y, m, "GL05F")),
+                       Tuple.Create(nav.NavGL05G, {y, m, "E", "", "", "1"},
+                                    Lines("GL05G_Report.rpt", "BOOKYEAR = " & y, "BOOKMONTH = " & m, "BRANCHCODE = E", "ACCNOFROM = 0", "ACCNOTO = 0", "OPTLANGUAGE = 1")),
+                       Tuple.Create(nav.NavGL07B, {y, "", ""},
+                                    Lines("GL07B_Report.rpt", "ACCYEAR = " & y, "ACCNOFROM = 0", "ACCNOTO = 0")),
+                       Tuple.Create(nav.NavGL17G, {y, "E", "", "", "1"},
+                                    Lines("GL17G_Report.rpt", "@BOOK_YEAR = " & y, "@BRANCHCODE = E", "@ACCNOFROM = 0", "@ACCNOTO = 0", "OPTLANGUAGE = 1"))}
+                   For Each c In cases
                        Dim screen = OpenReport(c.Item1)
                        Try
                            Dim ctl = Menu.AllControls(screen).OfType(Of ReportCtl)().Single()
@@ -81,8 +83,8 @@ Public Class ReportCtlTests
                        Finally
                            screen.Close()
                        End Try
-                   End Sub)
-        Next
+                   Next
+               End Sub)
         Assert.Empty(Ui.Messages)
     End Sub
 
