@@ -50,11 +50,12 @@ Public Class YearlyReportTests
         Return Db.Query(sql).Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray.Select(Function(v) Convert.ToString(v, CultureInfo.InvariantCulture)))).ToArray()
     End Function
 
-    ''' <summary>Opens the screen from its menu link, fills the boxes, clicks VIEW REPORT and returns the viewer's text.</summary>
-    Private Shared Function View(Of T As Form)(ByVal link As DevExpress.XtraNavBar.NavBarItem, ByVal year As String, ByVal monthFrom As String, ByVal monthTo As String, Optional ByVal branch As String = Nothing, Optional ByVal langIndex As Integer = 0) As String
+    ''' <summary>Opens the screen from its menu link, fills the boxes, clicks VIEW REPORT and returns the viewer's text.
+    ''' The link is taken on the UI thread: the program's default form instances are per thread.</summary>
+    Private Shared Function View(Of T As Form)(ByVal link As Func(Of DevExpress.XtraNavBar.NavBarItem), ByVal year As String, ByVal monthFrom As String, ByVal monthTo As String, Optional ByVal branch As String = Nothing, Optional ByVal langIndex As Integer = 0) As String
         Dim shown As String = Nothing
         Ui.Run(Sub()
-                   Dim screen As Form = Menu.Open(Of T)(link)
+                   Dim screen As Form = Menu.Open(Of T)(link())
                    Dim find = Function(name As String) screen.Controls.Find(name, True)(0)
                    Try
                        find("TbxYear").Text = year
@@ -90,7 +91,7 @@ Public Class YearlyReportTests
         Db.Exec("INSERT INTO GL05A (MONTH, ACC_NO) VALUES (9, 'STALE')")
         Ui.Reset()
 
-        Dim shown = View(Of GL17A)(Menu.Main.NavGL17A, "2065", "2", "3", "A")
+        Dim shown = View(Of GL17A)(Function() Menu.Main.NavGL17A, "2065", "2", "3", "A")
 
         Assert.Empty(Ui.Messages)
         ' Per month: the EV row and the main row of each posting account (the head line is left out).
@@ -127,7 +128,7 @@ Public Class YearlyReportTests
         Ui.Reset()
 
         ' The branch box keeps the connected database's own code (E); English.
-        Dim shown = View(Of GL18A)(Menu.Main.NavGL18A, "2066", "1", "2", langIndex:=1)
+        Dim shown = View(Of GL18A)(Function() Menu.Main.NavGL18A, "2066", "1", "2", langIndex:=1)
 
         Assert.Empty(Ui.Messages)
         Assert.Equal(New String() {
@@ -161,7 +162,7 @@ Public Class YearlyReportTests
         Db.Use(Db.Main)
         Ui.Reset()
 
-        Dim shown = View(Of GL17C)(Menu.Main.NavGL17C, "2069", "1", "2", "E")
+        Dim shown = View(Of GL17C)(Function() Menu.Main.NavGL17C, "2069", "1", "2", "E")
 
         Assert.Empty(Ui.Messages)
         ' Month, period, year to date, the same for 2068; heads carry no amounts; totals on the side
@@ -206,7 +207,7 @@ Public Class YearlyReportTests
         Ui.Reset()
         Dim shown As String
         Try
-            shown = View(Of GL17B)(Menu.Main.NavGL17B, "2067", "1", "3", "A")
+            shown = View(Of GL17B)(Function() Menu.Main.NavGL17B, "2067", "1", "3", "A")
         Finally
             Db.Exec("DELETE FROM GL_LOV_MASTER WHERE TYPE = 'GLACC' AND SUBTYPE IS NULL AND ITEM_NAME = 'RETAINED_EARNINGS'")
             If saved IsNot Nothing Then Db.Exec("INSERT INTO GL_LOV_MASTER (TYPE, SUBTYPE, ITEM_NAME, ITEM_VALUE, USER_ID, UPDATE_DATE) VALUES ('GLACC', NULL, 'RETAINED_EARNINGS', @p0, 'TESTER', getdate())", saved)
