@@ -15,13 +15,17 @@ packages=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //'
 runner="$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 cd 001_IXVOLIN/tests/bin/Debug/net48
 rm -f results.xml
-status=0
-MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" IXVOLIN.Tests.dll -parallel none -noshadow -xml results.xml "$@" || status=$?
-if [ -f results.xml ]; then
-  python3 - <<'PY'
-import xml.etree.ElementTree as ET
-a = ET.parse("results.xml").getroot().find("assembly")
-print(f"{int(a.get('passed'))} passed, {int(a.get('failed')) + int(a.get('errors', 0))} failed, {a.get('skipped')} skipped")
+# The runner's exit status is not used: Mono may fail while finalizing forms after the results are
+# written. The results file decides.
+timeout 1200 env MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" IXVOLIN.Tests.dll -parallel none -noshadow -xml results.xml "$@" || true
+python3 - <<'PY'
+import sys, xml.etree.ElementTree as ET
+try:
+    a = ET.parse("results.xml").getroot().find("assembly")
+except Exception as e:
+    print(f"no test results: {e}")
+    sys.exit(1)
+passed, failed = int(a.get("passed")), int(a.get("failed")) + int(a.get("errors", 0))
+print(f"{passed} passed, {failed} failed, {a.get('skipped')} skipped")
+sys.exit(0 if failed == 0 and passed > 0 else 1)
 PY
-fi
-exit $status
