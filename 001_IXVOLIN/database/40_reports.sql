@@ -10,7 +10,8 @@
 --
 -- Where the figures come from:
 -- * AC00 of GL_CHART_DATA: the amount brought forward into the year (debit positive, credit
---   negative), the only balance the screens keep by hand (GL06B, GL07C).
+--   negative): every account's closing balance of the year before, set by the year-end close
+--   (GL06_PROCESS_YEARLY, 35_closing.sql), and the only balance the screens keep by hand (GL06B, GL07C).
 -- * Every movement of the year (the period's debits and credits and those of the months before it)
 --   comes from GL_JOURNAL_ITEM of the saved vouchers (items with their GL_JOURNAL_HEADER; a voucher
 --   can only be saved balanced). Reason: a trial balance needs debits and credits apart, and
@@ -91,8 +92,8 @@ $$;
 --   ACC_NO, ACC_NAME_THA, ACC_NAME_ENG, ACC_TYPE  the chart line as it is (the layout prints heads,
 --                posting lines and totals by ACC_TYPE)
 --   THIS_COL1   the period's movement, months bmonth .. emonth of year
---   THIS_COL2   the balance at the end of month emonth: AC00 + months 1 .. emonth; for revenue and
---               expense accounts (AC00 = 0 once the year before is closed) the year to date
+--   THIS_COL2   the balance at the end of month emonth: AC00 + months 1 .. emonth (for revenue and
+--               expense accounts too: GL06 carries their balance forward like any other)
 --   PREV_COL1, PREV_COL2  the same for the same months of year - 1
 -- Signs: a posting line is shown on its own side (ACC_BALANCE '2' credit: credit - debit, else
 -- debit - credit), so each line is positive when normal. A total line (ACC_TYPE '3') of level L
@@ -102,12 +103,13 @@ $$;
 -- liabilities and equity). A total is shown on the side of the first posting line it covers, so an
 -- account of the other side (accumulated depreciation under fixed assets, expenses under revenue)
 -- is subtracted. Main/head lines carry no amounts (NULL).
--- p_profit_part: the part that holds the computed line "net profit (loss)": revenue and expense
--- accounts (first digit 4..7) are carried into equity only by the year-end close (GL06), so the
--- line stands right after the retained-earnings account (GL_LOV_MASTER 'GLACC' / RETAINED_EARNINGS,
--- the one GL06 closes them into) when that is a posting account of the part, else after the part's
--- last posting account, else after the part's first line (ACC_NO = that number + '-PL', which sorts
--- just after it), inside its groups and totals. ACC_TYPE '0', credit side (profit positive).
+-- p_profit_part: the part that holds the computed line "net profit (loss)" of the revenue and
+-- expense accounts (first digit 4..7), which no closing moves into an equity account (GL06 carries
+-- each account's own balance forward). The line stands right after the part's last posting account
+-- (in the balance sheet and the retained earnings statement: the last owners' equity account), else
+-- after the part's first line, inside its groups and totals; its ACC_NO is that account number +
+-- '-PL' (a part without chart lines: its last digit + '-PL'). ACC_TYPE '0', credit side (profit
+-- positive).
 CREATE OR REPLACE FUNCTION GL05_STATEMENT(p_year integer, p_bmonth integer, p_emonth integer,
                                           p_branch varchar, p_parts varchar[], p_profit_part integer)
 RETURNS TABLE (acc_no varchar, acc_name_tha varchar, acc_name_eng varchar, acc_type varchar,
@@ -122,8 +124,6 @@ DECLARE
     sgn       integer;
     n         integer;
     i         integer;
-    k         integer;
-    v         numeric[];
     profit    numeric[];
     -- open groups (stack): level, side, and the debit - credit sums of the four columns
     g_lvl     integer[];
@@ -149,33 +149,44 @@ BEGIN
         g_lvl := '{}'; g_sgn := '{}'; g_t1 := '{}'; g_t2 := '{}'; g_p1 := '{}'; g_p2 := '{}';
         a_sgn := NULL;
         a_v := ARRAY[0.00, 0.00, 0.00, 0.00];
-        SELECT coalesce(max(C.ACC_NO) FILTER (WHERE C.ACC_TYPE = '0' AND C.ACC_NO = (
-                            SELECT trim(L.ITEM_VALUE) FROM GL_LOV_MASTER L
-                             WHERE L.TYPE = 'GLACC' AND L.SUBTYPE IS NULL AND L.ITEM_NAME = 'RETAINED_EARNINGS')),
-                        max(C.ACC_NO) FILTER (WHERE C.ACC_TYPE = '0'), min(C.ACC_NO)) INTO last_post
+        SELECT coalesce(max(C.ACC_NO) FILTER (WHERE C.ACC_TYPE = '0'), min(C.ACC_NO), right(p_parts[part], 1))
+          INTO last_post
           FROM GL_CHART C
          WHERE C.ACC_YEAR = p_year AND strpos(p_parts[part], left(C.ACC_NO, 1)) > 0;
 
+        -- the part's chart lines and, in the profit part, the net profit line after last_post
         FOR r IN
-            SELECT C.ACC_NO AS accno, C.ACC_NAME_THA AS name_tha, C.ACC_NAME_ENG AS name_eng,
-                   C.ACC_TYPE AS typ, C.ACC_BALANCE AS bal, C.ACC_LEVEL AS lv,
-                   ARRAY[coalesce(F.CUR_DR - F.CUR_CR, 0.00), coalesce(F.OPEN_AMT + F.YTD_DR - F.YTD_CR, 0.00),
-                         coalesce(P.CUR_DR - P.CUR_CR, 0.00), coalesce(P.OPEN_AMT + P.YTD_DR - P.YTD_CR, 0.00)] AS net
-              FROM GL_CHART C
-              LEFT JOIN GL05_FIGURES(p_year, p_bmonth, p_emonth, p_branch) F ON F.ACC_NO = C.ACC_NO
-              LEFT JOIN GL05_FIGURES(p_year - 1, p_bmonth, p_emonth, p_branch) P ON P.ACC_NO = C.ACC_NO
-             WHERE C.ACC_YEAR = p_year AND strpos(p_parts[part], left(C.ACC_NO, 1)) > 0
-             ORDER BY C.ACC_NO
+            SELECT L.* FROM (
+                SELECT C.ACC_NO AS accno, C.ACC_NAME_THA AS name_tha, C.ACC_NAME_ENG AS name_eng,
+                       C.ACC_TYPE AS typ, CASE WHEN C.ACC_BALANCE = '2' THEN -1 ELSE 1 END AS side, C.ACC_LEVEL AS lv,
+                       ARRAY[coalesce(F.CUR_DR - F.CUR_CR, 0.00), coalesce(F.OPEN_AMT + F.YTD_DR - F.YTD_CR, 0.00),
+                             coalesce(P.CUR_DR - P.CUR_CR, 0.00), coalesce(P.OPEN_AMT + P.YTD_DR - P.YTD_CR, 0.00)] AS net,
+                       C.ACC_NO AS after, 0 AS ord
+                  FROM GL_CHART C
+                  LEFT JOIN GL05_FIGURES(p_year, p_bmonth, p_emonth, p_branch) F ON F.ACC_NO = C.ACC_NO
+                  LEFT JOIN GL05_FIGURES(p_year - 1, p_bmonth, p_emonth, p_branch) P ON P.ACC_NO = C.ACC_NO
+                 WHERE C.ACC_YEAR = p_year AND strpos(p_parts[part], left(C.ACC_NO, 1)) > 0
+                UNION ALL
+                SELECT last_post || '-PL', 'กำไร (ขาดทุน) สุทธิ', 'Net profit (loss)', '0', -1, NULL, profit, last_post, 1
+                 WHERE p_profit_part = part) L
+             ORDER BY L.after, L.ord
         LOOP
             lvl := CASE WHEN trim(r.lv) ~ '^[0-9]+$' THEN trim(r.lv)::integer ELSE 1 END;
             acc_no := r.accno; acc_name_tha := r.name_tha; acc_name_eng := r.name_eng; acc_type := r.typ;
             n := coalesce(array_length(g_lvl, 1), 0);
 
             IF r.typ = '0' THEN
-                sgn := CASE WHEN r.bal = '2' THEN -1 ELSE 1 END;
-                this_col1 := r.net[1] * sgn; this_col2 := r.net[2] * sgn;
-                prev_col1 := r.net[3] * sgn; prev_col2 := r.net[4] * sgn;
+                this_col1 := r.net[1] * r.side; this_col2 := r.net[2] * r.side;
+                prev_col1 := r.net[3] * r.side; prev_col2 := r.net[4] * r.side;
                 RETURN NEXT;
+                -- a posting line (and the profit line) counts in every open group and in the part
+                FOR i IN 1 .. n LOOP
+                    g_sgn[i] := coalesce(g_sgn[i], r.side);
+                    g_t1[i] := g_t1[i] + r.net[1]; g_t2[i] := g_t2[i] + r.net[2];
+                    g_p1[i] := g_p1[i] + r.net[3]; g_p2[i] := g_p2[i] + r.net[4];
+                END LOOP;
+                a_sgn := coalesce(a_sgn, r.side);
+                a_v := ARRAY[a_v[1] + r.net[1], a_v[2] + r.net[2], a_v[3] + r.net[3], a_v[4] + r.net[4]];
             ELSIF r.typ = '3' THEN
                 -- groups deeper than this total are closed with it
                 WHILE n > 0 AND g_lvl[n] > lvl LOOP
@@ -206,49 +217,13 @@ BEGIN
             END IF;
             g_lvl := g_lvl[1:n]; g_sgn := g_sgn[1:n];
             g_t1 := g_t1[1:n]; g_t2 := g_t2[1:n]; g_p1 := g_p1[1:n]; g_p2 := g_p2[1:n];
-
-            -- the net profit line (see above for where it stands)
-            IF p_profit_part = part AND r.accno = last_post THEN
-                acc_no := r.accno || '-PL'; acc_type := '0';
-                acc_name_tha := 'กำไร (ขาดทุน) สุทธิ'; acc_name_eng := 'Net profit (loss)';
-                this_col1 := -profit[1]; this_col2 := -profit[2];
-                prev_col1 := -profit[3]; prev_col2 := -profit[4];
-                RETURN NEXT;
-            END IF;
-
-            -- a posting line, and the profit line, count in every open group and in the part
-            FOR k IN 1 .. 2 LOOP
-                IF k = 1 AND r.typ = '0' THEN
-                    v := r.net; sgn := CASE WHEN r.bal = '2' THEN -1 ELSE 1 END;
-                ELSIF k = 2 AND p_profit_part = part AND r.accno = last_post THEN
-                    v := profit; sgn := -1;
-                ELSE
-                    CONTINUE;
-                END IF;
-                FOR i IN 1 .. n LOOP
-                    g_sgn[i] := coalesce(g_sgn[i], sgn);
-                    g_t1[i] := g_t1[i] + v[1]; g_t2[i] := g_t2[i] + v[2];
-                    g_p1[i] := g_p1[i] + v[3]; g_p2[i] := g_p2[i] + v[4];
-                END LOOP;
-                a_sgn := coalesce(a_sgn, sgn);
-                a_v := ARRAY[a_v[1] + v[1], a_v[2] + v[2], a_v[3] + v[3], a_v[4] + v[4]];
-            END LOOP;
         END LOOP;
-
-        -- a part without any chart line still gets its profit line
-        IF p_profit_part = part AND last_post IS NULL THEN
-            acc_no := right(p_parts[part], 1) || '-PL'; acc_type := '0';
-            acc_name_tha := 'กำไร (ขาดทุน) สุทธิ'; acc_name_eng := 'Net profit (loss)';
-            this_col1 := -profit[1]; this_col2 := -profit[2];
-            prev_col1 := -profit[3]; prev_col2 := -profit[4];
-            RETURN NEXT;
-        END IF;
     END LOOP;
 END
 $$;
 
 -- Balance sheet: part 1 assets (1), part 2 liabilities and owners' equity (2, 3) with the net
--- profit (loss) not yet closed into equity. THIS_COL2/PREV_COL2 are the balances at the end of
+-- profit (loss) of the revenue/expense accounts. THIS_COL2/PREV_COL2 are the balances at the end of
 -- emonth (this year / last year); THIS_COL1/PREV_COL1 the movements of the period.
 CREATE OR REPLACE FUNCTION GL05B_SELECT(bmonth integer, emonth integer, year integer, branch_code varchar)
 RETURNS TABLE (acc_no varchar, acc_name_tha varchar, acc_name_eng varchar, acc_type varchar,
@@ -259,7 +234,8 @@ $$;
 
 -- Income statement: revenue, cost of production, selling and administrative expenses, other
 -- income and expenses (4..7) as one part; the chart's closing total line gives the net profit.
--- THIS_COL1/PREV_COL1 the period (this year / last year), THIS_COL2/PREV_COL2 the year to date.
+-- THIS_COL1/PREV_COL1 the period (this year / last year), THIS_COL2/PREV_COL2 the balance at the
+-- end of emonth (AC00 + the year to date).
 CREATE OR REPLACE FUNCTION GL05C_SELECT(bmonth integer, emonth integer, year integer, branch_code varchar)
 RETURNS TABLE (acc_no varchar, acc_name_tha varchar, acc_name_eng varchar, acc_type varchar,
                this_col1 numeric, this_col2 numeric, prev_col1 numeric, prev_col2 numeric)
@@ -285,7 +261,7 @@ $$;
 
 -- Retained earnings statement: the owners' equity lines (3) and the net profit (loss) of the
 -- revenue/expense accounts. THIS_COL1 = the period's change (the period's profit on its line), THIS_COL2
--- = the balance at the end of emonth (the profit line: the year to date); the balance brought
+-- = the balance at the end of emonth (the profit line: AC00 + the year to date); the balance brought
 -- forward of a line is THIS_COL2 - THIS_COL1. PREV_* the same for last year.
 CREATE OR REPLACE FUNCTION GL05F_SELECT(bmonth integer, emonth integer, year integer, branch_code varchar)
 RETURNS TABLE (acc_no varchar, acc_name_tha varchar, acc_name_eng varchar, acc_type varchar,

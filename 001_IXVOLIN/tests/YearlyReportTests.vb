@@ -188,7 +188,7 @@ Public Class YearlyReportTests
     End Sub
 
     <Fact>
-    Public Sub GL17B_BalanceSheetAtTheClosingMonthCarriesTheProfitAfterRetainedEarnings()
+    Public Sub GL17B_BalanceSheetAtTheClosingMonthCarriesTheProfitAfterTheLastEquityAccount()
         Db.Use(Db.Main)
         Clear(2066, 2067)
         Chart(2067, "100000|1|0|1|สินทรัพย์", "110100|0|1|2|เงินสด", "120100|0|1|2|อุปกรณ์", "120200|0|2|2|ค่าเสื่อมราคาสะสม", "199999|3|0|1|รวมสินทรัพย์",
@@ -201,21 +201,14 @@ Public Class YearlyReportTests
         Post(2067, 2, "M67-2", "610100", "110100", 80D)
         Post(2067, 2, "M67-3", "110100", "210100", 100D)
         Post(2067, 3, "M67-4", "610100", "120200", 20D)
-        Dim saved = Db.Scalar("SELECT ITEM_VALUE FROM GL_LOV_MASTER WHERE TYPE = 'GLACC' AND SUBTYPE IS NULL AND ITEM_NAME = 'RETAINED_EARNINGS'")
-        Db.Exec("DELETE FROM GL_LOV_MASTER WHERE TYPE = 'GLACC' AND SUBTYPE IS NULL AND ITEM_NAME = 'RETAINED_EARNINGS'")
-        Db.Exec("INSERT INTO GL_LOV_MASTER (TYPE, SUBTYPE, ITEM_NAME, ITEM_VALUE, USER_ID, UPDATE_DATE) VALUES ('GLACC', NULL, 'RETAINED_EARNINGS', @p0, 'TESTER', getdate())", "320100")
         Ui.Reset()
-        Dim shown As String
-        Try
-            shown = View(Of GL17B)(Function() Menu.Main.NavGL17B, "2067", "1", "3", "A")
-        Finally
-            Db.Exec("DELETE FROM GL_LOV_MASTER WHERE TYPE = 'GLACC' AND SUBTYPE IS NULL AND ITEM_NAME = 'RETAINED_EARNINGS'")
-            If saved IsNot Nothing Then Db.Exec("INSERT INTO GL_LOV_MASTER (TYPE, SUBTYPE, ITEM_NAME, ITEM_VALUE, USER_ID, UPDATE_DATE) VALUES ('GLACC', NULL, 'RETAINED_EARNINGS', @p0, 'TESTER', getdate())", saved)
-        End Try
+
+        Dim shown = View(Of GL17B)(Function() Menu.Main.NavGL17B, "2067", "1", "3", "A")
 
         Assert.Empty(Ui.Messages)
-        ' Only the closing month; depreciation is taken off the assets; the unclosed profit
-        ' (300 - 100, month 3: -20) stands after retained earnings, so both totals are 1700.
+        ' Only the closing month; depreciation is taken off the assets; the profit of the revenue and
+        ' expense accounts (300 - 100, month 3: -20) stands after the last equity account, inside the
+        ' total, so both totals are 1700.
         Assert.Equal(New String() {
             "3|100000|สินทรัพย์||||",
             "3|110100|เงินสด|0.00|1320.00|0.00|0.00",
@@ -226,8 +219,8 @@ Public Class YearlyReportTests
             "3|210100|เจ้าหนี้|0.00|300.00|0.00|0.00",
             "3|310100|ทุน|0.00|1000.00|0.00|0.00",
             "3|320100|กำไรสะสม|0.00|150.00|0.00|0.00",
-            "3|320100-PL|กำไร (ขาดทุน) สุทธิ|-20.00|200.00|0.00|0.00",
             "3|330100|สำรอง|0.00|50.00|0.00|0.00",
+            "3|330100-PL|กำไร (ขาดทุน) สุทธิ|-20.00|200.00|0.00|0.00",
             "3|399999|รวมหนี้สินและทุน|-20.00|1700.00|0.00|0.00"}, Rows(String.Format(Lines, "GL05B")))
         Assert.Equal("GL17B_Report.rpt" & vbCrLf & "Language = 1" & vbCrLf & "YEAR = 2067" & vbCrLf & "EMONTH = 3" & vbCrLf & "BMONTH = 1", shown)
     End Sub
