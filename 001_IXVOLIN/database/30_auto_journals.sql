@@ -82,8 +82,7 @@ BEGIN
     IF p_year IS NULL OR p_month IS NULL OR p_month NOT BETWEEN 1 AND 12 THEN
         RAISE EXCEPTION 'เดือน/ปี ไม่ถูกต้อง (month %, year %)', p_month, p_year;
     END IF;
-    IF EXISTS (SELECT 1 FROM GL_YEARMONTH_LOCK L
-                WHERE L.LOCK_YEAR = p_year AND L.LOCK_MONTH = p_month AND L.GL_LOCK_FLAG = '*') THEN
+    IF IS_YEARMONTH_LOCKED_GL(p_year, p_month) = 'Y' THEN
         RAISE EXCEPTION 'เดือน % - ปี % มีการล็อกข้อมูลสำหรับประมวลผลแล้ว ไม่สามารถแก้ไขได้', p_month, p_year;
     END IF;
 END
@@ -104,9 +103,27 @@ BEGIN
 END
 $$;
 
+-- A customer's receivable account for the year: that of its first GL10 mapping
+-- (GL_SALES_JOURNAL_MAPPING.ACC_RECEIVABLE_NO). Refuses a customer without one.
+CREATE OR REPLACE FUNCTION GL02_RECEIVABLE(p_cust_code varchar, p_year integer) RETURNS varchar
+LANGUAGE plpgsql STABLE SET search_path FROM CURRENT AS $$
+DECLARE
+    v_acc varchar;
+BEGIN
+    SELECT M.ACC_RECEIVABLE_NO INTO v_acc FROM GL_SALES_JOURNAL_MAPPING M
+     WHERE M.CUST_CODE = p_cust_code AND M.ACC_YEAR = p_year
+     ORDER BY M.ITEM_NO LIMIT 1;
+    IF coalesce(v_acc, '') = '' THEN
+        RAISE EXCEPTION 'ไม่พบบัญชีลูกหนี้ของลูกค้า % ปี % (GL10 Sales Journal Mapping)', p_cust_code, p_year;
+    END IF;
+    RETURN v_acc;
+END
+$$;
+
 -- Writes one voucher: header and lines. p_amount holds the signed amounts (debit > 0, credit < 0) of
--- the accounts in p_acc_no; zero lines are left out. Refuses a number already used in that book and
--- period, an account that is not a posting account of the year's chart, and an unbalanced voucher.
+-- the accounts in p_acc_no; zero lines are left out. Refuses a book missing from GL_JOURNAL_TYPE, a
+-- number already used in that book and period, an account that is not a posting account of the
+-- year's chart, and an unbalanced voucher.
 CREATE OR REPLACE FUNCTION GL02_AUTO_VOUCHER(
     p_branch_code varchar,
     p_year        integer,
@@ -126,6 +143,9 @@ DECLARE
     v_last date := (make_date(p_year, p_month, 1) + interval '1 month - 1 day')::date;
     v_acc  varchar;
 BEGIN
+    IF NOT EXISTS (SELECT 1 FROM GL_JOURNAL_TYPE B WHERE B.BOOK_NO = p_book_no) THEN
+        RAISE EXCEPTION 'ไม่พบสมุดรายวัน (GL_JOURNAL_TYPE BOOK_NO %)', p_book_no;
+    END IF;
     IF EXISTS (SELECT 1 FROM GL_JOURNAL_HEADER H
                 WHERE H.BRANCH_CODE = p_branch_code AND H.BOOK_YEAR = p_year AND H.BOOK_MONTH = p_month
                   AND H.BOOK_NO = p_book_no AND H.TRANS_NO = p_trans_no) THEN
@@ -169,27 +189,23 @@ CREATE OR REPLACE FUNCTION GL02_DROP_HISTORY(
 ) RETURNS void
 LANGUAGE plpgsql SET search_path FROM CURRENT AS $$
 BEGIN
-    DELETE FROM GL_JOURNAL_ITEM I
-     USING GL_SALES_JOURNAL_HISTORY S
-     WHERE S.BRANCH_CODE = p_branch_code AND S.ACC_YEAR = p_year AND S.ACC_MONTH = p_month
-       AND S.BOOK_NO = p_book_no
-       AND (p_cust_code_from IS NULL OR S.CUST_CODE >= p_cust_code_from)
-       AND (p_cust_code_to IS NULL OR S.CUST_CODE <= p_cust_code_to)
-       AND I.BRANCH_CODE = S.BRANCH_CODE AND I.BOOK_YEAR = S.ACC_YEAR AND I.BOOK_MONTH = S.ACC_MONTH
-       AND I.BOOK_NO = S.BOOK_NO AND I.TRANS_NO = S.TRANS_NO;
+    WITH S AS (
+        DELETE FROM GL_SALES_JOURNAL_HISTORY S
+         WHERE S.BRANCH_CODE = p_branch_code AND S.ACC_YEAR = p_year AND S.ACC_MONTH = p_month
+           AND S.BOOK_NO = p_book_no
+           AND (p_cust_code_from IS NULL OR S.CUST_CODE >= p_cust_code_from)
+           AND (p_cust_code_to IS NULL OR S.CUST_CODE <= p_cust_code_to)
+        RETURNING S.TRANS_NO
+    ), I AS (
+        DELETE FROM GL_JOURNAL_ITEM I
+         USING S
+         WHERE I.BRANCH_CODE = p_branch_code AND I.BOOK_YEAR = p_year AND I.BOOK_MONTH = p_month
+           AND I.BOOK_NO = p_book_no AND I.TRANS_NO = S.TRANS_NO
+    )
     DELETE FROM GL_JOURNAL_HEADER H
-     USING GL_SALES_JOURNAL_HISTORY S
-     WHERE S.BRANCH_CODE = p_branch_code AND S.ACC_YEAR = p_year AND S.ACC_MONTH = p_month
-       AND S.BOOK_NO = p_book_no
-       AND (p_cust_code_from IS NULL OR S.CUST_CODE >= p_cust_code_from)
-       AND (p_cust_code_to IS NULL OR S.CUST_CODE <= p_cust_code_to)
-       AND H.BRANCH_CODE = S.BRANCH_CODE AND H.BOOK_YEAR = S.ACC_YEAR AND H.BOOK_MONTH = S.ACC_MONTH
-       AND H.BOOK_NO = S.BOOK_NO AND H.TRANS_NO = S.TRANS_NO;
-    DELETE FROM GL_SALES_JOURNAL_HISTORY S
-     WHERE S.BRANCH_CODE = p_branch_code AND S.ACC_YEAR = p_year AND S.ACC_MONTH = p_month
-       AND S.BOOK_NO = p_book_no
-       AND (p_cust_code_from IS NULL OR S.CUST_CODE >= p_cust_code_from)
-       AND (p_cust_code_to IS NULL OR S.CUST_CODE <= p_cust_code_to);
+     USING S
+     WHERE H.BRANCH_CODE = p_branch_code AND H.BOOK_YEAR = p_year AND H.BOOK_MONTH = p_month
+       AND H.BOOK_NO = p_book_no AND H.TRANS_NO = S.TRANS_NO;
 END
 $$;
 
@@ -214,6 +230,7 @@ LANGUAGE plpgsql SET search_path FROM CURRENT AS $$
 DECLARE
     v_no    bigint;
     v_trans varchar;
+    v_ar    varchar;
     r       record;
 BEGIN
     PERFORM GL02_CHECK_OPEN(p_acc_year, p_acc_month);
@@ -229,9 +246,6 @@ BEGIN
     IF coalesce(trim(p_running_begin), '') !~ '^[0-9]{1,18}$' THEN
         RAISE EXCEPTION 'หมายเลขเริ่มต้นต้องเป็นตัวเลข (start number "%")', p_running_begin;
     END IF;
-    IF NOT EXISTS (SELECT 1 FROM GL_JOURNAL_TYPE B WHERE B.BOOK_NO = 2) THEN
-        RAISE EXCEPTION 'ไม่พบสมุดรายวันขาย (GL_JOURNAL_TYPE BOOK_NO 2)';
-    END IF;
     v_no := trim(p_running_begin)::bigint;
     p_cust_code_from := coalesce(p_cust_code_from, '');
     p_cust_code_to := coalesce(p_cust_code_to, '');
@@ -241,10 +255,7 @@ BEGIN
     FOR r IN
         SELECT S.CUST_CODE, max(C.CUST_NAME) AS CUST_NAME, sum(S.TOTAL_WT) AS WT, sum(S.TOTAL_AMT) AS AMT,
                sum(S.TOTAL_VAT) AS VAT, array_agg(S.ACC_NO ORDER BY S.ACC_NO) AS ACCS,
-               array_agg(-S.TOTAL_AMT ORDER BY S.ACC_NO) AS AMTS, array_agg(S.TOTAL_WT ORDER BY S.ACC_NO) AS WTS,
-               (SELECT M.ACC_RECEIVABLE_NO FROM GL_SALES_JOURNAL_MAPPING M
-                 WHERE M.CUST_CODE = S.CUST_CODE AND M.ACC_YEAR = p_acc_year
-                 ORDER BY M.ITEM_NO LIMIT 1) AS AR
+               array_agg(-S.TOTAL_AMT ORDER BY S.ACC_NO) AS AMTS, array_agg(S.TOTAL_WT ORDER BY S.ACC_NO) AS WTS
           FROM SL_SALES_SUMMARY S
           LEFT JOIN CS_CUSTOMER C ON C.CUST_CODE = S.CUST_CODE
          WHERE S.ACC_YEAR = p_acc_year AND S.ACC_MONTH = p_acc_month
@@ -253,9 +264,7 @@ BEGIN
          GROUP BY S.CUST_CODE
          ORDER BY S.CUST_CODE
     LOOP
-        IF coalesce(r.AR, '') = '' THEN
-            RAISE EXCEPTION 'ไม่พบบัญชีลูกหนี้ของลูกค้า % ปี % (GL10 Sales Journal Mapping)', r.CUST_CODE, p_acc_year;
-        END IF;
+        v_ar := GL02_RECEIVABLE(r.CUST_CODE, p_acc_year);
         IF length(v_no::text) > p_running_digit THEN
             RAISE EXCEPTION 'เลขที่ % เกินจำนวนหลักที่กำหนด (% หลัก)', v_no, p_running_digit;
         END IF;
@@ -263,7 +272,7 @@ BEGIN
 
         PERFORM GL02_AUTO_VOUCHER(p_branch_code, p_acc_year, p_acc_month, 2, v_trans, r.CUST_CODE,
                                   r.CUST_NAME, 'GL02D AUTOMATIC SALES JOURNAL',
-                                  ARRAY[r.AR]::varchar[] || r.ACCS, ARRAY[r.AMT] || r.AMTS,
+                                  ARRAY[v_ar]::varchar[] || r.ACCS, ARRAY[r.AMT] || r.AMTS,
                                   ARRAY[0::numeric] || r.WTS, p_user_id);
 
         INSERT INTO GL_SALES_JOURNAL_HISTORY (ACC_YEAR, ACC_MONTH, CUST_CODE, TRANS_NO, TOTAL_WT, TOTAL_AMT,
@@ -290,21 +299,16 @@ LANGUAGE plpgsql SET search_path FROM CURRENT AS $$
 DECLARE
     v_branch varchar;
     v_sign   integer;
+    v_ar     varchar;
     r        record;
 BEGIN
     PERFORM GL02_CHECK_OPEN(p_acc_year, p_acc_month);
     v_branch := GL02_USER_BRANCH(p_user_id);
-    IF NOT EXISTS (SELECT 1 FROM GL_JOURNAL_TYPE B WHERE B.BOOK_NO = 7) THEN
-        RAISE EXCEPTION 'ไม่พบสมุดรายวันทั่วไป (GL_JOURNAL_TYPE BOOK_NO 7)';
-    END IF;
 
     PERFORM GL02_DROP_HISTORY(v_branch, p_acc_year, p_acc_month, 7, NULL, NULL);
 
     FOR r IN
-        SELECT N.DOC_NO, N.DN_CN_FLAG, N.CUST_CODE, C.CUST_NAME, N.ACC_NO, N.TOTAL_WT, N.TOTAL_AMT, N.TOTAL_VAT,
-               (SELECT M.ACC_RECEIVABLE_NO FROM GL_SALES_JOURNAL_MAPPING M
-                 WHERE M.CUST_CODE = N.CUST_CODE AND M.ACC_YEAR = p_acc_year
-                 ORDER BY M.ITEM_NO LIMIT 1) AS AR
+        SELECT N.DOC_NO, N.DN_CN_FLAG, N.CUST_CODE, C.CUST_NAME, N.ACC_NO, N.TOTAL_WT, N.TOTAL_AMT, N.TOTAL_VAT
           FROM SL_DEBIT_CREDIT_NOTE N
           LEFT JOIN CS_CUSTOMER C ON C.CUST_CODE = N.CUST_CODE
          WHERE N.ACC_YEAR = p_acc_year AND N.ACC_MONTH = p_acc_month AND N.TOTAL_AMT <> 0
@@ -317,13 +321,11 @@ BEGIN
         ELSE
             RAISE EXCEPTION 'เอกสาร % : DN_CN_FLAG ต้องเป็น D หรือ C (is "%")', r.DOC_NO, r.DN_CN_FLAG;
         END IF;
-        IF coalesce(r.AR, '') = '' THEN
-            RAISE EXCEPTION 'ไม่พบบัญชีลูกหนี้ของลูกค้า % ปี % (GL10 Sales Journal Mapping)', r.CUST_CODE, p_acc_year;
-        END IF;
+        v_ar := GL02_RECEIVABLE(r.CUST_CODE, p_acc_year);
 
         PERFORM GL02_AUTO_VOUCHER(v_branch, p_acc_year, p_acc_month, 7, r.DOC_NO, r.CUST_CODE, r.CUST_NAME,
                                   CASE WHEN v_sign = 1 THEN 'GL02E DEBIT NOTE' ELSE 'GL02E CREDIT NOTE' END,
-                                  ARRAY[r.AR, r.ACC_NO]::varchar[],
+                                  ARRAY[v_ar, r.ACC_NO]::varchar[],
                                   ARRAY[v_sign * r.TOTAL_AMT, -v_sign * r.TOTAL_AMT]::numeric[],
                                   ARRAY[0, r.TOTAL_WT]::numeric[], p_user_id);
 
@@ -395,9 +397,6 @@ DECLARE
 BEGIN
     PERFORM GL02_CHECK_OPEN(p_acc_year, p_acc_month);
     v_branch := GL02_USER_BRANCH(p_user_id);
-    IF NOT EXISTS (SELECT 1 FROM GL_JOURNAL_TYPE B WHERE B.BOOK_NO = 1) THEN
-        RAISE EXCEPTION 'ไม่พบสมุดรายวันซื้อ (GL_JOURNAL_TYPE BOOK_NO 1)';
-    END IF;
     SELECT * INTO r FROM GL02F_CHECK(p_acc_year, p_acc_month, p_user_id) LIMIT 1;
     IF FOUND THEN
         RAISE EXCEPTION 'ข้อมูลไม่ถูกต้อง ไม่สามารถประมวลผลได้ (VCODE %, ACC_NO %)', r.VCODE, coalesce(r.ACC_NO, '-');
