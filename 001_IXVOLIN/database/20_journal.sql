@@ -100,11 +100,7 @@ BEGIN
     INSERT INTO GL_JOURNAL_ITEM (BRANCH_CODE, BOOK_YEAR, BOOK_MONTH, BOOK_NO, TRANS_NO, ITEM_NO, BOOK_DATE,
                                  ACC_NO, SECT_NO, DEBIT_CREDIT, WEIGHT, AMOUNT, USER_ID, UPDATE_DATE)
     VALUES (p_branch_code, p_book_year, p_book_month, p_book_no, p_trans_no, p_item_no, p_book_date,
-            p_acc_no, p_sect_no, p_debit_credit, p_weight, p_amount, p_user_id, localtimestamp)
-    ON CONFLICT (BRANCH_CODE, BOOK_YEAR, BOOK_MONTH, BOOK_NO, TRANS_NO, ITEM_NO) DO UPDATE
-       SET BOOK_DATE = EXCLUDED.BOOK_DATE, ACC_NO = EXCLUDED.ACC_NO, SECT_NO = EXCLUDED.SECT_NO,
-           DEBIT_CREDIT = EXCLUDED.DEBIT_CREDIT, WEIGHT = EXCLUDED.WEIGHT, AMOUNT = EXCLUDED.AMOUNT,
-           USER_ID = EXCLUDED.USER_ID, UPDATE_DATE = EXCLUDED.UPDATE_DATE;
+            p_acc_no, p_sect_no, p_debit_credit, p_weight, p_amount, p_user_id, localtimestamp);
 END
 $$;
 

@@ -87,15 +87,12 @@ BEGIN
     IF p_acc_year IS NULL OR p_acc_month IS NULL OR p_acc_month NOT BETWEEN 1 AND 12 THEN
         RAISE EXCEPTION 'เดือน/ปี ไม่ถูกต้อง (month %, year %)', p_acc_month, p_acc_year;
     END IF;
-    IF EXISTS (SELECT 1 FROM GL_YEARMONTH_LOCK L WHERE L.LOCK_YEAR = p_acc_year
-                  AND L.LOCK_MONTH = p_acc_month AND L.GL_LOCK_FLAG = '*') THEN
+    IF IS_YEARMONTH_LOCKED_GL(p_acc_year, p_acc_month) = 'Y' THEN
         RAISE EXCEPTION 'เดือน % - ปี % มีการล็อคข้อมูลแล้ว (อาจจะมีการประมวลผลสิ้นเดือนแล้ว) ไม่สามารถประมวลผลเดือนนี้ได้',
             p_acc_month, p_acc_year;
     END IF;
     v_prev := make_date(p_acc_year, p_acc_month, 1) - 1;
-    IF NOT EXISTS (SELECT 1 FROM GL_YEARMONTH_LOCK L
-                    WHERE L.LOCK_YEAR = extract(year FROM v_prev) AND L.LOCK_MONTH = extract(month FROM v_prev)
-                      AND L.GL_LOCK_FLAG = '*') THEN
+    IF IS_YEARMONTH_LOCKED_GL(extract(year FROM v_prev)::integer, extract(month FROM v_prev)::integer) = 'N' THEN
         RAISE EXCEPTION 'เดือน % - ปี % ที่ผ่านมา ยังไม่มีการล็อคข้อมูล ไม่สามารถประมวลผลเดือนนี้ได้',
             extract(month FROM v_prev), extract(year FROM v_prev);
     END IF;
@@ -159,8 +156,7 @@ BEGIN
     IF p_acc_year IS NULL OR p_acc_month IS DISTINCT FROM 12 THEN
         RAISE EXCEPTION 'โปรดเลือก เดือน/ปี สำหรับแฟ้มใช้งาน เป็นเดือน 12 และปีที่ต้องการประมวลผล';
     END IF;
-    IF (SELECT count(*) FROM GL_YEARMONTH_LOCK L WHERE L.LOCK_YEAR = p_acc_year
-           AND L.LOCK_MONTH IN (11, 12) AND L.GL_LOCK_FLAG = '*') < 2 THEN
+    IF IS_YEARMONTH_LOCKED_GL(p_acc_year, 11) = 'N' OR IS_YEARMONTH_LOCKED_GL(p_acc_year, 12) = 'N' THEN
         RAISE EXCEPTION 'เดือน 11 และ 12 - ปี % ยังไม่มีการล็อคข้อมูล ไม่สามารถประมวลผลสิ้นปีนี้ได้', p_acc_year;
     END IF;
     IF NOT EXISTS (SELECT 1 FROM GL_CHART C WHERE C.ACC_YEAR = p_acc_year) THEN
