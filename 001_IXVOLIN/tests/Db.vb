@@ -8,10 +8,12 @@ Imports IXVOLIN
 Public Module Db
     Public Const Main As String = "LORROZA_ACCOUNT"
     Public Const Ev As String = "LORROZA_ACCOUNT_EV"
+    ''' <summary>The stand-in's address: test.sh starts it on IXVOLIN_TDS_PORT (the INI names the default port).</summary>
+    Public ReadOnly DataSource As String = "127.0.0.1," & If(Environment.GetEnvironmentVariable("IXVOLIN_TDS_PORT"), "14330")
 
     Public Sub Use(ByVal database As String, Optional ByVal user As String = "TESTER")
         Configuration.CFDescription = database
-        Configuration.CFDataSource = "127.0.0.1," & If(Environment.GetEnvironmentVariable("IXVOLIN_TDS_PORT"), "14330")
+        Configuration.CFDataSource = DataSource
         Configuration.CFDatabase = database
         Configuration.CFUser = "ixvolin"
         Configuration.CFPasswd = "ixvolin"

@@ -40,6 +40,7 @@ Public Class StartTests
                                   picker.BtnSelect.PerformClick()
                               Else
                                   Dim login = CType(f, LoginForm)
+                                  Configuration.CFDataSource = Db.DataSource ' the picked server, on the port this run's stand-in uses
                                   login.TbxUserID.Text = "USER3"
                                   login.TbxPassword.Text = "3333"
                                   login.BtnOK.PerformClick()
