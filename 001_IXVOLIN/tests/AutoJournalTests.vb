@@ -14,12 +14,11 @@ Public Class AutoJournalTests
 
     ''' <summary>Empties the year's rows of the tables the jobs read and write, and sets its chart.</summary>
     Private Shared Sub Fresh(ByVal year As Integer, ByVal ParamArray accounts() As String)
-        For Each t In New String() {"GL_JOURNAL_ITEM WHERE BOOK_YEAR", "GL_JOURNAL_HEADER WHERE BOOK_YEAR",
-                                    "GL_SALES_JOURNAL_HISTORY WHERE ACC_YEAR", "SL_SALES_SUMMARY WHERE ACC_YEAR",
+        Db.ClearYear(year)
+        For Each t In New String() {"GL_SALES_JOURNAL_HISTORY WHERE ACC_YEAR", "SL_SALES_SUMMARY WHERE ACC_YEAR",
                                     "SL_DEBIT_CREDIT_NOTE WHERE ACC_YEAR", "PS_PURCHASE_SUMMARY WHERE ACC_YEAR",
                                     "IV_INVENTORY_VALUE WHERE ACC_YEAR", "GL_INVENTORY_EV WHERE BOOK_YEAR",
-                                    "GL_SALES_JOURNAL_MAPPING WHERE ACC_YEAR", "PS_PURCHASE_MAPPING WHERE YEAR",
-                                    "GL_YEARMONTH_LOCK WHERE LOCK_YEAR", "GL_CHART WHERE ACC_YEAR"}
+                                    "GL_SALES_JOURNAL_MAPPING WHERE ACC_YEAR", "PS_PURCHASE_MAPPING WHERE YEAR"}
             Db.Exec("DELETE FROM " & t & " = @p0", year)
         Next
         For Each a In accounts
@@ -36,32 +35,12 @@ Public Class AutoJournalTests
         End If
     End Sub
 
-    ''' <summary>The rows of a query, each as its values joined with spaces (amounts with 2 decimals).</summary>
-    Private Shared Function Lines(ByVal sql As String, ByVal ParamArray args() As Object) As String()
-        Return Db.Query(sql, args).Rows.Cast(Of DataRow)().Select(
-            Function(r) String.Join(" ", r.ItemArray.Select(Function(v) If(TypeOf v Is Decimal, CDec(v).ToString("0.00", CultureInfo.InvariantCulture), Convert.ToString(v, CultureInfo.InvariantCulture))))).ToArray()
-    End Function
-
     Private Shared Function Items(ByVal year As Integer, ByVal book As Integer) As String()
-        Return Lines("SELECT H.TRANS_NO, H.REF1, H.BOOK_DATE, I.ITEM_NO, I.ACC_NO, I.DEBIT_CREDIT, I.WEIGHT, I.AMOUNT " &
-                     "FROM GL_JOURNAL_HEADER H JOIN GL_JOURNAL_ITEM I ON I.BRANCH_CODE = H.BRANCH_CODE AND I.BOOK_YEAR = H.BOOK_YEAR " &
-                     "AND I.BOOK_MONTH = H.BOOK_MONTH AND I.BOOK_NO = H.BOOK_NO AND I.TRANS_NO = H.TRANS_NO " &
-                     "WHERE H.BRANCH_CODE = 'M' AND H.BOOK_YEAR = @p0 AND H.BOOK_NO = @p1 ORDER BY H.TRANS_NO, I.ITEM_NO", year, book)
+        Return Db.Rows(" ", "SELECT H.TRANS_NO, H.REF1, H.BOOK_DATE, I.ITEM_NO, I.ACC_NO, I.DEBIT_CREDIT, I.WEIGHT, I.AMOUNT " &
+                                "FROM GL_JOURNAL_HEADER H JOIN GL_JOURNAL_ITEM I ON I.BRANCH_CODE = H.BRANCH_CODE AND I.BOOK_YEAR = H.BOOK_YEAR " &
+                                "AND I.BOOK_MONTH = H.BOOK_MONTH AND I.BOOK_NO = H.BOOK_NO AND I.TRANS_NO = H.TRANS_NO " &
+                                "WHERE H.BRANCH_CODE = 'M' AND H.BOOK_YEAR = @p0 AND H.BOOK_NO = @p1 ORDER BY H.TRANS_NO, I.ITEM_NO", year, book)
     End Function
-
-    ''' <summary>Types into a box after focusing it, so that moving on runs its Leave handler.</summary>
-    Private Shared Sub Type(ByVal box As Control, ByVal text As String)
-        box.Focus()
-        box.Text = text
-        Ui.Pump()
-    End Sub
-
-    Private Shared Sub Click(ByVal button As Control)
-        button.Focus()
-        Ui.Pump()
-        CType(button, IButtonControl).PerformClick()
-        Ui.Pump()
-    End Sub
 
     <Fact>
     Public Sub GL02D_MakesOneSalesVoucherPerCustomerOfTheRange()
@@ -79,12 +58,12 @@ Public Class AutoJournalTests
         Ui.Run(Sub()
                    Dim screen = Menu.Open(Of GL02D)(Menu.Main.navGL02D)
                    Try
-                       Type(screen.tbxCustCodeFrom, "TCD1")
-                       Type(screen.tbxCustCodeTo, "TCD2")
-                       Type(screen.tbxPattern, "TCS")
+                       Ui.Type(screen.tbxCustCodeFrom, "TCD1")
+                       Ui.Type(screen.tbxCustCodeTo, "TCD2")
+                       Ui.Type(screen.tbxPattern, "TCS")
                        screen.spinDigit.Value = 3
-                       Type(screen.tbxStartNo, "7")
-                       Click(screen.btnExecute)
+                       Ui.Type(screen.tbxStartNo, "7")
+                       Ui.Click(screen.btnExecute)
                        grid = screen.journalTable.Rows.Cast(Of DataRow)().Select(Function(r) r("CUST_CODE").ToString() & " " & r("TRANS_NO").ToString()).ToArray()
                    Finally
                        screen.Close()
@@ -96,8 +75,8 @@ Public Class AutoJournalTests
             "TCS008 TCD2 31 1 13002 1 0.00 50.00", "TCS008 TCD2 31 2 41001 2 1.00 50.00"}, Items(2050, 2))
         Assert.Equal(New String() {"TCD1 TCS007", "TCD2 TCS008"}, grid)
         Assert.Equal(New String() {"3 TCD1 TCS007 12.50 1200.00 84.00 TCS 3 7", "3 TCD2 TCS008 1.00 50.00 3.50 TCS 3 7"},
-                     Lines("SELECT ACC_MONTH, CUST_CODE, TRANS_NO, TOTAL_WT, TOTAL_AMT, TOTAL_VAT, RUNNING_PATTERN, RUNNING_DIGIT, RUNNING_BEGIN " &
-                           "FROM GL_SALES_JOURNAL_HISTORY WHERE ACC_YEAR = 2050 ORDER BY CUST_CODE"))
+                     Db.Rows(" ", "SELECT ACC_MONTH, CUST_CODE, TRANS_NO, TOTAL_WT, TOTAL_AMT, TOTAL_VAT, RUNNING_PATTERN, RUNNING_DIGIT, RUNNING_BEGIN " &
+                                      "FROM GL_SALES_JOURNAL_HISTORY WHERE ACC_YEAR = 2050 ORDER BY CUST_CODE"))
     End Sub
 
     <Fact>
@@ -114,15 +93,15 @@ Public Class AutoJournalTests
         Ui.Run(Sub()
                    Dim screen = Menu.Open(Of GL02D)(Menu.Main.navGL02D)
                    Try
-                       Type(screen.tbxCustCodeFrom, "TCZZ")
-                       Type(screen.tbxPattern, "")
-                       Type(screen.tbxCustCodeFrom, "TCD1")
-                       Type(screen.tbxCustCodeTo, "TCD4")
-                       Type(screen.tbxPattern, "")
-                       Click(screen.btnExecute)
+                       Ui.Type(screen.tbxCustCodeFrom, "TCZZ")
+                       Ui.Type(screen.tbxPattern, "")
+                       Ui.Type(screen.tbxCustCodeFrom, "TCD1")
+                       Ui.Type(screen.tbxCustCodeTo, "TCD4")
+                       Ui.Type(screen.tbxPattern, "")
+                       Ui.Click(screen.btnExecute)
                        enabledAfterCheck = screen.btnExecute.Enabled
-                       Type(screen.tbxPattern, "TCS")
-                       Click(screen.btnExecute)
+                       Ui.Type(screen.tbxPattern, "TCS")
+                       Ui.Click(screen.btnExecute)
                    Finally
                        screen.Close()
                    End Try
@@ -151,9 +130,9 @@ Public Class AutoJournalTests
         Ui.Run(Sub()
                    Dim screen = Menu.Open(Of GL02E)(Menu.Main.navGL02E)
                    Try
-                       Type(screen.tbxCustCodeFrom, "TCE1")
-                       Type(screen.tbxCustCodeTo, "TCE2")
-                       Click(screen.btnExecute)
+                       Ui.Type(screen.tbxCustCodeFrom, "TCE1")
+                       Ui.Type(screen.tbxCustCodeTo, "TCE2")
+                       Ui.Click(screen.btnExecute)
                        grid = screen.journalTable.Rows.Count
                    Finally
                        screen.Close()
@@ -165,7 +144,7 @@ Public Class AutoJournalTests
             "TCN02 TCE2 29 1 13002 1 0.00 30.00", "TCN02 TCE2 29 2 41002 2 0.00 30.00"}, Items(2052, 7))
         Assert.Equal(2, grid)
         Assert.Equal(New String() {"TCE1 TCN01 -100.00 -7.00", "TCE2 TCN02 30.00 2.10"},
-                     Lines("SELECT CUST_CODE, TRANS_NO, TOTAL_AMT, TOTAL_VAT FROM GL_SALES_JOURNAL_HISTORY WHERE ACC_YEAR = 2052 ORDER BY CUST_CODE"))
+                     Db.Rows(" ", "SELECT CUST_CODE, TRANS_NO, TOTAL_AMT, TOTAL_VAT FROM GL_SALES_JOURNAL_HISTORY WHERE ACC_YEAR = 2052 ORDER BY CUST_CODE"))
     End Sub
 
     <Fact>
@@ -186,12 +165,12 @@ Public Class AutoJournalTests
         Ui.Run(Sub()
                    Dim screen = Menu.Open(Of GL02F)(Menu.Main.NavGL02F)
                    Try
-                       Click(screen.BtnCheck)
+                       Ui.Click(screen.BtnCheck)
                        problems = screen.DataTable1.Rows.Cast(Of DataRow)().Select(Function(r) r("VCODE").ToString() & " " & r("VNAME").ToString() & " " & r("ACC_NO").ToString()).ToArray()
                        processAfterProblem = screen.BtnProcess.Enabled
                        Db.Exec("INSERT INTO PS_PURCHASE_MAPPING (YEAR, ACC_NO, ACC_NAME, VCODE, VNAME) VALUES (2053, '21002', 'A/C 21002', 'TCV2', 'Vendor TCV2')")
-                       Click(screen.BtnCheck)
-                       Click(screen.BtnProcess)
+                       Ui.Click(screen.BtnCheck)
+                       Ui.Click(screen.BtnProcess)
                        processAfterPost = screen.BtnProcess.Enabled
                    Finally
                        screen.Close()
@@ -219,20 +198,16 @@ Public Class AutoJournalTests
                    Dim screen = Menu.Open(Of GL02EV)(Menu.Main.NavGL02EV)
                    Try
                        Dim rows = Function() screen.DataTable1.Rows.Cast(Of DataRow)().Select(Function(r) r("ACC_NO").ToString() & " " & r("ACC_NAME").ToString() & " " & CDec(r("AMOUNT")).ToString("0.00", CultureInfo.InvariantCulture)).ToArray()
-                       Click(screen.btnExecute)
+                       Ui.Click(screen.btnExecute)
                        shown = rows()
-                       Dim table As DataGridView = screen.GridControl1.Controls.OfType(Of DataGridView)().First()
-                       Dim column = table.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.DataPropertyName.ToUpper() = "AMOUNT")
-                       table.Focus()
-                       table.CurrentCell = table(column.Index, 0)
-                       table.BeginEdit(True)
+                       Dim table = Ui.EditCell(screen.GridControl1, 0, "AMOUNT")
                        table.EditingControl.Text = "150.5"
                        Assert.True(table.EndEdit())
                        Ui.Pump()
-                       Click(screen.BtnSave)
-                       Click(screen.BtnSave)
-                       Click(screen.btnClear)
-                       Click(screen.btnExecute)
+                       Ui.Click(screen.BtnSave)
+                       Ui.Click(screen.BtnSave)
+                       Ui.Click(screen.btnClear)
+                       Ui.Click(screen.btnExecute)
                        again = rows()
                    Finally
                        screen.Close()
@@ -241,7 +216,7 @@ Public Class AutoJournalTests
         Assert.Equal(New String() {"14001 A/C 14001 123.45", "41460  9.00"}, shown)
         Assert.Equal(New String() {"บันทึกข้อมูลเรียบร้อยแล้ว", "บันทึกข้อมูลเรียบร้อยแล้ว"}, Ui.Messages.ToArray())
         Assert.Equal(New String() {"14001 150.50", "41460 9.00"},
-                     Lines("SELECT ACC_NO, AMOUNT FROM GL_INVENTORY_EV WHERE BRANCH_CODE = 'M' AND BOOK_YEAR = 2054 AND BOOK_MONTH = 3 ORDER BY ACC_NO"))
+                     Db.Rows(" ", "SELECT ACC_NO, AMOUNT FROM GL_INVENTORY_EV WHERE BRANCH_CODE = 'M' AND BOOK_YEAR = 2054 AND BOOK_MONTH = 3 ORDER BY ACC_NO"))
         Assert.Equal(New String() {"14001 A/C 14001 150.50", "41460  9.00"}, again)
     End Sub
 
@@ -257,16 +232,16 @@ Public Class AutoJournalTests
         Ui.Run(Sub()
                    Dim ev = Menu.Open(Of GL02EV)(Menu.Main.NavGL02EV)
                    Try
-                       Click(ev.btnExecute)
+                       Ui.Click(ev.btnExecute)
                        ' GLLOCK locks the month while the screen is open; GL02EV saves without a check of its own.
-                       Db.Exec("INSERT INTO GL_YEARMONTH_LOCK (LOCK_YEAR, LOCK_MONTH, GL_LOCK_FLAG, USER_ID, UPDATE_DATE) VALUES (2054, 6, '*', 'T', getdate())")
-                       Click(ev.BtnSave)
+                       Db.LockMonth(2054, 6)
+                       Ui.Click(ev.BtnSave)
                    Finally
                        ev.Close()
                    End Try
                    Dim f = Menu.Open(Of GL02F)(Menu.Main.NavGL02F)
                    Try
-                       Click(f.BtnCheck)
+                       Ui.Click(f.BtnCheck)
                        process = f.BtnProcess.Enabled
                    Finally
                        f.Close()

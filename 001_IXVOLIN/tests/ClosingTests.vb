@@ -10,22 +10,10 @@ Public Class ClosingTests
     Private Const Busy As String = "มีผู้ใช้บางคนกำลังดำเนินการประมวลผลอยู่, โปรดรอคอยหรือดำเนินการ Reset Closing Flag" & vbCrLf & _
                                    "Some User is Processing, Please Wait or Reset Closing Flag."
 
-    ' Clears a year: journal lines, balances, chart and month locks.
-    Private Shared Sub ClearYear(ByVal year As Integer)
-        Db.Exec("DELETE FROM GL_JOURNAL_ITEM WHERE BOOK_YEAR = @p0", year)
-        Db.Exec("DELETE FROM GL_CHART_DATA WHERE ACC_YEAR = @p0", year)
-        Db.Exec("DELETE FROM GL_CHART WHERE ACC_YEAR = @p0", year)
-        Db.Exec("DELETE FROM GL_YEARMONTH_LOCK WHERE LOCK_YEAR = @p0", year)
-    End Sub
-
     ' A chart line: type "0" posting (debit side), else a head line.
     Private Shared Sub Account(ByVal year As Integer, ByVal accNo As String, ByVal name As String, Optional ByVal type As String = "0")
         Db.Exec("INSERT INTO GL_CHART (ACC_YEAR, ACC_NO, ACC_NAME_THA, ACC_NAME_ENG, ACC_TYPE, ACC_BALANCE, ACC_LEVEL, USER_ID, UPDATE_DATE) " & _
                 "VALUES (@p0, @p1, @p2, @p2, @p3, @p4, '1', 'T', getdate())", year, accNo, name, type, If(type = "0", "1", "0"))
-    End Sub
-
-    Private Shared Sub LockMonth(ByVal year As Integer, ByVal month As Integer)
-        Db.Exec("INSERT INTO GL_YEARMONTH_LOCK (LOCK_YEAR, LOCK_MONTH, GL_LOCK_FLAG, USER_ID, UPDATE_DATE) VALUES (@p0, @p1, '*', 'T', getdate())", year, month)
     End Sub
 
     ' One line of a general journal voucher of branch M: "1" debit, "2" credit.
@@ -65,11 +53,11 @@ Public Class ClosingTests
     <Fact>
     Public Sub MonthEndPostsEachAccountsNetAndLocksTheMonth()
         Db.Use(Db.Main)
-        ClearYear(2055)
+        Db.ClearYear(2055)
         Account(2055, "110001", "เงินสด")
         Account(2055, "410001", "รายได้จากการขาย")
         Account(2055, "610001", "ค่าใช้จ่าย")
-        LockMonth(2055, 2)
+        Db.LockMonth(2055, 2)
         Line(2055, 3, "GJ001", 1, "110001", "1", 1000D)
         Line(2055, 3, "GJ001", 2, "410001", "2", 1000D)
         Line(2055, 3, "GJ002", 1, "610001", "1", 300D)
@@ -94,10 +82,10 @@ Public Class ClosingTests
     <Fact>
     Public Sub MonthEndRefusalsChangeNothing()
         Db.Use(Db.Main)
-        ClearYear(2056)
+        Db.ClearYear(2056)
         Account(2056, "110001", "เงินสด")
         Account(2056, "410001", "รายได้จากการขาย")
-        LockMonth(2056, 4)
+        Db.LockMonth(2056, 4)
         Line(2056, 5, "GJ001", 1, "110001", "1", 800D)
         Line(2056, 5, "GJ001", 2, "410001", "2", 800D)
         Db.Exec("INSERT INTO GL_CLOSE_FLAG (SCREEN_CODE) SELECT 'GL03' WHERE NOT EXISTS (SELECT 1 FROM GL_CLOSE_FLAG WHERE SCREEN_CODE = 'GL03')")
@@ -146,15 +134,14 @@ Public Class ClosingTests
     <Fact>
     Public Sub YearEndCarriesTheChartAndClosingBalancesForward()
         Db.Use(Db.Main)
-        ClearYear(2057)
-        ClearYear(2058)
+        Db.ClearYear(2057, 2058)
         Account(2057, "100000", "สินทรัพย์", "1")
         Account(2057, "110001", "เงินสด")
         Account(2057, "410001", "รายได้จากการขาย")
         Db.Exec("INSERT INTO GL_CHART_DATA (BRANCH_CODE, ACC_YEAR, ACC_NO, AC00, AC03, AC12) VALUES ('M', 2057, '110001', 500, 700, -200)")
         Db.Exec("INSERT INTO GL_CHART_DATA (BRANCH_CODE, ACC_YEAR, ACC_NO, AC00, AC03, AC12) VALUES ('M', 2057, '410001', -500, -700, 200)")
-        LockMonth(2057, 11)
-        LockMonth(2057, 12)
+        Db.LockMonth(2057, 11)
+        Db.LockMonth(2057, 12)
         GlobalFunction.ACC_MONTH = 12
         GlobalFunction.ACC_YEAR = 2057
         Ui.Reset()
@@ -169,9 +156,8 @@ Public Class ClosingTests
                End Sub)
 
         Assert.Equal(Done, Ui.Messages.Last())
-        Assert.Equal(New Object() {"100000|สินทรัพย์|1", "110001|เงินสด|0", "410001|รายได้จากการขาย|0"},
-                     Db.Query("SELECT ACC_NO || '|' || ACC_NAME_THA || '|' || ACC_TYPE FROM GL_CHART WHERE ACC_YEAR = 2058 ORDER BY ACC_NO").
-                        Rows.Cast(Of DataRow)().Select(Function(r) r(0)).ToArray())
+        Assert.Equal(New String() {"100000|สินทรัพย์|1", "110001|เงินสด|0", "410001|รายได้จากการขาย|0"},
+                     Db.Rows("|", "SELECT ACC_NO, ACC_NAME_THA, ACC_TYPE FROM GL_CHART WHERE ACC_YEAR = 2058 ORDER BY ACC_NO"))
         Assert.Equal(0D, Amount(2058, "AC00", "100000"))
         Assert.Equal(1000D, Amount(2058, "AC00", "110001"))
         Assert.Equal(-1000D, Amount(2058, "AC00", "410001"))
@@ -180,7 +166,7 @@ Public Class ClosingTests
     <Fact>
     Public Sub OpeningBalanceIsLookedUpAndSaved()
         Db.Use(Db.Main)
-        ClearYear(2059)
+        Db.ClearYear(2059)
         Account(2059, "159059", "ลูกหนี้")
         Db.Exec("INSERT INTO GL_CHART_DATA (BRANCH_CODE, ACC_YEAR, ACC_NO, AC00) VALUES ('M', 2059, '159059', 100)")
         GlobalFunction.ACC_YEAR = 2059
@@ -190,8 +176,7 @@ Public Class ClosingTests
         Ui.Run(Sub()
                    Dim screen = Menu.Open(Of GL06B)(Menu.Main.navGL06B)
                    Try
-                       screen.tbxAccNo.Focus()
-                       screen.tbxAccNo.Text = "159059"
+                       Ui.Type(screen.tbxAccNo, "159059")
                        screen.tbxNewAmt.Focus()
                        Ui.Pump()
                        name = screen.tbxAccName.Text

@@ -47,6 +47,27 @@ Public Module Db
         End Using
     End Function
 
+    ''' <summary>The rows of a query, each as its values (invariant culture, NULL as nothing) joined by separator.</summary>
+    Public Function Rows(ByVal separator As String, ByVal sql As String, ByVal ParamArray args() As Object) As String()
+        Return Query(sql, args).Rows.Cast(Of DataRow)().Select(Function(r) String.Join(separator, r.ItemArray.Select(Function(v) Convert.ToString(v, Globalization.CultureInfo.InvariantCulture)))).ToArray()
+    End Function
+
+    ''' <summary>Empties years of the current database: journal lines and headers, balances, chart and month locks.</summary>
+    Public Sub ClearYear(ByVal ParamArray years() As Integer)
+        For Each y As Integer In years
+            Exec("DELETE FROM GL_JOURNAL_ITEM WHERE BOOK_YEAR = @p0", y)
+            Exec("DELETE FROM GL_JOURNAL_HEADER WHERE BOOK_YEAR = @p0", y)
+            Exec("DELETE FROM GL_CHART_DATA WHERE ACC_YEAR = @p0", y)
+            Exec("DELETE FROM GL_CHART WHERE ACC_YEAR = @p0", y)
+            Exec("DELETE FROM GL_YEARMONTH_LOCK WHERE LOCK_YEAR = @p0", y)
+        Next
+    End Sub
+
+    ''' <summary>Marks a month of the current database locked (GL_LOCK_FLAG '*', as GLLOCK sets it).</summary>
+    Public Sub LockMonth(ByVal year As Integer, ByVal month As Integer)
+        Exec("INSERT INTO GL_YEARMONTH_LOCK (LOCK_YEAR, LOCK_MONTH, GL_LOCK_FLAG, USER_ID, UPDATE_DATE) VALUES (@p0, @p1, '*', 'T', getdate())", year, month)
+    End Sub
+
     Public Function Scalar(ByVal sql As String, ByVal ParamArray args() As Object) As Object
         Dim table As DataTable = Query(sql, args)
         Return If(table.Rows.Count = 0, Nothing, table.Rows(0)(0))

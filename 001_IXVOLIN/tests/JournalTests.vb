@@ -11,10 +11,7 @@ Public Class JournalTests
     ' The chart of the year (three posting accounts, one heading), no vouchers and no locks in it.
     Private Shared Sub Setup(ByVal year As Integer, ByVal month As Integer)
         Db.Use(Db.Main)
-        Db.Exec("DELETE FROM GL_JOURNAL_ITEM WHERE BOOK_YEAR = @p0", year)
-        Db.Exec("DELETE FROM GL_JOURNAL_HEADER WHERE BOOK_YEAR = @p0", year)
-        Db.Exec("DELETE FROM GL_YEARMONTH_LOCK WHERE LOCK_YEAR = @p0", year)
-        Db.Exec("DELETE FROM GL_CHART WHERE ACC_YEAR = @p0", year)
+        Db.ClearYear(year)
         Db.Exec("INSERT INTO GL_CHART (ACC_YEAR, ACC_NO, ACC_NAME_ENG, ACC_TYPE) VALUES " &
                 "(@p0, '51000', 'Current assets', '1'), (@p0, '51101', 'Cash', '0'), " &
                 "(@p0, '51102', 'Bank', '0'), (@p0, '52101', 'Payables', '0')", year)
@@ -68,8 +65,7 @@ Public Class JournalTests
     End Sub
 
     Private Shared Function Lines(ByVal year As Integer) As String
-        Dim rows = Db.Query("SELECT ITEM_NO, ACC_NO, SECT_NO, DEBIT_CREDIT, WEIGHT, AMOUNT FROM GL_JOURNAL_ITEM WHERE BOOK_YEAR = @p0 ORDER BY ITEM_NO", year)
-        Return String.Join(";", rows.Rows.Cast(Of DataRow)().Select(Function(r) String.Join(" ", r.ItemArray.Select(Function(v) Convert.ToString(v, Globalization.CultureInfo.InvariantCulture)))))
+        Return String.Join(";", Db.Rows(" ", "SELECT ITEM_NO, ACC_NO, SECT_NO, DEBIT_CREDIT, WEIGHT, AMOUNT FROM GL_JOURNAL_ITEM WHERE BOOK_YEAR = @p0 ORDER BY ITEM_NO", year))
     End Function
 
     <Fact>
@@ -140,7 +136,7 @@ Public Class JournalTests
     Public Sub DeleteRemovesTheVoucherButNotInALockedMonth()
         Setup(2047, 7)
         Voucher(2047, 7, "GJ4701", "51101", "1", 10D, "52101", "2", 10D)
-        Db.Exec("INSERT INTO GL_YEARMONTH_LOCK (LOCK_YEAR, LOCK_MONTH, GL_LOCK_FLAG, USER_ID, UPDATE_DATE) VALUES (@p0, @p1, '*', 'T', getdate())", 2047, 7)
+        Db.LockMonth(2047, 7)
         Dim kept As Object = Nothing
         Ui.Run(Sub()
                    Dim screen = OpenJournal("U")
@@ -182,7 +178,7 @@ Public Class JournalTests
 
                        ' complete, but the month is locked meanwhile
                        Type(screen, screen.LueACNo3, "")
-                       Db.Exec("INSERT INTO GL_YEARMONTH_LOCK (LOCK_YEAR, LOCK_MONTH, GL_LOCK_FLAG, USER_ID, UPDATE_DATE) VALUES (@p0, @p1, '*', 'T', getdate())", 2048, 2)
+                       Db.LockMonth(2048, 2)
                        screen.BtnSave.PerformClick()
                    Finally
                        screen.Close()

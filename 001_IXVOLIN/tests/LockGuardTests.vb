@@ -5,7 +5,7 @@ Public Class LockGuardTests
     Public Sub CheckMonthYearRefusesOnlyALockedMonth()
         Db.Use(Db.Main)
         Db.Exec("DELETE FROM GL_YEARMONTH_LOCK WHERE LOCK_YEAR = @p0", 2031)
-        Db.Exec("INSERT INTO GL_YEARMONTH_LOCK (LOCK_YEAR, LOCK_MONTH, GL_LOCK_FLAG, USER_ID, UPDATE_DATE) VALUES (@p0, @p1, '*', 'T', getdate())", 2031, 4)
+        Db.LockMonth(2031, 4)
         Ui.Reset()
         Dim locked, open As Boolean
         Ui.Run(Sub()

@@ -2,23 +2,8 @@ Imports DevExpress.XtraGrid
 Imports DevExpress.XtraGrid.Views.Grid
 Imports IXVOLIN
 
-''' <summary>What a user does on the master-data screens: type into a box, click, pick a grid row or cell.</summary>
+''' <summary>What a user does on the master-data screens' grids: pick a row or a cell, use the navigator.</summary>
 Friend Module MasterData
-    ''' <summary>Types into a box (focusing it first, so that leaving it later runs its Leave handler).</summary>
-    Public Sub Type(ByVal box As Control, ByVal text As String)
-        box.Focus()
-        box.Text = text
-        Ui.Pump()
-    End Sub
-
-    ''' <summary>Clicks a button: the focus moves to it first, as with the mouse.</summary>
-    Public Sub Click(ByVal button As IButtonControl)
-        CType(button, Control).Focus()
-        Ui.Pump()
-        button.PerformClick()
-        Ui.Pump()
-    End Sub
-
     ''' <summary>Clicks the grid row whose field holds value (the grid gets the focus).</summary>
     Public Sub PickRow(ByVal grid As GridControl, ByVal view As GridView, ByVal field As String, ByVal value As Object)
         Dim handle As Integer = view.LocateByValue(0, view.Columns(field), value)
@@ -32,11 +17,7 @@ Friend Module MasterData
     ''' <summary>Picks value in the drop-down of a row's cell and posts it, as a user's pick and Tab do.</summary>
     Public Sub PickInCell(ByVal grid As GridControl, ByVal view As GridView, ByVal handle As Integer, ByVal field As String, ByVal value As String)
         view.FocusedRowHandle = handle
-        Dim table As DataGridView = grid.Controls.OfType(Of DataGridView)().First()
-        Dim column As DataGridViewColumn = table.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.DataPropertyName.ToUpper() = field)
-        table.Focus()
-        table.CurrentCell = table(column.Index, handle)
-        table.BeginEdit(True)
+        Dim table As DataGridView = Ui.EditCell(grid, handle, field)
         Dim box = CType(table.EditingControl, ComboBox)
         box.SelectedItem = box.Items.Cast(Of Object)().First(Function(i) i.ToString() = value OrElse i.ToString().StartsWith(value & " "))
         Assert.True(table.EndEdit())
@@ -67,10 +48,10 @@ Public Class GLLOCKTests
                        Assert.False(screen.checkMar.Checked)
                        screen.checkMar.Checked = True
                        screen.checkApr.Checked = True
-                       MasterData.Click(screen.btnTest)
+                       Ui.Click(screen.btnTest)
                        flags.Add(LockRows(2040))
                        screen.checkApr.Checked = False
-                       MasterData.Click(screen.btnTest)
+                       Ui.Click(screen.btnTest)
                        flags.Add(LockRows(2040))
                    Finally
                        screen.Close()
@@ -86,8 +67,7 @@ Public Class GLLOCKTests
 
     ' The year's lock rows as month, flag ("-" for none) and user, by month.
     Private Function LockRows(ByVal year As Integer) As String
-        Dim rows = Db.Query("SELECT LOCK_MONTH, GL_LOCK_FLAG, USER_ID FROM GL_YEARMONTH_LOCK WHERE LOCK_YEAR = @p0 ORDER BY LOCK_MONTH", year).Rows.Cast(Of DataRow)()
-        Return String.Join(",", rows.Select(Function(r) r(0).ToString() & If(IsDBNull(r(1)), "-", r(1).ToString()) & r(2).ToString()))
+        Return String.Join(",", Db.Rows("", "SELECT LOCK_MONTH, coalesce(GL_LOCK_FLAG, '-'), USER_ID FROM GL_YEARMONTH_LOCK WHERE LOCK_YEAR = @p0 ORDER BY LOCK_MONTH", year))
     End Function
 End Class
 
@@ -111,23 +91,23 @@ Public Class GL07ATests
         Ui.Run(Sub()
                    Dim screen = Menu.Open(Of GL07A)(Menu.Main.NavGL07A)
                    Try
-                       MasterData.Type(screen.TbxCH_ACNO, "6X401")
-                       MasterData.Type(screen.TbxCH_NA1, "เงินสดทดสอบ")
-                       MasterData.Type(screen.TbxCH_NA2, "Test cash")
-                       MasterData.Type(screen.TbxCH_TY, "0")
-                       MasterData.Type(screen.TbxCH_BL, "1")
-                       MasterData.Type(screen.TbxCH_LV, "2")
-                       MasterData.Type(screen.TbxCH_DS1, "first")
-                       MasterData.Click(screen.BtnAdd)
+                       Ui.Type(screen.TbxCH_ACNO, "6X401")
+                       Ui.Type(screen.TbxCH_NA1, "เงินสดทดสอบ")
+                       Ui.Type(screen.TbxCH_NA2, "Test cash")
+                       Ui.Type(screen.TbxCH_TY, "0")
+                       Ui.Type(screen.TbxCH_BL, "1")
+                       Ui.Type(screen.TbxCH_LV, "2")
+                       Ui.Type(screen.TbxCH_DS1, "first")
+                       Ui.Click(screen.BtnAdd)
                        shown = screen.GridView1.GetFocusedRowCellValue("ACC_NAME").ToString()
                        added = Db.Query("SELECT C.ACC_NAME_THA, C.ACC_NAME_ENG, C.ACC_TYPE, C.ACC_BALANCE, C.ACC_LEVEL, C.ACC_SUMMARY, C.ACC_DESC1, C.USER_ID, D.BRANCH_CODE, D.AC00 + D.AC12 " &
                                         "FROM GL_CHART C JOIN GL_CHART_DATA D ON D.ACC_YEAR = C.ACC_YEAR AND D.ACC_NO = C.ACC_NO WHERE C.ACC_YEAR = @p0 AND C.ACC_NO = '6X401'", 2041)
                        ' Typing the number again loads the account for editing.
-                       MasterData.Type(screen.TbxCH_ACNO, "6X401")
-                       MasterData.Type(screen.TbxCH_NA2, "Test cash edited")
-                       MasterData.Click(screen.BtnSave)
+                       Ui.Type(screen.TbxCH_ACNO, "6X401")
+                       Ui.Type(screen.TbxCH_NA2, "Test cash edited")
+                       Ui.Click(screen.BtnSave)
                        edited = Db.Query("SELECT ACC_NAME_ENG, ACC_DESC1 FROM GL_CHART WHERE ACC_YEAR = @p0 AND ACC_NO = '6X401'", 2041)
-                       MasterData.Click(screen.BtnDel)
+                       Ui.Click(screen.BtnDel)
                    Finally
                        screen.Close()
                    End Try
@@ -149,15 +129,15 @@ Public Class GL07ATests
         Ui.Run(Sub()
                    Dim screen = Menu.Open(Of GL07A)(Menu.Main.NavGL07A)
                    Try
-                       MasterData.Type(screen.TbxCH_ACNO, "6X402")
-                       MasterData.Type(screen.TbxCH_NA1, "ค่าใช้จ่าย")
-                       MasterData.Click(screen.BtnDel)
-                       MasterData.Click(screen.BtnAdd)
+                       Ui.Type(screen.TbxCH_ACNO, "6X402")
+                       Ui.Type(screen.TbxCH_NA1, "ค่าใช้จ่าย")
+                       Ui.Click(screen.BtnDel)
+                       Ui.Click(screen.BtnAdd)
                        ' Type 0 asks for balance 1 or 2; the loaded balance is still 0.
-                       MasterData.Type(screen.TbxCH_TY, "0")
-                       MasterData.Click(screen.BtnSave)
-                       MasterData.Type(screen.TbxCH_NA1, "")
-                       MasterData.Click(screen.BtnSave)
+                       Ui.Type(screen.TbxCH_TY, "0")
+                       Ui.Click(screen.BtnSave)
+                       Ui.Type(screen.TbxCH_NA1, "")
+                       Ui.Click(screen.BtnSave)
                    Finally
                        screen.Close()
                    End Try
@@ -186,9 +166,9 @@ Public Class GL08Tests
         Ui.Run(Sub()
                    Dim screen = Menu.Open(Of GL08)(Menu.Main.NavGL08)
                    Try
-                       MasterData.Type(screen.TbxYEAR, "")
-                       MasterData.Click(screen.BtnSave)
-                       MasterData.Type(screen.TbxYEAR, "2042")
+                       Ui.Type(screen.TbxYEAR, "")
+                       Ui.Click(screen.BtnSave)
+                       Ui.Type(screen.TbxYEAR, "2042")
                        screen.GridControl1.Focus()
                        Ui.Pump()
                        Assert.Equal(2, screen.GridView1.RowCount)
@@ -200,13 +180,13 @@ Public Class GL08Tests
                        MasterData.NavigatorButton(screen.GridControl1, "+")
                        MasterData.PickInCell(screen.GridControl1, screen.GridView1, 1, "ACC_NO", "6X421")
                        MasterData.PickInCell(screen.GridControl1, screen.GridView1, 1, "VCODE", "TAV1")
-                       MasterData.Click(screen.BtnSave)
+                       Ui.Click(screen.BtnSave)
                    Finally
                        screen.Close()
                    End Try
                End Sub)
-        Dim saved = Db.Query("SELECT ACC_NO, ACC_NAME, VCODE, VNAME FROM PS_PURCHASE_MAPPING WHERE YEAR = @p0 ORDER BY ACC_NO", 2042)
-        Assert.Equal({"6X421|ซื้อ 1|TAV1|ผู้ขาย 1", "6X423|ซื้อ 3|TAV2|ผู้ขาย 2"}, saved.Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray)).ToArray())
+        Assert.Equal({"6X421|ซื้อ 1|TAV1|ผู้ขาย 1", "6X423|ซื้อ 3|TAV2|ผู้ขาย 2"},
+                     Db.Rows("|", "SELECT ACC_NO, ACC_NAME, VCODE, VNAME FROM PS_PURCHASE_MAPPING WHERE YEAR = @p0 ORDER BY ACC_NO", 2042))
         Assert.Equal({"กรุณากรอก ปี ก่อนสั่งบันทึก", "บันทึกข้อมูลเรียบร้อยแล้ว"}, Ui.Messages.ToArray())
     End Sub
 End Class
@@ -225,13 +205,13 @@ Public Class GL09BTests
                        Try
                            MasterData.PickRow(screen.GridControl1, screen.GridView1, "BOOK_NO", "40")
                            Assert.Equal("สมุดทดสอบ", screen.TbxBK_NAME1.Text)
-                           MasterData.Type(screen.TbxBK_NAME1, "สมุดทดสอบแก้ไข")
-                           MasterData.Type(screen.TbxBK_NAME2, "Test Journal 2")
-                           MasterData.Type(screen.TbxBK_ABBR, "TB")
-                           MasterData.Type(screen.TbxDISPLAY1, "VOUCHER")
-                           MasterData.Type(screen.TbxDISPLAY2, "BILL NO.")
-                           MasterData.Type(screen.TbxDISPLAY3, "BILL DATE")
-                           MasterData.Click(screen.BtnSave)
+                           Ui.Type(screen.TbxBK_NAME1, "สมุดทดสอบแก้ไข")
+                           Ui.Type(screen.TbxBK_NAME2, "Test Journal 2")
+                           Ui.Type(screen.TbxBK_ABBR, "TB")
+                           Ui.Type(screen.TbxDISPLAY1, "VOUCHER")
+                           Ui.Type(screen.TbxDISPLAY2, "BILL NO.")
+                           Ui.Type(screen.TbxDISPLAY3, "BILL DATE")
+                           Ui.Click(screen.BtnSave)
                        Finally
                            screen.Close()
                        End Try
@@ -267,17 +247,17 @@ Public Class GL10Tests
         Ui.Run(Sub()
                    Dim screen = Menu.Open(Of GL10)(Menu.Main.navGL10)
                    Try
-                       MasterData.Type(screen.tbxCustCode, "TAC01")
-                       MasterData.Click(screen.btnAddNew)
+                       Ui.Type(screen.tbxCustCode, "TAC01")
+                       Ui.Click(screen.btnAddNew)
                        Assert.Equal(1, screen.GridView1.RowCount)
                        MasterData.PickInCell(screen.GridControl1, screen.GridView1, 0, "ACC_RECEIVABLE_NO", "13101")
-                       MasterData.Click(screen.btnSAVE)
+                       Ui.Click(screen.btnSAVE)
                        first = Db.Query("SELECT CUST_CODE, ITEM_NO, CONSIGN_OWNSTOCK, MAT_ABV, ACC_RECEIVABLE_NO, ACC_REVENUE_NO, USER_ID FROM GL_SALES_JOURNAL_MAPPING WHERE ACC_YEAR = @p0", 2043)
-                       MasterData.Click(screen.btnRefresh)
+                       Ui.Click(screen.btnRefresh)
                        Dim row = screen.GL_SALES_JOURNAL_MAPPING.Rows(0)
                        listed = row("CUST_NAME") & "|" & row("ACC_RECEIVABLE_NO") & "|" & screen.GL_CHART.Rows.Count
                        MasterData.PickInCell(screen.GridControl1, screen.GridView1, 0, "ACC_RECEIVABLE_NO", "13102")
-                       MasterData.Click(screen.btnSAVE)
+                       Ui.Click(screen.btnSAVE)
                    Finally
                        screen.Close()
                    End Try
@@ -296,10 +276,10 @@ Public Class GL10Tests
         Ui.Run(Sub()
                    Dim screen = Menu.Open(Of GL10)(Menu.Main.navGL10)
                    Try
-                       MasterData.Type(screen.tbxCustCode, "TAC99")
-                       MasterData.Click(screen.btnAddNew)
-                       MasterData.Type(screen.tbxCustCode, "TAC02")
-                       MasterData.Click(screen.btnAddNew)
+                       Ui.Type(screen.tbxCustCode, "TAC99")
+                       Ui.Click(screen.btnAddNew)
+                       Ui.Type(screen.tbxCustCode, "TAC02")
+                       Ui.Click(screen.btnAddNew)
                        Assert.Equal(1, screen.GL_SALES_JOURNAL_MAPPING.Rows.Count)
                    Finally
                        screen.Close()

@@ -5,6 +5,7 @@ Imports IXVOLIN
 ''' Opens screens the way a user does: a click on a link of the main menu's nav bars.
 ''' </summary>
 Public Module Menu
+    ''' <summary>The program's main menu: My.Forms' default instance, one per thread, so use it inside Ui.Run only.</summary>
     Public ReadOnly Property Main As MainMenu
         Get
             Return IXVOLIN.My.MyProject.Forms.MainMenu

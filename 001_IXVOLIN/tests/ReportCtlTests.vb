@@ -23,13 +23,8 @@ Public Class ReportCtlTests
     ' Types a value into the "Default" cell of the row captioned paramName, as a user does, and
     ' leaves the cell.
     Private Shared Sub Type(ByVal ctl As ReportCtl, ByVal paramName As String, ByVal value As String)
-        Dim g = Grid(ctl)
-        Dim col = g.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.DataPropertyName = "Default").Index
-        Dim row = g.Rows.Cast(Of DataGridViewRow)().First(Function(r) CType(r.DataBoundItem, DataRowView)("Param_Name").ToString() = paramName).Index
-        g.Focus()
-        g.CurrentCell = g(col, row)
-        g.BeginEdit(True)
-        g.EditingControl.Text = value
+        Dim row = Grid(ctl).Rows.Cast(Of DataGridViewRow)().First(Function(r) CType(r.DataBoundItem, DataRowView)("Param_Name").ToString() = paramName).Index
+        Ui.EditCell(ctl.GridParameter, row, "Default").EditingControl.Text = value
         ctl.BtnViewReport.Focus()
         Ui.Pump()
     End Sub
@@ -41,13 +36,6 @@ Public Class ReportCtlTests
     ' The viewer's text for a GL05x screen with the given period on branch E.
     Private Shared Function Gl05(ByVal y As String, ByVal m As String, ByVal id As String, ByVal ParamArray extra() As String) As String
         Return Lines(id & "_Report.rpt", {"@YEAR = " & y, "@BMONTH = " & m, "@EMONTH = " & m, "@BRANCH_CODE = E", "Language = 1"}.Concat(extra).Concat({"ReportID = " & id}).ToArray())
-    End Function
-
-    Private Shared Function OpenReport(ByVal item As DevExpress.XtraNavBar.NavBarItem) As Form
-        Menu.ClickLink(item)
-        Dim screen = Application.OpenForms.Cast(Of Form)().Last(Function(f) Menu.AllControls(f).OfType(Of ReportCtl)().Any())
-        Ui.Pump()
-        Return screen
     End Function
 
     <Fact>
@@ -74,7 +62,7 @@ Public Class ReportCtlTests
                        Tuple.Create(nav.NavGL17G, {y, "E", "", "", "1"},
                                     Lines("GL17G_Report.rpt", "@BOOK_YEAR = " & y, "@BRANCHCODE = E", "@ACCNOFROM = 0", "@ACCNOTO = 0", "OPTLANGUAGE = 1"))}
                    For Each c In cases
-                       Dim screen = OpenReport(c.Item1)
+                       Dim screen = Menu.Open(Of Form)(c.Item1)
                        Try
                            Dim ctl = Menu.AllControls(screen).OfType(Of ReportCtl)().Single()
                            Assert.Equal(c.Item2, Shown(ctl))
@@ -96,7 +84,7 @@ Public Class ReportCtlTests
         Ui.Reset()
         Dim viewer As String() = New String(3) {}
         Ui.Run(Sub()
-                   Dim screen = CType(OpenReport(Menu.Main.NavGL05A), GL05A)
+                   Dim screen = Menu.Open(Of GL05A)(Menu.Main.NavGL05A)
                    Try
                        Dim ctl = screen.ReportCtl1
                        ' A required value left empty.

@@ -3,7 +3,8 @@ Imports System.Threading
 
 ''' <summary>
 ''' Runs test bodies on one UI thread with a message loop, as the program runs its forms, and
-''' answers the modal message boxes the forms show, recording their text.
+''' answers the modal message boxes the forms show, recording their text; does what a user does
+''' on a screen (type into a box, click a button, edit a grid's cell).
 ''' </summary>
 Public Module Ui
     Private uiThread As Thread
@@ -44,6 +45,32 @@ Public Module Ui
             Thread.Sleep(10)
         Next
     End Sub
+
+    ''' <summary>Types into a box (focusing it first, so that leaving it later runs its Leave handler).</summary>
+    Public Sub Type(ByVal box As Control, ByVal text As String)
+        box.Focus()
+        box.Text = text
+        Pump()
+    End Sub
+
+    ''' <summary>Clicks a button: the focus moves to it first, as with the mouse.</summary>
+    Public Sub Click(ByVal button As IButtonControl)
+        CType(button, Control).Focus()
+        Pump()
+        button.PerformClick()
+        Pump()
+    End Sub
+
+    ''' <summary>Clicks into a grid's cell (row, the column bound to field) and starts editing it; returns
+    ''' the grid's table, whose EditingControl is the cell's editor.</summary>
+    Public Function EditCell(ByVal grid As Control, ByVal row As Integer, ByVal field As String) As DataGridView
+        Dim table As DataGridView = Menu.AllControls(grid).OfType(Of DataGridView)().First()
+        Dim column = table.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.DataPropertyName.ToUpper() = field.ToUpper())
+        table.Focus()
+        table.CurrentCell = table(column.Index, row)
+        table.BeginEdit(True)
+        Return table
+    End Function
 
     Private Sub Start()
         Dim ready As New ManualResetEvent(False)

@@ -1,23 +1,13 @@
-Imports System.Globalization
 Imports IXVOLIN
 
 ' GL17x (REPORT YEARLY, both account databases by name) and GL18x (REPORT YEARLY - MONTH DETAIL, the
 ' connected database): each month of the range is read from GL05x_SELECT into the work table GL05x.
-' Years 2065-2069. GL17D-F differ from GL17C, and GL18B-F from GL18A, only by their procedure, work
-' table and report names (GL18B/E/F also pass @BRANCHCODE); GL17B reads only the closing month.
+' Years 2065-2069. GL17D-F differ from GL17C only by their procedure, work table and report names;
+' GL18B-F copy the same statement columns as GL17B-F, from the connected database (GL18B/E/F also
+' pass @BRANCHCODE), and have no test here; GL17B reads only the closing month.
 Public Class YearlyReportTests
     Private Const Lines As String = "SELECT MONTH, ACC_NO, ACC_NAME_THA, THIS_COL1, THIS_COL2, PREV_COL1, PREV_COL2 FROM {0} ORDER BY MONTH, ACC_NO"
     Private Const TrialLines As String = "SELECT MONTH, ACC_NO, ACC_NAME_THA, BEGIN_AMT, CUR_DR_AMT, CUR_CR_AMT, IN_DR_AMT, IN_CR_AMT, BAL_DR_AMT, BAL_CR_AMT FROM GL05A ORDER BY MONTH, ACC_NO, BEGIN_AMT, CUR_DR_AMT"
-
-    ''' <summary>Empties the years of the current database: chart, balances and vouchers.</summary>
-    Private Shared Sub Clear(ByVal ParamArray years() As Integer)
-        For Each y As Integer In years
-            Db.Exec("DELETE FROM GL_JOURNAL_ITEM WHERE BOOK_YEAR = @p0", y)
-            Db.Exec("DELETE FROM GL_JOURNAL_HEADER WHERE BOOK_YEAR = @p0", y)
-            Db.Exec("DELETE FROM GL_CHART_DATA WHERE ACC_YEAR = @p0", y)
-            Db.Exec("DELETE FROM GL_CHART WHERE ACC_YEAR = @p0", y)
-        Next
-    End Sub
 
     ''' <summary>Enters chart lines "ACC_NO|ACC_TYPE|ACC_BALANCE|ACC_LEVEL|name".</summary>
     Private Shared Sub Chart(ByVal year As Integer, ByVal ParamArray chartLines() As String)
@@ -45,11 +35,6 @@ Public Class YearlyReportTests
         Next
     End Sub
 
-    ''' <summary>The rows of a query, each as its values joined by "|" (NULL as nothing).</summary>
-    Private Shared Function Rows(ByVal sql As String) As String()
-        Return Db.Query(sql).Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray.Select(Function(v) Convert.ToString(v, CultureInfo.InvariantCulture)))).ToArray()
-    End Function
-
     ''' <summary>Opens the screen from its menu link, fills the boxes, clicks VIEW REPORT and returns the viewer's text.
     ''' The link is taken on the UI thread: the program's default form instances are per thread.</summary>
     Private Shared Function View(Of T As Form)(ByVal link As Func(Of DevExpress.XtraNavBar.NavBarItem), ByVal year As String, ByVal monthFrom As String, ByVal monthTo As String, Optional ByVal branch As String = Nothing, Optional ByVal langIndex As Integer = 0) As String
@@ -76,12 +61,12 @@ Public Class YearlyReportTests
     Public Sub GL17A_FillsEachMonthFromBothDatabases()
         Dim trialChart = {"100000|1|0|1|สินทรัพย์", "110100|0|1|2|เงินสด", "410100|0|2|2|ขาย", "610100|0|1|2|ค่าใช้จ่าย"}
         Db.Use(Db.Ev)
-        Clear(2065)
+        Db.ClearYear(2065)
         Chart(2065, trialChart)
         Opening(2065, "110100", 300D)
         Post(2065, 2, "E65-1", "110100", "410100", 70D)
         Db.Use(Db.Main)
-        Clear(2065)
+        Db.ClearYear(2065)
         Chart(2065, trialChart)
         Opening(2065, "110100", 1000D)
         Post(2065, 1, "M65-1", "110100", "410100", 500D)
@@ -107,7 +92,7 @@ Public Class YearlyReportTests
             "3|410100|ขาย|-700.00|0.00|0.00|0.00|700.00|0.00|700.00",
             "3|410100|ขาย|-70.00|0.00|0.00|0.00|70.00|0.00|70.00",
             "3|610100|ค่าใช้จ่าย|0.00|0.00|0.00|0.00|0.00|0.00|0.00",
-            "3|610100|ค่าใช้จ่าย|50.00|30.00|0.00|80.00|0.00|80.00|0.00"}, Rows(TrialLines))
+            "3|610100|ค่าใช้จ่าย|50.00|30.00|0.00|80.00|0.00|80.00|0.00"}, Db.Rows("|", TrialLines))
         Assert.Equal("GL17A_Report.rpt" & vbCrLf & "Language = 1" & vbCrLf & "YEAR = 2065" & vbCrLf & "EMONTH = 3" & vbCrLf & "BMONTH = 2", shown)
     End Sub
 
@@ -115,12 +100,12 @@ Public Class YearlyReportTests
     Public Sub GL18A_FillsEachMonthFromTheConnectedDatabase()
         Dim trialChart = {"110100|0|1|2|เงินสด", "410100|0|2|2|ขาย"}
         Db.Use(Db.Main)
-        Clear(2066)
+        Db.ClearYear(2066)
         Chart(2066, trialChart)
         Opening(2066, "110100", 5000D)
         Post(2066, 1, "M66-1", "110100", "410100", 900D)
         Db.Use(Db.Ev)
-        Clear(2066)
+        Db.ClearYear(2066)
         Chart(2066, trialChart)
         Opening(2066, "110100", 100D)
         Post(2066, 1, "E66-1", "110100", "410100", 40D)
@@ -135,7 +120,7 @@ Public Class YearlyReportTests
             "1|110100|เงินสด|100.00|40.00|0.00|40.00|0.00|140.00|0.00",
             "1|410100|ขาย|0.00|0.00|40.00|0.00|40.00|0.00|40.00",
             "2|110100|เงินสด|140.00|60.00|0.00|100.00|0.00|200.00|0.00",
-            "2|410100|ขาย|-40.00|0.00|60.00|0.00|100.00|0.00|100.00"}, Rows(TrialLines))
+            "2|410100|ขาย|-40.00|0.00|60.00|0.00|100.00|0.00|100.00"}, Db.Rows("|", TrialLines))
         Assert.Equal("GL18A_Report.rpt" & vbCrLf & "@LANG = 2", shown)
     End Sub
 
@@ -146,11 +131,11 @@ Public Class YearlyReportTests
                            "600000|1|0|1|ค่าใช้จ่าย", "610100|0|1|2|เงินเดือน", "699999|3|0|1|รวมค่าใช้จ่าย",
                            "799999|3|0|1|กำไรสุทธิ"}
         Db.Use(Db.Main)
-        Clear(2068, 2069)
+        Db.ClearYear(2068, 2069)
         Chart(2069, incomeChart)
         Post(2069, 1, "M69-1", "110100", "410100", 9000D)
         Db.Use(Db.Ev)
-        Clear(2068, 2069)
+        Db.ClearYear(2068, 2069)
         Chart(2069, incomeChart)
         Post(2068, 1, "E68-1", "110100", "410100", 1000D)
         Post(2068, 2, "E68-2", "610100", "110100", 400D)
@@ -183,14 +168,14 @@ Public Class YearlyReportTests
             "2|600000|ค่าใช้จ่าย||||",
             "2|610100|เงินเดือน|50.00|150.00|400.00|400.00",
             "2|699999|รวมค่าใช้จ่าย|50.00|150.00|400.00|400.00",
-            "2|799999|กำไรสุทธิ|150.00|370.00|-400.00|600.00"}, Rows(String.Format(Lines, "GL05C")))
+            "2|799999|กำไรสุทธิ|150.00|370.00|-400.00|600.00"}, Db.Rows("|", String.Format(Lines, "GL05C")))
         Assert.Equal("GL17C_Report.rpt" & vbCrLf & "Language = 1" & vbCrLf & "YEAR = 2069" & vbCrLf & "EMONTH = 2" & vbCrLf & "BMONTH = 1", shown)
     End Sub
 
     <Fact>
     Public Sub GL17B_BalanceSheetAtTheClosingMonthCarriesTheProfitAfterRetainedEarnings()
         Db.Use(Db.Main)
-        Clear(2066, 2067)
+        Db.ClearYear(2066, 2067)
         Chart(2067, "100000|1|0|1|สินทรัพย์", "110100|0|1|2|เงินสด", "120100|0|1|2|อุปกรณ์", "120200|0|2|2|ค่าเสื่อมราคาสะสม", "199999|3|0|1|รวมสินทรัพย์",
               "200000|1|0|1|หนี้สินและทุน", "210100|0|2|2|เจ้าหนี้", "310100|0|2|2|ทุน", "320100|0|2|2|กำไรสะสม", "330100|0|2|2|สำรอง", "399999|3|0|1|รวมหนี้สินและทุน",
               "410100|0|2|1|ขาย", "610100|0|1|1|ค่าใช้จ่าย")
@@ -228,7 +213,7 @@ Public Class YearlyReportTests
             "3|320100|กำไรสะสม|0.00|150.00|0.00|0.00",
             "3|320100-PL|กำไร (ขาดทุน) สุทธิ|-20.00|200.00|0.00|0.00",
             "3|330100|สำรอง|0.00|50.00|0.00|0.00",
-            "3|399999|รวมหนี้สินและทุน|-20.00|1700.00|0.00|0.00"}, Rows(String.Format(Lines, "GL05B")))
+            "3|399999|รวมหนี้สินและทุน|-20.00|1700.00|0.00|0.00"}, Db.Rows("|", String.Format(Lines, "GL05B")))
         Assert.Equal("GL17B_Report.rpt" & vbCrLf & "Language = 1" & vbCrLf & "YEAR = 2067" & vbCrLf & "EMONTH = 3" & vbCrLf & "BMONTH = 1", shown)
     End Sub
 End Class
