@@ -40,11 +40,10 @@ Public Class JournalTests
         Return Menu.Open(Of GL02A)(If(mode = "A", Menu.Main.NavGL02A, Menu.Main.NavGL02B))
     End Function
 
-    ' Types text into a box and moves on, so its Leave handler runs.
+    ' Types text into a box (a search box: into its text part) and moves on, so its Leave handler runs.
     Private Shared Sub Type(ByVal screen As GL02A, ByVal box As Control, ByVal text As String)
         Dim search = TryCast(box, TextBoxWithSearch)
-        If search IsNot Nothing Then search.PopUpTextBox.Focus() Else box.Focus()
-        box.Text = text
+        Ui.Type(If(search Is Nothing, box, search.PopUpTextBox), text)
         screen.TbxDESC3.Focus()
         Ui.Pump()
     End Sub
