@@ -1,5 +1,5 @@
-// Stand-in for DevExpress.Skins (DevExpress WinForms): the skin registry, which only records the assemblies.
-using System.Collections.Generic;
+// Stand-in for DevExpress.Skins (DevExpress WinForms): the skin registry. The stand-in draws no skins, so
+// registering a skin assembly does nothing.
 using System.Reflection;
 
 namespace DevExpress.Skins
@@ -8,11 +8,6 @@ namespace DevExpress.Skins
     {
         public static SkinManager Default { get; } = new SkinManager();
 
-        internal readonly List<Assembly> Assemblies = new List<Assembly>();
-
-        public void RegisterAssembly(Assembly assembly)
-        {
-            if (!Assemblies.Contains(assembly)) Assemblies.Add(assembly);
-        }
+        public void RegisterAssembly(Assembly assembly) { }
     }
 }

@@ -6,9 +6,9 @@ using System.Windows.Forms;
 
 namespace DevExpress.Utils
 {
-    public enum HorzAlignment { Default, Near, Center, Far }
-    public enum FormatType { None, Numeric, DateTime, Custom }
-    public enum DefaultBoolean { True, False, Default }
+    public enum HorzAlignment { Default, Center, Far }
+    public enum FormatType { None, Numeric }
+    public enum DefaultBoolean { True, Default }
 
     public class AppearanceOptions
     {
@@ -47,10 +47,10 @@ namespace DevExpress.Utils
         public string FormatString { get; set; } = "";
     }
 
+    // An editor button's shortcut key; not kept (see EditorButton).
     public class KeyShortcut
     {
-        internal readonly Keys Key;
-        public KeyShortcut(Keys key) { Key = key; }
+        public KeyShortcut(Keys key) { }
     }
 
     public abstract class BaseToolTipItem
@@ -76,7 +76,6 @@ namespace DevExpress.Utils
 
     public class ToolTipSeparatorItem : BaseToolTipItem
     {
-        internal override string ShownText => "";
     }
 
     public class ToolTipItemCollection

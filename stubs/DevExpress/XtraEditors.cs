@@ -17,7 +17,7 @@ namespace DevExpress.XtraEditors
 {
     public enum LabelAutoSizeMode { Default, None, Horizontal, Vertical }
 
-    // Mask checks shared by TextEdit and PopupContainerEdit.
+    // The mask checks of TextEdit (and so of PopupContainerEdit).
     internal static class MaskLogic
     {
         // Whether typing c into box (replacing its selection) leaves text that can still become valid.
@@ -77,20 +77,6 @@ namespace DevExpress.XtraEditors
             if (string.IsNullOrEmpty(format) && Regex.IsMatch(p.Mask.EditMask ?? "", @"^[A-Za-z]\d*$")) format = p.Mask.EditMask;
             if (string.IsNullOrEmpty(format)) format = "#,##0.##########";
             return value.ToString(format, CultureInfo.CurrentCulture);
-        }
-
-        // The form still closes while box holds refused input (the failed validation would cancel the close).
-        internal static void LetFormClose(TextBox box, Func<bool> refused)
-        {
-            var form = box.FindForm();
-            if (form != null) form.FormClosing += (s, e) => { if (refused()) e.Cancel = false; };
-        }
-
-        // Enter moves on like Tab.
-        internal static void MoveNext(Control from)
-        {
-            Control top = from.FindForm() ?? (Control)from.TopLevelControl ?? from.Parent;
-            top?.SelectNextControl(from, true, true, true, true);
         }
     }
 
@@ -320,12 +306,16 @@ namespace DevExpress.XtraEditors
         private object editValue;
         private bool settingText, maskRefused;
 
-        public TextEdit()
+        public TextEdit() : this(new RepositoryItemTextEdit()) { }
+
+        // PopupContainerEdit passes its own settings object.
+        internal TextEdit(RepositoryItemTextEdit properties)
         {
+            Properties = properties;
             Properties.Changed += () => CharacterCasing = Properties.CharacterCasing;
         }
 
-        public RepositoryItemTextEdit Properties { get; } = new RepositoryItemTextEdit();
+        public RepositoryItemTextEdit Properties { get; }
         public bool EnterMoveNextControl { get; set; }
 
         private bool Numeric => Properties.Mask.MaskType == MaskType.Numeric;
@@ -374,9 +364,11 @@ namespace DevExpress.XtraEditors
 
         protected override bool ProcessDialogKey(Keys keyData)
         {
+            // Enter moves on like Tab.
             if (keyData == Keys.Enter && EnterMoveNextControl)
             {
-                MaskLogic.MoveNext(this);
+                Control top = FindForm() ?? (Control)TopLevelControl ?? Parent;
+                top?.SelectNextControl(this, true, true, true, true);
                 return true;
             }
             return base.ProcessDialogKey(keyData);
@@ -401,10 +393,12 @@ namespace DevExpress.XtraEditors
             base.OnValidating(e);
         }
 
+        // The form still closes while the box holds refused input (the failed validation would cancel the close).
         protected override void OnHandleCreated(EventArgs e)
         {
             base.OnHandleCreated(e);
-            MaskLogic.LetFormClose(this, () => maskRefused);
+            var form = FindForm();
+            if (form != null) form.FormClosing += (s, ev) => { if (maskRefused) ev.Cancel = false; };
         }
     }
 
@@ -435,8 +429,8 @@ namespace DevExpress.XtraEditors
         public new BorderStyles BorderStyle { get; set; } = BorderStyles.Default;
         public UserLookAndFeel LookAndFeel { get; } = new UserLookAndFeel();
 
-        public void BeginInit() { }
-        public void EndInit() { }
+        void ISupportInitialize.BeginInit() { }
+        void ISupportInitialize.EndInit() { }
     }
 
     public class GroupControl : GroupBox, ISupportInitialize
@@ -445,8 +439,8 @@ namespace DevExpress.XtraEditors
         public AppearanceObject AppearanceCaption { get; } = new AppearanceObject();
         public UserLookAndFeel LookAndFeel { get; } = new UserLookAndFeel();
 
-        public void BeginInit() { }
-        public void EndInit() { }
+        void ISupportInitialize.BeginInit() { }
+        void ISupportInitialize.EndInit() { }
     }
 
     public class XtraScrollableControl : Panel
@@ -584,18 +578,18 @@ namespace DevExpress.XtraEditors
     {
         public PopupContainerControl() { Visible = false; }
 
-        public void BeginInit() { }
-        public void EndInit() { }
+        void ISupportInitialize.BeginInit() { }
+        void ISupportInitialize.EndInit() { }
     }
 
-    // A text box with a button that drops down its PopupContainerControl in a borderless window.
-    public class PopupContainerEdit : TextBox
+    // A text box with a button that drops down its PopupContainerControl in a borderless window; typing,
+    // the mask and the Enter key work as in TextEdit.
+    public class PopupContainerEdit : TextEdit
     {
         private readonly Button dropButton = new Button { Dock = DockStyle.Right, Width = 18, TabStop = false, Text = "▾", Visible = false };
         private Form popupForm;
-        private bool maskRefused;
 
-        public PopupContainerEdit()
+        public PopupContainerEdit() : base(new RepositoryItemPopupContainerEdit())
         {
             Controls.Add(dropButton);
             dropButton.Click += (s, e) => { if (popupForm != null && popupForm.Visible) ClosePopup(); else ShowPopup(); };
@@ -603,8 +597,7 @@ namespace DevExpress.XtraEditors
             Properties.Changed += () => ReadOnly = Properties.TextEditStyle != TextEditStyles.Standard;
         }
 
-        public RepositoryItemPopupContainerEdit Properties { get; } = new RepositoryItemPopupContainerEdit();
-        public bool EnterMoveNextControl { get; set; }
+        public new RepositoryItemPopupContainerEdit Properties => (RepositoryItemPopupContainerEdit)base.Properties;
 
         public event EventHandler Popup;
 
@@ -649,42 +642,6 @@ namespace DevExpress.XtraEditors
         {
             base.OnMouseClick(e);
             if (Properties.ShowDropDown == ShowDropDown.SingleClick) ShowPopup();
-        }
-
-        protected override void OnDoubleClick(EventArgs e)
-        {
-            base.OnDoubleClick(e);
-            if (Properties.ShowDropDown == ShowDropDown.DoubleClick) ShowPopup();
-        }
-
-        protected override void OnKeyPress(KeyPressEventArgs e)
-        {
-            if (!ReadOnly && !MaskLogic.KeyAllowed(this, Properties.Mask, e.KeyChar)) e.Handled = true;
-            base.OnKeyPress(e);
-        }
-
-        protected override bool ProcessDialogKey(Keys keyData)
-        {
-            if (keyData == Keys.Enter && EnterMoveNextControl)
-            {
-                MaskLogic.MoveNext(this);
-                return true;
-            }
-            return base.ProcessDialogKey(keyData);
-        }
-
-        // Text the user typed must match the whole mask before focus may leave.
-        protected override void OnValidating(CancelEventArgs e)
-        {
-            maskRefused = Modified && !ReadOnly && Enabled && !MaskLogic.Complete(Properties.Mask, Text);
-            if (maskRefused) e.Cancel = true;
-            base.OnValidating(e);
-        }
-
-        protected override void OnHandleCreated(EventArgs e)
-        {
-            base.OnHandleCreated(e);
-            MaskLogic.LetFormClose(this, () => maskRefused);
         }
 
         protected override void Dispose(bool disposing)

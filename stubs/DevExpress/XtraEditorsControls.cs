@@ -7,10 +7,10 @@ using DevExpress.Utils;
 
 namespace DevExpress.XtraEditors.Controls
 {
-    public enum BorderStyles { Default, NoBorder, Simple, Flat, HotFlat, UltraFlat, Style3D, Office2003 }
-    public enum ButtonPredefines { Glyph, Combo, Ellipsis, Delete, Close, Right, Left, Up, Down, OK, Plus, Minus, Redo, Undo, DropDown, SpinUp, SpinDown }
-    public enum TextEditStyles { Standard, DisableTextEditor, HideTextEditor }
-    public enum ShowDropDown { Never, SingleClick, DoubleClick }
+    public enum BorderStyles { Default, NoBorder, Simple, HotFlat }
+    public enum ButtonPredefines { Glyph, Combo }
+    public enum TextEditStyles { Standard, HideTextEditor }
+    public enum ShowDropDown { Never, SingleClick }
 
     // Base of the collections below: Changed tells the owning editor to redraw its items.
     public class EditorCollection<T> : Collection<T>
@@ -28,25 +28,16 @@ namespace DevExpress.XtraEditors.Controls
         protected override void ClearItems() { base.ClearItems(); Changed?.Invoke(); }
     }
 
+    // An editor's drop-down or spin button. The editors draw their own (PopupContainerEdit shows its drop-down
+    // button when it has one), so none of its settings is kept.
     public class EditorButton
     {
-        internal readonly ButtonPredefines Kind;
-        internal readonly string Caption = "";
-        internal readonly bool Enabled = true;
-        internal readonly bool Visible = true;
-        internal readonly KeyShortcut Shortcut;
-
-        public EditorButton() : this(ButtonPredefines.Combo) { }
-        public EditorButton(ButtonPredefines kind) { Kind = kind; }
+        public EditorButton() { }
+        public EditorButton(ButtonPredefines kind) { }
 
         public EditorButton(ButtonPredefines kind, string caption, int width, bool enabled, bool visible, bool isLeft,
             HorzAlignment imageAlignment, Image image, KeyShortcut shortcut, SerializableAppearanceObject appearance)
         {
-            Kind = kind;
-            Caption = caption ?? "";
-            Enabled = enabled;
-            Visible = visible;
-            Shortcut = shortcut;
         }
     }
 
@@ -80,18 +71,13 @@ namespace DevExpress.XtraEditors.Controls
     {
     }
 
+    // A column of a look-up's drop-down list: the grid's list shows each FieldName's value (caption and width
+    // are not kept).
     public class LookUpColumnInfo
     {
         public string FieldName { get; set; }
-        internal readonly string Caption;
-        internal readonly int Width;
 
-        public LookUpColumnInfo(string fieldName, string caption, int width)
-        {
-            FieldName = fieldName;
-            Caption = caption;
-            Width = width;
-        }
+        public LookUpColumnInfo(string fieldName, string caption, int width) { FieldName = fieldName; }
     }
 
     public class LookUpColumnInfoCollection : EditorCollection<LookUpColumnInfo>
@@ -101,7 +87,7 @@ namespace DevExpress.XtraEditors.Controls
     // Raised by a grid view before an edited cell value is posted.
     public class BaseContainerValidateEditorEventArgs : EventArgs
     {
-        public BaseContainerValidateEditorEventArgs(object value) { Value = value; }
+        internal BaseContainerValidateEditorEventArgs(object value) { Value = value; }
 
         public object Value { get; set; }
         public bool Valid { get; set; } = true;

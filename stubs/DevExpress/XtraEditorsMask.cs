@@ -2,7 +2,7 @@
 // The checking itself is in MaskLogic (XtraEditors.cs).
 namespace DevExpress.XtraEditors.Mask
 {
-    public enum MaskType { None, DateTime, DateTimeAdvancingCaret, Numeric, RegEx, Regular, Simple, Custom }
+    public enum MaskType { None, Numeric, RegEx }
 
     public class MaskProperties
     {

@@ -23,8 +23,8 @@ namespace DevExpress.XtraEditors.Repository
         public string Name { get; set; } = "";
         public bool AutoHeight { get; set; } = true;
 
-        public void BeginInit() { }
-        public void EndInit() { OnChanged(); }
+        void ISupportInitialize.BeginInit() { }
+        void ISupportInitialize.EndInit() { OnChanged(); }
     }
 
     public class RepositoryItemCollection : Collection<RepositoryItem>
@@ -102,7 +102,8 @@ namespace DevExpress.XtraEditors.Repository
         public EditorButtonCollection Buttons { get; } = new EditorButtonCollection();
     }
 
-    public class RepositoryItemPopupContainerEdit : RepositoryItem
+    // PopupContainerEdit's settings; the mask is RepositoryItemTextEdit's.
+    public class RepositoryItemPopupContainerEdit : RepositoryItemTextEdit
     {
         private TextEditStyles textEditStyle = TextEditStyles.Standard;
 
@@ -110,7 +111,6 @@ namespace DevExpress.XtraEditors.Repository
         public ShowDropDown ShowDropDown { get; set; } = ShowDropDown.SingleClick;
         public DefaultBoolean AllowNullInput { get; set; } = DefaultBoolean.Default;
         public EditorButtonCollection Buttons { get; } = new EditorButtonCollection();
-        public MaskProperties Mask { get; } = new MaskProperties();
         public BorderStyles ButtonsStyle { get; set; } = BorderStyles.Default;
 
         public TextEditStyles TextEditStyle

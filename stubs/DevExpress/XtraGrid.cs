@@ -80,9 +80,9 @@ namespace DevExpress.XtraGrid
         // True while the grid or its cell editor has the keyboard focus.
         public bool IsFocused => ContainsFocus;
 
-        public void BeginInit() { initializing = true; }
+        void ISupportInitialize.BeginInit() { initializing = true; }
 
-        public void EndInit()
+        void ISupportInitialize.EndInit()
         {
             initializing = false;
             Bind();
@@ -292,38 +292,26 @@ namespace DevExpress.XtraGrid
             if (column >= 0) Table.MoveTo(column, row);
         }
 
-        // The navigator's buttons.
-        internal void Navigate(string action)
+        // The navigator's Append: the new row goes into the table at once and gets the focus.
+        internal void AppendRow()
         {
             ColumnView view = View;
-            if (view == null || List == null) return;
-            int handle = view.FocusedRowHandle, last = view.RowCount - 1;
-            switch (action)
-            {
-                case "First": view.FocusedRowHandle = 0; break;
-                case "PrevPage": view.FocusedRowHandle = Math.Max(handle - 10, 0); break;
-                case "Prev": view.FocusedRowHandle = Math.Max(handle - 1, 0); break;
-                case "Next": view.FocusedRowHandle = Math.Min(handle + 1, last); break;
-                case "NextPage": view.FocusedRowHandle = Math.Min(handle + 10, last); break;
-                case "Last": view.FocusedRowHandle = last; break;
-                case "Append":
-                    // The new row goes into the table at once and gets the focus.
-                    if (!Table.EndEdit()) return;
-                    EndRowEdit();
-                    DataRow row = list.Table.NewRow();
-                    list.Table.Rows.Add(row);
-                    for (int i = 0; i < list.Count; i++)
-                        if (list[i].Row == row) view.FocusedRowHandle = i;
-                    break;
-                case "Remove":
-                    if (handle < 0) return;
-                    Table.CancelEdit();
-                    list[handle].Delete();
-                    break;
-                case "Edit": Table.Focus(); Table.BeginEdit(true); return;
-                case "EndEdit": if (Table.EndEdit()) EndRowEdit(); break;
-                case "CancelEdit": Table.CancelEdit(); break;
-            }
+            if (view == null || List == null || !Table.EndEdit()) return;
+            EndRowEdit();
+            DataRow row = list.Table.NewRow();
+            list.Table.Rows.Add(row);
+            for (int i = 0; i < list.Count; i++)
+                if (list[i].Row == row) view.FocusedRowHandle = i;
+            Table.Focus();
+        }
+
+        // The navigator's Remove: deletes the focused row.
+        internal void RemoveRow()
+        {
+            ColumnView view = View;
+            if (view == null || List == null || view.FocusedRowHandle < 0) return;
+            Table.CancelEdit();
+            list[view.FocusedRowHandle].Delete();
             Table.Focus();
         }
     }
@@ -586,69 +574,44 @@ namespace DevExpress.XtraGrid
         protected override void OnTextChanged(EventArgs e) { base.OnTextChanged(e); Changed(); }
     }
 
-    // One button of the embedded navigator; the nine hidden by the program are kept as settings.
-    public class GridNavigatorButton
-    {
-        private bool visible = true;
-        internal readonly Button Button;
-
-        internal GridNavigatorButton(GridControl grid, string action, string text, bool shown)
-        {
-            Button = new Button { Text = text, Width = 28, Height = 22, Margin = new Padding(1) };
-            Button.Click += (s, e) => grid.Navigate(action);
-            Visible = shown;
-        }
-
-        public bool Visible
-        {
-            get => visible;
-            set { visible = value; Button.Visible = value; }
-        }
-    }
-
-    public class GridNavigatorButtons
-    {
-        internal GridNavigatorButtons(GridControl grid)
-        {
-            First = new GridNavigatorButton(grid, "First", "|<", true);
-            PrevPage = new GridNavigatorButton(grid, "PrevPage", "<<", true);
-            Prev = new GridNavigatorButton(grid, "Prev", "<", true);
-            Next = new GridNavigatorButton(grid, "Next", ">", true);
-            NextPage = new GridNavigatorButton(grid, "NextPage", ">>", true);
-            Last = new GridNavigatorButton(grid, "Last", ">|", true);
-            Append = new GridNavigatorButton(grid, "Append", "+", true);
-            Remove = new GridNavigatorButton(grid, "Remove", "-", true);
-            Edit = new GridNavigatorButton(grid, "Edit", "E", true);
-            EndEdit = new GridNavigatorButton(grid, "EndEdit", "OK", true);
-            CancelEdit = new GridNavigatorButton(grid, "CancelEdit", "X", true);
-        }
-
-        public GridNavigatorButton First { get; }
-        public GridNavigatorButton PrevPage { get; }
-        public GridNavigatorButton Prev { get; }
-        public GridNavigatorButton Next { get; }
-        public GridNavigatorButton NextPage { get; }
-        public GridNavigatorButton Last { get; }
-        public GridNavigatorButton Append { get; }
-        public GridNavigatorButton Remove { get; }
-        public GridNavigatorButton Edit { get; }
-        public GridNavigatorButton EndEdit { get; }
-        public GridNavigatorButton CancelEdit { get; }
-
-        internal IEnumerable<GridNavigatorButton> All =>
-            new[] { First, PrevPage, Prev, Next, NextPage, Last, Append, Remove, Edit, EndEdit, CancelEdit };
-    }
-
-    // GridControl.EmbeddedNavigator: a strip of buttons under the rows.
+    // GridControl.EmbeddedNavigator: a strip under the rows with the two buttons the program leaves shown,
+    // "+" (Append) and "-" (Remove).
     public class GridControlNavigator : FlowLayoutPanel
     {
         internal GridControlNavigator(GridControl grid)
         {
             Height = 24;
-            Buttons = new GridNavigatorButtons(grid);
-            foreach (GridNavigatorButton button in Buttons.All) Controls.Add(button.Button);
+            AddButton("+", grid.AppendRow);
+            AddButton("-", grid.RemoveRow);
         }
 
-        public GridNavigatorButtons Buttons { get; }
+        public GridNavigatorButtons Buttons { get; } = new GridNavigatorButtons();
+
+        private void AddButton(string text, Action click)
+        {
+            var button = new Button { Text = text, Width = 28, Height = 22, Margin = new Padding(1) };
+            button.Click += (s, e) => click();
+            Controls.Add(button);
+        }
+    }
+
+    // The navigator's other buttons. The program hides every one of them, so the stand-in shows none and
+    // keeps only the setting.
+    public class GridNavigatorButton
+    {
+        public bool Visible { get; set; } = true;
+    }
+
+    public class GridNavigatorButtons
+    {
+        public GridNavigatorButton First { get; } = new GridNavigatorButton();
+        public GridNavigatorButton PrevPage { get; } = new GridNavigatorButton();
+        public GridNavigatorButton Prev { get; } = new GridNavigatorButton();
+        public GridNavigatorButton Next { get; } = new GridNavigatorButton();
+        public GridNavigatorButton NextPage { get; } = new GridNavigatorButton();
+        public GridNavigatorButton Last { get; } = new GridNavigatorButton();
+        public GridNavigatorButton Edit { get; } = new GridNavigatorButton();
+        public GridNavigatorButton EndEdit { get; } = new GridNavigatorButton();
+        public GridNavigatorButton CancelEdit { get; } = new GridNavigatorButton();
     }
 }

@@ -19,7 +19,7 @@ namespace DevExpress.XtraGrid.Views.Base
 
     public class FocusedRowChangedEventArgs : EventArgs
     {
-        public FocusedRowChangedEventArgs(int focusedRowHandle) { FocusedRowHandle = focusedRowHandle; }
+        internal FocusedRowChangedEventArgs(int focusedRowHandle) { FocusedRowHandle = focusedRowHandle; }
 
         public int FocusedRowHandle { get; }
     }
@@ -55,9 +55,9 @@ namespace DevExpress.XtraGrid.Views.Base
         internal void RaiseGotFocus() { GotFocus?.Invoke(this, EventArgs.Empty); }
         internal void RaiseValidatingEditor(BaseContainerValidateEditorEventArgs e) { ValidatingEditor?.Invoke(this, e); }
 
-        public void BeginInit() { Initializing = true; }
+        void ISupportInitialize.BeginInit() { Initializing = true; }
 
-        public void EndInit()
+        void ISupportInitialize.EndInit()
         {
             Initializing = false;
             gridControl?.Bind();

@@ -14,40 +14,47 @@ namespace DevExpress.XtraNavBar
 {
     public class NavBarLinkEventArgs : EventArgs
     {
-        internal readonly NavBarItemLink Link;
-        internal NavBarLinkEventArgs(NavBarItemLink link) { Link = link; }
+        internal NavBarLinkEventArgs() { }
     }
 
-    public class NavBarItem : Component
+    // What groups and items share: a name, a caption and visibility; Changed tells the NavBarControl to
+    // arrange its controls again.
+    public class NavElement : Component
     {
-        private bool enabled = true, visible = true;
+        private bool visible = true;
         private string caption = "";
 
         internal event Action Changed;
+        internal void OnChanged() { Changed?.Invoke(); }
 
         public string Name { get; set; } = "";
 
-        public bool Enabled
+        public string Caption
         {
-            get => enabled;
-            set { enabled = value; Changed?.Invoke(); }
+            get => caption;
+            set { caption = value ?? ""; OnChanged(); }
         }
 
         public bool Visible
         {
             get => visible;
-            set { visible = value; Changed?.Invoke(); }
+            set { visible = value; OnChanged(); }
         }
+    }
 
-        public string Caption
+    public class NavBarItem : NavElement
+    {
+        private bool enabled = true;
+
+        public bool Enabled
         {
-            get => caption;
-            set { caption = value ?? ""; Changed?.Invoke(); }
+            get => enabled;
+            set { enabled = value; OnChanged(); }
         }
 
         public event EventHandler<NavBarLinkEventArgs> LinkClicked;
 
-        internal void RaiseLinkClicked(NavBarItemLink link) { LinkClicked?.Invoke(this, new NavBarLinkEventArgs(link)); }
+        internal void RaiseLinkClicked() { LinkClicked?.Invoke(this, new NavBarLinkEventArgs()); }
     }
 
     public class NavBarItemLink
@@ -63,7 +70,7 @@ namespace DevExpress.XtraNavBar
         // A click on the link, by mouse or by IButtonControl.PerformClick: only a shown, enabled item answers.
         internal void Click()
         {
-            if (Item.Enabled && Shown) Item.RaiseLinkClicked(this);
+            if (Item.Enabled && Shown) Item.RaiseLinkClicked();
         }
     }
 
@@ -102,12 +109,10 @@ namespace DevExpress.XtraNavBar
     {
     }
 
-    public class NavBarGroup : Component
+    public class NavBarGroup : NavElement
     {
-        private bool visible = true, expanded;
-        private string caption = "";
+        private bool expanded;
 
-        internal event Action Changed;
         internal Label Header;
 
         public NavBarGroup()
@@ -115,32 +120,19 @@ namespace DevExpress.XtraNavBar
             ItemLinks.Changed += () =>
             {
                 foreach (var link in ItemLinks) link.Group = this;
-                Changed?.Invoke();
+                OnChanged();
             };
         }
 
         public NavLinkCollection ItemLinks { get; } = new NavLinkCollection();
-        public string Name { get; set; } = "";
         public Image LargeImage { get; set; }
         public AppearanceObject Appearance { get; } = new AppearanceObject();
         public AppearanceObject AppearanceBackground { get; } = new AppearanceObject();
 
-        public string Caption
-        {
-            get => caption;
-            set { caption = value ?? ""; Changed?.Invoke(); }
-        }
-
         public bool Expanded
         {
             get => expanded;
-            set { expanded = value; Changed?.Invoke(); }
-        }
-
-        public bool Visible
-        {
-            get => visible;
-            set { visible = value; Changed?.Invoke(); }
+            set { expanded = value; OnChanged(); }
         }
     }
 
@@ -157,7 +149,7 @@ namespace DevExpress.XtraNavBar
     public class NavBarControl : Panel, ISupportInitialize
     {
         private const int HeaderHeight = 22, LinkHeight = 20, Indent = 12;
-        private readonly HashSet<object> watched = new HashSet<object>();
+        private readonly HashSet<NavElement> watched = new HashSet<NavElement>();
         private bool initializing;
 
         public NavBarControl()
@@ -174,12 +166,12 @@ namespace DevExpress.XtraNavBar
         public UserLookAndFeel LookAndFeel { get; } = new UserLookAndFeel();
         public bool StoreDefaultPaintStyleName { get; set; }
 
-        public void BeginInit() { initializing = true; }
-        public void EndInit() { initializing = false; Arrange(); }
+        void ISupportInitialize.BeginInit() { initializing = true; }
+        void ISupportInitialize.EndInit() { initializing = false; Arrange(); }
 
-        private void Watch(object source, Action<Action> subscribe)
+        private void Watch(NavElement element)
         {
-            if (watched.Add(source)) subscribe(Arrange);
+            if (watched.Add(element)) element.Changed += Arrange;
         }
 
         // Places a header per visible group and a link label per shown link; hidden ones stay invisible.
@@ -192,7 +184,7 @@ namespace DevExpress.XtraNavBar
             foreach (var group in Groups)
             {
                 var g = group;
-                Watch(g, h => g.Changed += h);
+                Watch(g);
                 if (g.Header == null)
                 {
                     g.Header = new Label { AutoSize = false, TextAlign = ContentAlignment.MiddleLeft, BackColor = SystemColors.ControlDark, ForeColor = SystemColors.ControlLightLight };
@@ -209,7 +201,7 @@ namespace DevExpress.XtraNavBar
                 foreach (var link in g.ItemLinks)
                 {
                     var item = link.Item;
-                    Watch(item, h => item.Changed += h);
+                    Watch(item);
                     if (link.Label == null)
                     {
                         link.Label = new NavLinkLabel(link);
