@@ -89,55 +89,36 @@ namespace CrystalDecisions.CrystalReports.Engine
 
     public class ReportDefinition
     {
-        public Sections Sections { get; } = new Sections();
-    }
-
-    public class Sections
-    {
-        private readonly Dictionary<int, Section> items = new Dictionary<int, Section>();
-
-        public Section this[int index]
-        {
-            get
-            {
-                if (index < 0)
-                    throw new ArgumentOutOfRangeException(nameof(index));
-                if (!items.TryGetValue(index, out Section section))
-                {
-                    section = new Section();
-                    items.Add(index, section);
-                }
-                return section;
-            }
-        }
+        public ReportObjects<Section> Sections { get; } = new ReportObjects<Section>();
     }
 
     public class DataDefinition
     {
-        public ParameterFieldDefinitions ParameterFields { get; } = new ParameterFieldDefinitions();
+        public ReportObjects<ParameterFieldDefinition> ParameterFields { get; } =
+            new ReportObjects<ParameterFieldDefinition>();
     }
 
     public class ParameterFieldDefinition : IParameterField
     {
     }
 
-    public class ParameterFieldDefinitions
+    // A report's sections or parameter fields by position: without a layout, each is made on first use.
+    public class ReportObjects<T> where T : new()
     {
-        private readonly Dictionary<int, ParameterFieldDefinition> items =
-            new Dictionary<int, ParameterFieldDefinition>();
+        private readonly Dictionary<int, T> items = new Dictionary<int, T>();
 
-        public ParameterFieldDefinition this[int index]
+        public T this[int index]
         {
             get
             {
                 if (index < 0)
                     throw new ArgumentOutOfRangeException(nameof(index));
-                if (!items.TryGetValue(index, out ParameterFieldDefinition field))
+                if (!items.TryGetValue(index, out T item))
                 {
-                    field = new ParameterFieldDefinition();
-                    items.Add(index, field);
+                    item = new T();
+                    items.Add(index, item);
                 }
-                return field;
+                return item;
             }
         }
     }
