@@ -146,7 +146,7 @@ sealed class Session
             case 0x01:
             case 0x03:
             case 0x0E:
-                if ((status & 0x18) != 0) ResetConnection(w, (status & 0x10) != 0);
+                if ((status & 0x08) != 0) ResetConnection(w);
                 if (type == 0x01) Batch(data, w);
                 else if (type == 0x03) Rpc(data, w);
                 else TransactionManager(data, w);
@@ -238,9 +238,9 @@ sealed class Session
     }
 
     // A pooled connection taken again: roll back what its last user left open.
-    void ResetConnection(TdsBuf w, bool keepTransaction)
+    void ResetConnection(TdsBuf w)
     {
-        if (transaction != 0 && !keepTransaction)
+        if (transaction != 0)
         {
             Exec("ROLLBACK");
             transaction = 0;
@@ -349,9 +349,8 @@ sealed class Session
                 w.ReturnStatus(0);
                 foreach (var p in outs)
                 {
-                    int i = res.Set?.Cols.FindIndex(c => c.Name.Equals(p.Name.TrimStart('@'), StringComparison.OrdinalIgnoreCase)) ?? -1;
-                    if (i < 0 || res.Set.Rows.Count == 0) w.ReturnValue(ps.IndexOf(p), p.Name, new Col { Kind = ColKind.Text }, null);
-                    else w.ReturnValue(ps.IndexOf(p), p.Name, res.Set.Cols[i], res.Set.Rows[0][i]);
+                    int i = res.Set.Cols.FindIndex(c => c.Name.Equals(p.Name.TrimStart('@'), StringComparison.OrdinalIgnoreCase));
+                    w.ReturnValue(ps.IndexOf(p), p.Name, res.Set.Cols[i], res.Set.Rows[0][i]);
                 }
             }
             w.Done(0xFE, more, 0, 0);
@@ -458,8 +457,6 @@ sealed class Session
             var c = new Col { Name = name == "?column?" ? "" : name.ToUpperInvariant() };
             c.Kind = t == typeof(short) || t == typeof(int) || t == typeof(long) ? ColKind.Int
                 : t == typeof(decimal) ? ColKind.Dec
-                : t == typeof(double) || t == typeof(float) ? ColKind.Float
-                : t == typeof(bool) ? ColKind.Bit
                 : t == typeof(DateTime) || t == typeof(DateOnly) ? ColKind.Date
                 : ColKind.Text;
             set.Cols.Add(c);
@@ -483,12 +480,7 @@ sealed class Session
                         row[i] = d;
                         c.Scale = Math.Max(c.Scale, d.Scale);   // numeric(p,s) values all carry scale s
                         break;
-                    case ColKind.Float: row[i] = Convert.ToDouble(r.GetValue(i)); break;
-                    case ColKind.Bit: row[i] = r.GetBoolean(i); break;
-                    case ColKind.Date:
-                        var dt = r.GetDateTime(i);
-                        row[i] = dt.Kind == DateTimeKind.Utc ? dt.ToLocalTime() : dt;
-                        break;
+                    case ColKind.Date: row[i] = r.GetDateTime(i); break;
                     default:
                         var s = Convert.ToString(r.GetValue(i), CultureInfo.InvariantCulture);
                         row[i] = s;

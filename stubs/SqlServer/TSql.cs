@@ -1,13 +1,14 @@
 // Stands in for Microsoft SQL Server: turns the T-SQL the program sends into PostgreSQL.
 // Only the rewrites that a statement of 001_IXVOLIN/src needs (the rest is in compat.sql):
-//  - [x] -> x: GL02A.5.vb:115 ([GL02A_SAVE_HEADER] and every other procedure name), GL08.vb:28/217/226 ([YEAR]).
-//  - DB.DBO.X -> DB.X, DB..X -> DB.X, dbo.X -> X (one schema per database): GL17A-F LORROZA_ACCOUNT.DBO.[GL05x_SELECT],
-//    GL00.vb:19 dbo.GET_CURRENT_MONTH(), GL02A.4.vb:124 dbo.IS_YEARMONTH_LOCKED_GL, GL07A.vb:414/508 dbo.GL_CHART_DATA.
+//  - [x] -> x: GL08.vb:28/217/226 ([YEAR]).
+//  - dbo.X -> X (the login's database is the search_path's schema): GL00.vb:19 dbo.GET_CURRENT_MONTH(),
+//    GL02A.4.vb:124 dbo.IS_YEARMONTH_LOCKED_GL, GL07A.vb:414/508 dbo.GL_CHART_DATA.
 //  - SELECT TOP n ... -> SELECT ... LIMIT n: GL02A.3.vb:153, GL02D.vb:32/46, GL02E.vb:52/66.
 //  - DELETE T ... -> DELETE FROM T ...: GL07A.vb:494, GL08.vb:217, GL17A-F/GL18A-F "delete GL05x".
 //  - ") month" / ") year" as a bare column alias -> ") AS month" (PostgreSQL wants AS before these keywords): GL00.vb:19.
 //  - @name -> $n, one PostgreSQL parameter per occurrence, so that each takes its type from where it stands:
 //    GL02A.6.vb:382 compares @BOOK_DATE with '' and with the BOOK_DATE column in one statement.
+// Stored procedures, called by name ([P], or DB.DBO.[P] in GL17A-F), become function calls in ProcCall.
 using System.Globalization;
 using System.Text;
 
@@ -93,11 +94,7 @@ static class TSql
 
         for (int i = 0; i < l.Count; i++)
         {
-            if (IsWord(l, i) && Is(l, i + 1, ".") && Is(l, i + 2, "dbo") && Is(l, i + 3, ".") && IsWord(l, i + 4))
-                l.RemoveRange(i + 1, 2);                       // DB.DBO.X -> DB.X
-            else if (IsWord(l, i) && Is(l, i + 1, ".") && Is(l, i + 2, ".") && IsWord(l, i + 3))
-                l.RemoveAt(i + 1);                             // DB..X -> DB.X
-            else if (Is(l, i, "dbo") && Is(l, i + 1, ".") && IsWord(l, i + 2) && !Is(l, i - 1, "."))
+            if (Is(l, i, "dbo") && Is(l, i + 1, ".") && IsWord(l, i + 2))
             {
                 l[i + 2].Pre = l[i].Pre;                       // dbo.X -> X
                 l.RemoveRange(i, 2);
@@ -107,11 +104,9 @@ static class TSql
         if (Is(l, 0, "delete") && IsWord(l, 1) && !Is(l, 1, "from"))
             l.Insert(1, new Tok { Kind = K.Word, Text = "FROM", Pre = " " });
 
-        int sel = Is(l, 0, "select") ? 1 : -1;
-        if (sel > 0 && Is(l, sel, "distinct")) sel++;
-        if (sel > 0 && Is(l, sel, "top") && IsWord(l, sel + 1) && int.TryParse(l[sel + 1].Text, out int top))
+        if (Is(l, 0, "select") && Is(l, 1, "top") && IsWord(l, 2) && int.TryParse(l[2].Text, out int top))
         {
-            l.RemoveRange(sel, 2);
+            l.RemoveRange(1, 2);
             l.Add(new Tok { Kind = K.Word, Text = "LIMIT " + top.ToString(CultureInfo.InvariantCulture), Pre = " " });
         }
 
@@ -136,18 +131,17 @@ static class TSql
         return sb.ToString();
     }
 
-    // A stored procedure called by name: [P], dbo.P, DB.DBO.[P], DB..P -> SELECT * FROM [db.]p(p_x => $1, ...)
+    // A stored procedure called by name: [P] -> SELECT * FROM p(p_x => $1, ...), DB.DBO.[P] -> db.p(...)
     public static string ProcCall(string name, IList<string> paramNames)
     {
         var parts = name.Replace("[", "").Replace("]", "").Trim().Split('.');
-        string fn = parts[^1];
-        if (parts.Length >= 3 && parts[^3] != "") fn = parts[^3] + "." + fn;
+        string fn = parts.Length == 3 ? parts[0] + "." + parts[2] : parts[0];
         var sb = new StringBuilder("SELECT * FROM ").Append(fn).Append('(');
         for (int i = 0; i < paramNames.Count; i++)
         {
             if (i > 0) sb.Append(", ");
             string p = paramNames[i].TrimStart('@').ToLowerInvariant();
-            if (p != "") sb.Append('"').Append(p.Replace("\"", "\"\"")).Append("\" => ");
+            sb.Append('"').Append(p.Replace("\"", "\"\"")).Append("\" => ");
             sb.Append('$').Append((i + 1).ToString(CultureInfo.InvariantCulture));
         }
         return sb.Append(')').ToString();

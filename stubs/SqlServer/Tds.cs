@@ -3,7 +3,7 @@ using System.Globalization;
 using System.Numerics;
 using System.Text;
 
-enum ColKind { Int, Dec, Float, Bit, Date, Text }
+enum ColKind { Int, Dec, Date, Text }
 
 sealed class Col
 {
@@ -106,8 +106,6 @@ sealed class TdsBuf
         {
             case ColKind.Int: U8(0x26); U8(c.Wide ? 8 : 4); break;
             case ColKind.Dec: U8(0x6A); U8(17); U8(38); U8(c.Scale); break;
-            case ColKind.Float: U8(0x6D); U8(8); break;
-            case ColKind.Bit: U8(0x68); U8(1); break;
             case ColKind.Date: U8(0x6F); U8(8); break;
             default: U8(0xE7); U16(c.Max ? 0xFFFF : 8000); Bytes(Collation); break;
         }
@@ -134,12 +132,6 @@ sealed class TdsBuf
                     mant.ToByteArray(true, false).CopyTo(mag, 0);
                     U8(17); U8(d < 0 ? 0 : 1); Bytes(mag);
                 }
-                break;
-            case ColKind.Float:
-                if (v == null) U8(0); else { U8(8); Bytes(BitConverter.GetBytes((double)v)); }
-                break;
-            case ColKind.Bit:
-                if (v == null) U8(0); else { U8(1); U8((bool)v ? 1 : 0); }
                 break;
             case ColKind.Date:
                 if (v == null) { U8(0); break; }
@@ -182,36 +174,19 @@ sealed class TdsReader
     public string Unicode(int chars) => Encoding.Unicode.GetString(Take(chars * 2));
     public string BVarChar() => Unicode(U8());
 
-    static long Le(byte[] b, int off, int n)
-    {
-        long v = 0;
-        for (int i = n - 1; i >= 0; i--) v = (v << 8) | b[off + i];
-        return v;
-    }
-
+    // The types SqlClient sends the program's values in: INTN (int, bigint), NUMERICN (decimal), DATETIMN
+    // (datetime), BIGVARCHR (the VarChar parameters) and NVARCHAR (other strings).
     public object Value()
     {
         int type = U8();
         int len;
         switch (type)
         {
-            case 0x1F: return null;
-            case 0x30: return Fixed(0x26, 1);
-            case 0x32: return Fixed(0x68, 1);
-            case 0x34: return Fixed(0x26, 2);
-            case 0x38: return Fixed(0x26, 4);
-            case 0x7F: return Fixed(0x26, 8);
-            case 0x3B: return Fixed(0x6D, 4);
-            case 0x3E: return Fixed(0x6D, 8);
-            case 0x3A: return Fixed(0x6F, 4);
-            case 0x3D: return Fixed(0x6F, 8);
-            case 0x7A: return Fixed(0x6E, 4);
-            case 0x3C: return Fixed(0x6E, 8);
-            case 0x24: case 0x26: case 0x68: case 0x6D: case 0x6E: case 0x6F:
+            case 0x26: case 0x6F:
                 U8();
                 len = U8();
                 return len == 0 ? null : Fixed(type, len);
-            case 0x6A: case 0x6C:
+            case 0x6C:
                 {
                     U8(); U8(); int scale = U8();
                     len = U8();
@@ -221,35 +196,15 @@ sealed class TdsReader
                     if (b[0] == 0) mag = -mag;
                     return (decimal)mag / (decimal)BigInteger.Pow(10, scale);
                 }
-            case 0x28:
-                len = U8();
-                return len == 0 ? null : DateTime.MinValue.AddDays(Le(Take(3), 0, 3));
-            case 0x29: case 0x2A: case 0x2B:
-                {
-                    int scale = U8();
-                    len = U8();
-                    if (len == 0) return null;
-                    var b = Take(len);
-                    int tlen = scale <= 2 ? 3 : scale <= 4 ? 4 : 5;
-                    var time = TimeSpan.FromTicks(Le(b, 0, tlen) * (long)Math.Pow(10, 7 - scale));
-                    if (type == 0x29) return time;
-                    var dt = DateTime.MinValue.AddDays(Le(b, tlen, 3)) + time;
-                    if (type == 0x2A) return dt;
-                    var off = TimeSpan.FromMinutes((short)Le(b, tlen + 3, 2));
-                    return new DateTimeOffset(dt + off, off);
-                }
-            case 0xA5: case 0xA7: case 0xAD: case 0xAF: case 0xE7: case 0xEF:
+            case 0xA7: case 0xE7:
                 {
                     int max = U16();
-                    byte[] coll = type == 0xA5 || type == 0xAD ? null : Take(5);
+                    Take(5);   // collation: SqlClient sends varchar values in the server's (Thai_CI_AS, code page 874)
                     byte[] raw;
                     if (max == 0xFFFF) raw = Plp();
                     else { len = U16(); raw = len == 0xFFFF ? null : Take(len); }
                     if (raw == null) return null;
-                    if (type == 0xE7 || type == 0xEF) return Encoding.Unicode.GetString(raw);
-                    if (coll == null) return raw;
-                    int lcid = coll[0] | (coll[1] << 8) | ((coll[2] & 0x0F) << 16);
-                    return Encoding.GetEncoding(lcid == 0x041E ? 874 : 1252).GetString(raw);
+                    return type == 0xE7 ? Encoding.Unicode.GetString(raw) : Encoding.GetEncoding(874).GetString(raw);
                 }
             default:
                 throw new NotSupportedException($"The stand-in does not take parameters of TDS type 0x{type:X2}.");
@@ -272,22 +227,12 @@ sealed class TdsReader
         }
     }
 
+    // INTN: an integer of len bytes; DATETIMN (datetime): days since 1900-01-01, then 1/300 seconds.
     object Fixed(int type, int len)
     {
         var b = Take(len);
-        switch (type)
-        {
-            case 0x26: return len == 1 ? b[0] : len == 2 ? BitConverter.ToInt16(b) : len == 4 ? BitConverter.ToInt32(b) : BitConverter.ToInt64(b);
-            case 0x68: return b[0] != 0;
-            case 0x6D: return len == 4 ? BitConverter.ToSingle(b) : BitConverter.ToDouble(b);
-            case 0x6E:
-                return len == 4 ? BitConverter.ToInt32(b) / 10000m
-                                : (((long)BitConverter.ToInt32(b, 0) << 32) | BitConverter.ToUInt32(b, 4)) / 10000m;
-            case 0x6F:
-                return len == 4 ? new DateTime(1900, 1, 1).AddDays(BitConverter.ToUInt16(b, 0)).AddMinutes(BitConverter.ToUInt16(b, 2))
-                                : new DateTime(1900, 1, 1).AddDays(BitConverter.ToInt32(b, 0)).AddTicks((long)Math.Round(BitConverter.ToUInt32(b, 4) * (TimeSpan.TicksPerSecond / 300.0)));
-            default: return new Guid(b);
-        }
+        if (type == 0x26) return len == 1 ? b[0] : len == 2 ? BitConverter.ToInt16(b) : len == 4 ? BitConverter.ToInt32(b) : BitConverter.ToInt64(b);
+        return new DateTime(1900, 1, 1).AddDays(BitConverter.ToInt32(b, 0)).AddTicks((long)Math.Round(BitConverter.ToUInt32(b, 4) * (TimeSpan.TicksPerSecond / 300.0)));
     }
 
     // Parameter values go to PostgreSQL as untyped text in the invariant culture.
@@ -295,12 +240,7 @@ sealed class TdsReader
     {
         null => null,
         string s => s,
-        bool b => b ? "1" : "0",
         DateTime dt => dt.ToString("yyyy-MM-dd HH:mm:ss.FFFFFFF", CultureInfo.InvariantCulture),
-        DateTimeOffset o => o.ToString("yyyy-MM-dd HH:mm:ss.FFFFFFFzzz", CultureInfo.InvariantCulture),
-        TimeSpan t => t.ToString("c", CultureInfo.InvariantCulture),
-        byte[] raw => "\\x" + Convert.ToHexString(raw),
-        IFormattable f => f.ToString(null, CultureInfo.InvariantCulture),
-        _ => v.ToString(),
+        _ => ((IFormattable)v).ToString(null, CultureInfo.InvariantCulture),   // a number
     };
 }
