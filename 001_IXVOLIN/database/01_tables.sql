@@ -187,7 +187,9 @@ CREATE TABLE IF NOT EXISTS GL_SALES_JOURNAL_HISTORY (
     TOTAL_VAT       numeric(18,2),
     RUNNING_PATTERN varchar(30),
     RUNNING_DIGIT   integer,
-    RUNNING_BEGIN   varchar(20)
+    RUNNING_BEGIN   varchar(20),
+    BRANCH_CODE     varchar(1),   -- with BOOK_NO: the voucher a row stands for, so that a new run
+    BOOK_NO         integer       -- of GL02D/GL02E replaces the vouchers of the last one
 );
 
 -- Vendors; CANCEL_FLAG NULL = active.

@@ -71,10 +71,6 @@ CREATE TABLE IF NOT EXISTS GL_INVENTORY_EV (
     PRIMARY KEY (BRANCH_CODE, BOOK_YEAR, BOOK_MONTH, ACC_NO)
 );
 
--- Which voucher a history row stands for, so that a new run replaces the vouchers of the last one.
-ALTER TABLE GL_SALES_JOURNAL_HISTORY ADD COLUMN IF NOT EXISTS BRANCH_CODE varchar(1);
-ALTER TABLE GL_SALES_JOURNAL_HISTORY ADD COLUMN IF NOT EXISTS BOOK_NO integer;
-
 -- Refuses a locked month (GL_YEARMONTH_LOCK flag '*').
 CREATE OR REPLACE FUNCTION GL02_CHECK_OPEN(p_year integer, p_month integer) RETURNS void
 LANGUAGE plpgsql SET search_path FROM CURRENT AS $$
