@@ -160,13 +160,16 @@ Public Class AutoJournalTests
                 "(2053, 3, 'TCV1', '51001', 500), (2053, 3, 'TCV1', '51002', 20), (2053, 3, 'TCV2', '51001', 40)")
         Period(2053, 3)
         Ui.Reset()
-        Dim problems As String() = Nothing
+        Dim problems As String() = Nothing, shown As String() = Nothing
         Dim processAfterProblem, processAfterPost As Boolean
         Ui.Run(Sub()
                    Dim screen = Menu.Open(Of GL02F)(Menu.Main.NavGL02F)
                    Try
                        Ui.Click(screen.BtnCheck)
                        problems = screen.DataTable1.Rows.Cast(Of DataRow)().Select(Function(r) r("VCODE").ToString() & " " & r("VNAME").ToString() & " " & r("ACC_NO").ToString()).ToArray()
+                       Ui.Pump()
+                       shown = screen.GridControl1.Controls.OfType(Of DataGridView)().Single().Rows.Cast(Of DataGridViewRow)().Where(Function(r) r.Visible AndAlso Not r.IsNewRow) _
+                           .Select(Function(r) String.Join(" ", r.Cells.Cast(Of DataGridViewCell)().Where(Function(c) c.Visible).Select(Function(c) c.FormattedValue))).ToArray()
                        processAfterProblem = screen.BtnProcess.Enabled
                        Db.Exec("INSERT INTO PS_PURCHASE_MAPPING (YEAR, ACC_NO, ACC_NAME, VCODE, VNAME) VALUES (2053, '21002', 'A/C 21002', 'TCV2', 'Vendor TCV2')")
                        Ui.Click(screen.BtnCheck)
@@ -177,6 +180,7 @@ Public Class AutoJournalTests
                    End Try
                End Sub)
         Assert.Equal(New String() {"TCV2 Vendor TCV2 "}, problems)
+        Assert.Equal(New String() {"TCV2 Vendor TCV2 "}, shown)
         Assert.False(processAfterProblem)
         Assert.Equal(New String() {"ข้อมูลไม่ถูกต้อง ไม่สามารถประมวลผลได้", "ข้อมูลถูกต้อง สามารถประมวลผลได้", "ประมวลผลเรียบร้อยแล้ว"}, Ui.Messages.ToArray())
         Assert.False(processAfterPost)

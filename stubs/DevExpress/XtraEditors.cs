@@ -405,10 +405,29 @@ namespace DevExpress.XtraEditors
     public class LabelControl : Label
     {
         private LabelAutoSizeMode autoSizeMode = LabelAutoSizeMode.Default;
+        private Size designed;
 
         public LabelControl() { AutoSize = true; }
 
         public AppearanceObject Appearance { get; } = new AppearanceObject();
+
+        // The designer's size is what the text needed there (Mono measures spaces narrower, e.g. GLLOCK's
+        // legend squares "    "): an auto-sized label grows from it.
+        public new Size Size { get => base.Size; set { designed = value; base.Size = value; } }
+
+        public override Size GetPreferredSize(Size proposedSize)
+        {
+            Size size = base.GetPreferredSize(proposedSize);
+            return new Size(Math.Max(size.Width, designed.Width), Math.Max(size.Height, designed.Height));
+        }
+
+        // The back colour the form sets in Appearance (e.g. GLLOCK's legend squares).
+        protected override void OnPaintBackground(PaintEventArgs e)
+        {
+            base.OnPaintBackground(e);
+            if (Appearance.Options.UseBackColor)
+                using (var brush = new SolidBrush(Appearance.BackColor)) e.Graphics.FillRectangle(brush, ClientRectangle);
+        }
         public new BorderStyles BorderStyle { get; set; } = BorderStyles.Default;
 
         // None and Vertical keep the designer's width; Default and Horizontal grow with the text.

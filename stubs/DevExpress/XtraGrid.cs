@@ -51,7 +51,17 @@ namespace DevExpress.XtraGrid
             Table.HandleCreated += (s, e) => { syncPending = false; ScheduleSync(); };
         }
 
-        public object DataSource { get => dataSource; set { dataSource = value; Bind(); } }
+        public object DataSource
+        {
+            get => dataSource;
+            set
+            {
+                if (dataSource is DataSet old) old.Tables.CollectionChanged -= TablesChanged;
+                dataSource = value;
+                if (value is DataSet set) set.Tables.CollectionChanged += TablesChanged;
+                Bind();
+            }
+        }
         public string DataMember { get => dataMember; set { dataMember = value ?? ""; Bind(); } }
 
         public BaseView MainView
@@ -99,6 +109,9 @@ namespace DevExpress.XtraGrid
                 return list;
             }
         }
+
+        // A designer may end the DataSet's initialization, which adds its tables, after the grid's.
+        private void TablesChanged(object sender, CollectionChangeEventArgs e) { Bind(); }
 
         // Resolves the data source, shows the view's columns over it and sets the view's focus.
         internal void Bind()
