@@ -5,8 +5,8 @@
 --
 -- Parameters: bmonth, emonth = first and last month of the period (1..12, sent as "1" or "01";
 -- 0, which the forms send for an empty month box, means "before month 1": an empty period);
--- year = Gregorian year; branch_code = 'M' or 'E' for that branch's rows, 'A' (or NULL/'') for
--- every branch held in this database.
+-- year = Gregorian year; branch_code = 'M' or 'E' for that branch's rows, NULL/'' for every branch
+-- held in this database, 'A' (ALL) for both account databases (LORROZA_ACCOUNT and LORROZA_ACCOUNT_EV).
 --
 -- Where the figures come from:
 -- * AC00 of GL_CHART_DATA: the amount brought forward into the year (debit positive, credit
@@ -27,6 +27,8 @@
 -- open_amt = AC00; pre_net = net (debit - credit) of months 1 .. bmonth-1;
 -- cur_dr/cur_cr = debits/credits of months bmonth .. emonth; ytd_dr/ytd_cr = debits/credits of
 -- months 1 .. emonth. One row per account having a GL_CHART_DATA row or a journal line.
+-- Its body names the other schema's GL05_FIGURES, which the first schema loaded does not hold yet.
+SET check_function_bodies = off;
 CREATE OR REPLACE FUNCTION GL05_FIGURES(p_year integer, p_bmonth integer, p_emonth integer, p_branch varchar)
 RETURNS TABLE (acc_no varchar, open_amt numeric, pre_net numeric, cur_dr numeric, cur_cr numeric,
                ytd_dr numeric, ytd_cr numeric)
@@ -52,12 +54,21 @@ LANGUAGE sql STABLE SET search_path FROM CURRENT AS $$
          WHERE I.BOOK_YEAR = p_year
            AND (coalesce(p_branch, '') IN ('', 'A') OR I.BRANCH_CODE = p_branch)
          GROUP BY I.ACC_NO
+    ), F AS (
+        SELECT coalesce(D.ACC_NO, J.ACC_NO)::varchar AS ACC_NO,
+               coalesce(D.AC00, 0.00) AS OPEN_AMT, coalesce(J.PRE_NET, 0.00) AS PRE_NET, coalesce(J.CUR_DR, 0.00) AS CUR_DR,
+               coalesce(J.CUR_CR, 0.00) AS CUR_CR, coalesce(J.YTD_DR, 0.00) AS YTD_DR, coalesce(J.YTD_CR, 0.00) AS YTD_CR
+          FROM D FULL JOIN J ON J.ACC_NO = D.ACC_NO
+        -- Branch A (ALL): the other account database's figures too (on SQL Server LORROZA_ACCOUNT_EV.dbo...).
+        UNION ALL SELECT * FROM lorroza_account_ev.GL05_FIGURES(p_year, p_bmonth, p_emonth, '')
+         WHERE p_branch = 'A' AND current_schema() = 'lorroza_account'
+        UNION ALL SELECT * FROM lorroza_account.GL05_FIGURES(p_year, p_bmonth, p_emonth, '')
+         WHERE p_branch = 'A' AND current_schema() = 'lorroza_account_ev'
     )
-    SELECT coalesce(D.ACC_NO, J.ACC_NO)::varchar,
-           coalesce(D.AC00, 0.00), coalesce(J.PRE_NET, 0.00), coalesce(J.CUR_DR, 0.00), coalesce(J.CUR_CR, 0.00),
-           coalesce(J.YTD_DR, 0.00), coalesce(J.YTD_CR, 0.00)
-      FROM D FULL JOIN J ON J.ACC_NO = D.ACC_NO
+    SELECT F.ACC_NO, sum(F.OPEN_AMT), sum(F.PRE_NET), sum(F.CUR_DR), sum(F.CUR_CR), sum(F.YTD_DR), sum(F.YTD_CR)
+      FROM F GROUP BY F.ACC_NO
 $$;
+RESET check_function_bodies;
 
 -- Trial balance: one row per posting account (ACC_TYPE '0') of GL_CHART for the year, by ACC_NO.
 --   BEGIN_AMT   balance before the period: AC00 + net of months 1 .. bmonth-1 (debit +, credit -)

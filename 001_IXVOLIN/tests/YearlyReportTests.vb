@@ -2,7 +2,7 @@ Imports IXVOLIN
 
 ' GL17x (REPORT YEARLY, both account databases by name) and GL18x (REPORT YEARLY - MONTH DETAIL, the
 ' connected database): each month of the range is read from GL05x_SELECT into the work table GL05x.
-' Years 2065-2069. GL17D-F differ from GL17C only by their procedure, work table and report names;
+' Years 2065-2070. GL17D-F differ from GL17C only by their procedure, work table and report names;
 ' GL18B-F copy the same statement columns as GL17B-F, from the connected database (GL18B/E/F also
 ' pass @BRANCHCODE), and have no test here; GL17B reads only the closing month.
 Public Class YearlyReportTests
@@ -173,7 +173,29 @@ Public Class YearlyReportTests
     End Sub
 
     <Fact>
+    Public Sub GL17E_BranchAllAddsTheFiguresOfBothDatabases()
+        Dim expenseChart = {"110100|0|1|2|เงินสด", "612000|0|1|2|ค่าขนส่ง"}
+        Db.Use(Db.Ev)
+        Db.ClearYear(2070)
+        Chart(2070, expenseChart)
+        Opening(2070, "612000", 5D)
+        Post(2070, 3, "E70-1", "612000", "110100", 90D)
+        Db.Use(Db.Main)
+        Db.ClearYear(2070)
+        Chart(2070, expenseChart)
+        Post(2070, 3, "M70-1", "612000", "110100", 400D)
+        Ui.Reset()
+
+        View(Of GL17E)(Function() Menu.Main.NavGL17E, "2070", "3", "3", "A")
+
+        Assert.Empty(Ui.Messages)
+        Assert.Equal(New String() {"3|612000|ค่าขนส่ง|490.00|495.00|0.00|0.00"}, Db.Rows("|", String.Format(Lines, "GL05E")))
+    End Sub
+
+    <Fact>
     Public Sub GL17B_BalanceSheetAtTheClosingMonthCarriesTheProfitAfterTheLastEquityAccount()
+        Db.Use(Db.Ev)
+        Db.ClearYear(2066, 2067)
         Db.Use(Db.Main)
         Db.ClearYear(2066, 2067)
         Chart(2067, "100000|1|0|1|สินทรัพย์", "110100|0|1|2|เงินสด", "120100|0|1|2|อุปกรณ์", "120200|0|2|2|ค่าเสื่อมราคาสะสม", "199999|3|0|1|รวมสินทรัพย์",
