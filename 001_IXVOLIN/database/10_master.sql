@@ -19,11 +19,11 @@ $$;
 -- Stores one value under (type, subtype, item name): updates the row, or adds it when missing.
 -- GL00 sends ('SYSDATA', NULL, 'CURRENT_MONTH' / 'CURRENT_YEAR', value, user).
 CREATE OR REPLACE FUNCTION UPDATE_GL_LOV_MASTER(
-    p_type       varchar,
-    p_subtype    varchar,
-    p_item_name  varchar,
-    p_item_value varchar,
-    p_user_id    varchar
+    p_type       citext,
+    p_subtype    citext,
+    p_item_name  citext,
+    p_item_value citext,
+    p_user_id    citext
 ) RETURNS void
 LANGUAGE plpgsql SET search_path FROM CURRENT AS $$
 BEGIN

@@ -2,7 +2,7 @@
 
 -- 'Y' when the month is locked (GL_YEARMONTH_LOCK flag '*'), otherwise 'N'.
 -- GL02A: select dbo.IS_YEARMONTH_LOCKED_GL(@BOOK_YEAR,@BOOK_MONTH) Locked
-CREATE OR REPLACE FUNCTION IS_YEARMONTH_LOCKED_GL(book_year integer, book_month integer) RETURNS varchar
+CREATE OR REPLACE FUNCTION IS_YEARMONTH_LOCKED_GL(book_year integer, book_month integer) RETURNS citext
 LANGUAGE sql STABLE SET search_path FROM CURRENT AS $$
     SELECT CASE WHEN EXISTS (SELECT 1 FROM GL_YEARMONTH_LOCK L
                               WHERE L.LOCK_YEAR = $1 AND L.LOCK_MONTH = $2 AND L.GL_LOCK_FLAG = '*')
@@ -13,19 +13,19 @@ $$;
 -- 'A' adds it and refuses a number already used in that branch, period and book.
 -- 'U' updates it and removes its lines: the form sends again every line it still has.
 CREATE OR REPLACE FUNCTION GL02A_SAVE_HEADER(
-    p_action      varchar,
-    p_branch_code varchar,
+    p_action      citext,
+    p_branch_code citext,
     p_book_year   integer,
     p_book_month  integer,
     p_book_no     integer,
-    p_trans_no    varchar,
-    p_book_date   varchar,
-    p_ref1        varchar,
+    p_trans_no    citext,
+    p_book_date   citext,
+    p_ref1        citext,
     p_ref2        date,
-    p_desc1       varchar,
-    p_desc2       varchar,
-    p_desc3       varchar,
-    p_user_id     varchar
+    p_desc1       citext,
+    p_desc2       citext,
+    p_desc3       citext,
+    p_user_id     citext
 ) RETURNS void
 LANGUAGE plpgsql SET search_path FROM CURRENT AS $$
 BEGIN
@@ -72,19 +72,19 @@ $$;
 
 -- Saves one voucher line (slot p_item_no) in the caller's transaction, after its header.
 CREATE OR REPLACE FUNCTION GL02A_SAVE_ITEM(
-    p_branch_code  varchar,
+    p_branch_code  citext,
     p_book_year    integer,
     p_book_month   integer,
     p_book_no      integer,
-    p_trans_no     varchar,
-    p_book_date    varchar,
+    p_trans_no     citext,
+    p_book_date    citext,
     p_item_no      integer,
-    p_acc_no       varchar,
-    p_sect_no      varchar,
-    p_debit_credit varchar,
+    p_acc_no       citext,
+    p_sect_no      citext,
+    p_debit_credit citext,
     p_weight       numeric,
     p_amount       numeric,
-    p_user_id      varchar
+    p_user_id      citext
 ) RETURNS void
 LANGUAGE plpgsql SET search_path FROM CURRENT AS $$
 BEGIN
@@ -106,12 +106,12 @@ $$;
 
 -- Deletes a voucher: its lines and its header. Refuses a locked month or a missing voucher.
 CREATE OR REPLACE FUNCTION GL02A_DELETE(
-    p_branch_code varchar,
+    p_branch_code citext,
     p_book_year   integer,
     p_book_month  integer,
     p_book_no     integer,
-    p_trans_no    varchar,
-    p_user_id     varchar
+    p_trans_no    citext,
+    p_user_id     citext
 ) RETURNS void
 LANGUAGE plpgsql SET search_path FROM CURRENT AS $$
 BEGIN

@@ -14,8 +14,8 @@
 CREATE TABLE IF NOT EXISTS SL_SALES_SUMMARY (
     ACC_YEAR  integer       NOT NULL,
     ACC_MONTH integer       NOT NULL,
-    CUST_CODE varchar(20)   NOT NULL,
-    ACC_NO    varchar(20)   NOT NULL,
+    CUST_CODE citext        NOT NULL,
+    ACC_NO    citext        NOT NULL,
     TOTAL_WT  numeric(18,2) NOT NULL DEFAULT 0,
     TOTAL_AMT numeric(18,2) NOT NULL DEFAULT 0,
     TOTAL_VAT numeric(18,2) NOT NULL DEFAULT 0,
@@ -28,10 +28,10 @@ CREATE TABLE IF NOT EXISTS SL_SALES_SUMMARY (
 CREATE TABLE IF NOT EXISTS SL_DEBIT_CREDIT_NOTE (
     ACC_YEAR   integer       NOT NULL,
     ACC_MONTH  integer       NOT NULL,
-    DOC_NO     varchar(30)   NOT NULL,
-    DN_CN_FLAG varchar(1)    NOT NULL,
-    CUST_CODE  varchar(20)   NOT NULL,
-    ACC_NO     varchar(20)   NOT NULL,
+    DOC_NO     citext        NOT NULL,
+    DN_CN_FLAG citext        NOT NULL,
+    CUST_CODE  citext        NOT NULL,
+    ACC_NO     citext        NOT NULL,
     TOTAL_WT   numeric(18,2) NOT NULL DEFAULT 0,
     TOTAL_AMT  numeric(18,2) NOT NULL DEFAULT 0,
     TOTAL_VAT  numeric(18,2) NOT NULL DEFAULT 0,
@@ -43,8 +43,8 @@ CREATE TABLE IF NOT EXISTS SL_DEBIT_CREDIT_NOTE (
 CREATE TABLE IF NOT EXISTS PS_PURCHASE_SUMMARY (
     ACC_YEAR  integer       NOT NULL,
     ACC_MONTH integer       NOT NULL,
-    VCODE     varchar(20)   NOT NULL,
-    ACC_NO    varchar(20)   NOT NULL,
+    VCODE     citext        NOT NULL,
+    ACC_NO    citext        NOT NULL,
     TOTAL_AMT numeric(18,2) NOT NULL DEFAULT 0,
     PRIMARY KEY (ACC_YEAR, ACC_MONTH, VCODE, ACC_NO)
 );
@@ -54,19 +54,19 @@ CREATE TABLE IF NOT EXISTS PS_PURCHASE_SUMMARY (
 CREATE TABLE IF NOT EXISTS IV_INVENTORY_VALUE (
     ACC_YEAR  integer       NOT NULL,
     ACC_MONTH integer       NOT NULL,
-    ACC_NO    varchar(20)   NOT NULL,
+    ACC_NO    citext        NOT NULL,
     AMOUNT    numeric(18,2) NOT NULL DEFAULT 0,
     PRIMARY KEY (ACC_YEAR, ACC_MONTH, ACC_NO)
 );
 
 -- Inventory amounts as saved (and corrected) on GL02EV, per branch, period and account.
 CREATE TABLE IF NOT EXISTS GL_INVENTORY_EV (
-    BRANCH_CODE varchar(1)    NOT NULL,
+    BRANCH_CODE citext        NOT NULL,
     BOOK_YEAR   integer       NOT NULL,
     BOOK_MONTH  integer       NOT NULL,
-    ACC_NO      varchar(20)   NOT NULL,
+    ACC_NO      citext        NOT NULL,
     AMOUNT      numeric(18,2) NOT NULL DEFAULT 0,
-    USER_ID     varchar(20),
+    USER_ID     citext,
     UPDATE_DATE timestamp,
     PRIMARY KEY (BRANCH_CODE, BOOK_YEAR, BOOK_MONTH, ACC_NO)
 );
@@ -86,10 +86,10 @@ $$;
 
 -- The account branch of a login user (CS_USER.ACC_BRANCH_CODE), for the procedures the forms send
 -- no branch to.
-CREATE OR REPLACE FUNCTION GL02_USER_BRANCH(p_user_id varchar) RETURNS varchar
+CREATE OR REPLACE FUNCTION GL02_USER_BRANCH(p_user_id citext) RETURNS citext
 LANGUAGE plpgsql STABLE SET search_path FROM CURRENT AS $$
 DECLARE
-    v_branch varchar;
+    v_branch citext;
 BEGIN
     SELECT U.ACC_BRANCH_CODE INTO v_branch FROM CS_USER U WHERE U.USER_ID = p_user_id;
     IF coalesce(v_branch, '') = '' THEN
@@ -101,10 +101,10 @@ $$;
 
 -- A customer's receivable account for the year: that of its first GL10 mapping
 -- (GL_SALES_JOURNAL_MAPPING.ACC_RECEIVABLE_NO). Refuses a customer without one.
-CREATE OR REPLACE FUNCTION GL02_RECEIVABLE(p_cust_code varchar, p_year integer) RETURNS varchar
+CREATE OR REPLACE FUNCTION GL02_RECEIVABLE(p_cust_code citext, p_year integer) RETURNS citext
 LANGUAGE plpgsql STABLE SET search_path FROM CURRENT AS $$
 DECLARE
-    v_acc varchar;
+    v_acc citext;
 BEGIN
     SELECT M.ACC_RECEIVABLE_NO INTO v_acc FROM GL_SALES_JOURNAL_MAPPING M
      WHERE M.CUST_CODE = p_cust_code AND M.ACC_YEAR = p_year
@@ -121,23 +121,23 @@ $$;
 -- number already used in that book and period, an account that is not a posting account of the
 -- year's chart, and an unbalanced voucher.
 CREATE OR REPLACE FUNCTION GL02_AUTO_VOUCHER(
-    p_branch_code varchar,
+    p_branch_code citext,
     p_year        integer,
     p_month       integer,
     p_book_no     integer,
-    p_trans_no    varchar,
-    p_ref1        varchar,
-    p_desc1       varchar,
-    p_desc2       varchar,
-    p_acc_no      varchar[],
+    p_trans_no    citext,
+    p_ref1        citext,
+    p_desc1       citext,
+    p_desc2       citext,
+    p_acc_no      citext[],
     p_amount      numeric[],
     p_weight      numeric[],
-    p_user_id     varchar
+    p_user_id     citext
 ) RETURNS void
 LANGUAGE plpgsql SET search_path FROM CURRENT AS $$
 DECLARE
     v_last date := (make_date(p_year, p_month, 1) + interval '1 month - 1 day')::date;
-    v_acc  varchar;
+    v_acc  citext;
 BEGIN
     IF NOT EXISTS (SELECT 1 FROM GL_JOURNAL_TYPE B WHERE B.BOOK_NO = p_book_no) THEN
         RAISE EXCEPTION 'ไม่พบสมุดรายวัน (GL_JOURNAL_TYPE BOOK_NO %)', p_book_no;
@@ -180,8 +180,8 @@ $$;
 -- range (NULL: no bound), and their history rows (GL02D and GL02E replace what their previous run
 -- made).
 CREATE OR REPLACE FUNCTION GL02_DROP_HISTORY(
-    p_branch_code varchar, p_year integer, p_month integer, p_book_no integer,
-    p_cust_code_from varchar, p_cust_code_to varchar
+    p_branch_code citext, p_year integer, p_month integer, p_book_no integer,
+    p_cust_code_from citext, p_cust_code_to citext
 ) RETURNS void
 LANGUAGE plpgsql SET search_path FROM CURRENT AS $$
 BEGIN
@@ -212,21 +212,21 @@ $$;
 -- Each voucher is recorded in GL_SALES_JOURNAL_HISTORY. Vouchers of an earlier run for the same
 -- customers and month are replaced.
 CREATE OR REPLACE FUNCTION GL02D_EXEC(
-    p_branch_code     varchar,
+    p_branch_code     citext,
     p_acc_year        integer,
     p_acc_month       integer,
-    p_cust_code_from  varchar,
-    p_cust_code_to    varchar,
-    p_running_pattern varchar,
+    p_cust_code_from  citext,
+    p_cust_code_to    citext,
+    p_running_pattern citext,
     p_running_digit   integer,
-    p_running_begin   varchar,
-    p_user_id         varchar
+    p_running_begin   citext,
+    p_user_id         citext
 ) RETURNS void
 LANGUAGE plpgsql SET search_path FROM CURRENT AS $$
 DECLARE
     v_no    bigint;
-    v_trans varchar;
-    v_ar    varchar;
+    v_trans citext;
+    v_ar    citext;
     r       record;
 BEGIN
     PERFORM GL02_CHECK_OPEN(p_acc_year, p_acc_month);
@@ -268,7 +268,7 @@ BEGIN
 
         PERFORM GL02_AUTO_VOUCHER(p_branch_code, p_acc_year, p_acc_month, 2, v_trans, r.CUST_CODE,
                                   r.CUST_NAME, 'GL02D AUTOMATIC SALES JOURNAL',
-                                  ARRAY[v_ar]::varchar[] || r.ACCS, ARRAY[r.AMT] || r.AMTS,
+                                  ARRAY[v_ar]::citext[] || r.ACCS, ARRAY[r.AMT] || r.AMTS,
                                   ARRAY[0::numeric] || r.WTS, p_user_id);
 
         INSERT INTO GL_SALES_JOURNAL_HISTORY (ACC_YEAR, ACC_MONTH, CUST_CODE, TRANS_NO, TOTAL_WT, TOTAL_AMT,
@@ -289,13 +289,13 @@ $$;
 CREATE OR REPLACE FUNCTION GL02E_EXEC(
     p_acc_year  integer,
     p_acc_month integer,
-    p_user_id   varchar
+    p_user_id   citext
 ) RETURNS void
 LANGUAGE plpgsql SET search_path FROM CURRENT AS $$
 DECLARE
-    v_branch varchar;
+    v_branch citext;
     v_sign   integer;
-    v_ar     varchar;
+    v_ar     citext;
     r        record;
 BEGIN
     PERFORM GL02_CHECK_OPEN(p_acc_year, p_acc_month);
@@ -320,8 +320,8 @@ BEGIN
         v_ar := GL02_RECEIVABLE(r.CUST_CODE, p_acc_year);
 
         PERFORM GL02_AUTO_VOUCHER(v_branch, p_acc_year, p_acc_month, 7, r.DOC_NO, r.CUST_CODE, r.CUST_NAME,
-                                  CASE WHEN v_sign = 1 THEN 'GL02E DEBIT NOTE' ELSE 'GL02E CREDIT NOTE' END,
-                                  ARRAY[v_ar, r.ACC_NO]::varchar[],
+                                  CASE WHEN v_sign = 1 THEN 'GL02E DEBIT NOTE' ELSE 'GL02E CREDIT NOTE' END::citext,
+                                  ARRAY[v_ar, r.ACC_NO]::citext[],
                                   ARRAY[v_sign * r.TOTAL_AMT, -v_sign * r.TOTAL_AMT]::numeric[],
                                   ARRAY[0, r.TOTAL_WT]::numeric[], p_user_id);
 
@@ -341,8 +341,8 @@ $$;
 CREATE OR REPLACE FUNCTION GL02F_CHECK(
     p_acc_year  integer,
     p_acc_month integer,
-    p_user_id   varchar
-) RETURNS TABLE (VCODE varchar, VNAME varchar, ACC_NO varchar)
+    p_user_id   citext
+) RETURNS TABLE (VCODE citext, VNAME citext, ACC_NO citext)
 LANGUAGE plpgsql SET search_path FROM CURRENT AS $$
 #variable_conflict use_column
 BEGIN
@@ -353,7 +353,7 @@ BEGIN
           FROM PS_PURCHASE_SUMMARY S
          WHERE S.ACC_YEAR = p_acc_year AND S.ACC_MONTH = p_acc_month AND S.TOTAL_AMT <> 0
     ), M AS (
-        SELECT V.VCODE, nullif(trim(PM.ACC_NO), '')::varchar AS ACC_NO,
+        SELECT V.VCODE, nullif(trim(PM.ACC_NO), '')::citext AS ACC_NO,
                count(*) OVER (PARTITION BY V.VCODE) AS N
           FROM (SELECT DISTINCT P.VCODE FROM P) V
           LEFT JOIN (SELECT DISTINCT M1.VCODE, M1.ACC_NO FROM PS_PURCHASE_MAPPING M1
@@ -369,7 +369,7 @@ BEGIN
                             WHERE C.ACC_YEAR = p_acc_year AND C.ACC_NO = P.ACC_NO AND C.ACC_TYPE = '0')
     )
     SELECT B.VCODE, coalesce(V.VNAME, (SELECT max(M2.VNAME) FROM PS_PURCHASE_MAPPING M2
-                                        WHERE M2.YEAR = p_acc_year AND M2.VCODE = B.VCODE))::varchar,
+                                        WHERE M2.YEAR = p_acc_year AND M2.VCODE = B.VCODE))::citext,
            B.ACC_NO
       FROM BAD B
       LEFT JOIN PS_VENDER V ON V.VCODE = B.VCODE
@@ -384,11 +384,11 @@ $$;
 CREATE OR REPLACE FUNCTION GL02F_EXEC(
     p_acc_year  integer,
     p_acc_month integer,
-    p_user_id   varchar
+    p_user_id   citext
 ) RETURNS void
 LANGUAGE plpgsql SET search_path FROM CURRENT AS $$
 DECLARE
-    v_branch varchar;
+    v_branch citext;
     r        record;
 BEGIN
     PERFORM GL02_CHECK_OPEN(p_acc_year, p_acc_month);
@@ -411,7 +411,7 @@ BEGIN
     LOOP
         PERFORM GL02_AUTO_VOUCHER(v_branch, p_acc_year, p_acc_month, 1, r.VCODE, r.VCODE, r.VNAME,
                                   'GL02F AUTOMATIC PURCHASE JOURNAL',
-                                  r.ACCS || ARRAY[r.AP]::varchar[], r.AMTS || ARRAY[-r.AMT],
+                                  r.ACCS || ARRAY[r.AP]::citext[], r.AMTS || ARRAY[-r.AMT],
                                   ARRAY[]::numeric[], p_user_id);
     END LOOP;
 END
@@ -422,17 +422,17 @@ $$;
 CREATE OR REPLACE FUNCTION GL02EV_EXEC(
     p_acc_year  integer,
     p_acc_month integer,
-    p_user_id   varchar
-) RETURNS TABLE (ACC_NO varchar, ACC_NAME varchar, AMOUNT numeric)
+    p_user_id   citext
+) RETURNS TABLE (ACC_NO citext, ACC_NAME citext, AMOUNT numeric)
 LANGUAGE plpgsql SET search_path FROM CURRENT AS $$
 #variable_conflict use_column
 DECLARE
-    v_branch varchar;
+    v_branch citext;
 BEGIN
     PERFORM GL02_CHECK_OPEN(p_acc_year, p_acc_month);
     v_branch := GL02_USER_BRANCH(p_user_id);
     RETURN QUERY
-    SELECT A.ACC_NO, coalesce(C.ACC_NAME_THA, C.ACC_NAME_ENG)::varchar, coalesce(E.AMOUNT, V.AMOUNT, 0)::numeric
+    SELECT A.ACC_NO, coalesce(C.ACC_NAME_THA, C.ACC_NAME_ENG)::citext, coalesce(E.AMOUNT, V.AMOUNT, 0)::numeric
       FROM (SELECT V1.ACC_NO FROM IV_INVENTORY_VALUE V1
              WHERE V1.ACC_YEAR = p_acc_year AND V1.ACC_MONTH = p_acc_month
             UNION
@@ -450,12 +450,12 @@ $$;
 
 -- GL02EV save: stores (replaces) one account's amount for the branch and month.
 CREATE OR REPLACE FUNCTION GL02EV_SAVE(
-    p_branch_code varchar,
+    p_branch_code citext,
     p_book_year   integer,
     p_book_month  integer,
-    p_acc_no      varchar,
+    p_acc_no      citext,
     p_amount      numeric,
-    p_user_id     varchar
+    p_user_id     citext
 ) RETURNS void
 LANGUAGE plpgsql SET search_path FROM CURRENT AS $$
 BEGIN

@@ -8,22 +8,22 @@
 
 -- The closing flag per screen code: CLOSE_FLAG 'Y' while a closing process holds it.
 CREATE TABLE IF NOT EXISTS GL_CLOSE_FLAG (
-    SCREEN_CODE varchar(10) PRIMARY KEY,
-    CLOSE_FLAG  varchar(1),
-    USER_ID     varchar(20),
+    SCREEN_CODE citext PRIMARY KEY,
+    CLOSE_FLAG  citext,
+    USER_ID     citext,
     UPDATE_DATE timestamp
 );
 
 -- Takes the flag: out_is_ok 'Y', or 'N' when another session holds it (its row is locked by a
 -- running close) or it was left set (CLOSE_FLAG 'Y').
 CREATE OR REPLACE FUNCTION CLOSE_FLAG_LOCK(
-    p_screen_code varchar,
-    p_user_id     varchar,
-    INOUT out_is_ok varchar DEFAULT NULL
+    p_screen_code citext,
+    p_user_id     citext,
+    INOUT out_is_ok citext DEFAULT NULL
 )
 LANGUAGE plpgsql SET search_path FROM CURRENT AS $$
 DECLARE
-    v_flag varchar;
+    v_flag citext;
 BEGIN
     -- (an INSERT .. ON CONFLICT would wait for the session holding the row)
     IF NOT EXISTS (SELECT 1 FROM GL_CLOSE_FLAG F WHERE F.SCREEN_CODE = p_screen_code) THEN
@@ -44,14 +44,14 @@ $$;
 
 -- Releases the flag: out_is_ok 'Y', or 'N' when this user does not hold it.
 CREATE OR REPLACE FUNCTION CLOSE_FLAG_UNLOCK(
-    p_screen_code varchar,
-    p_user_id     varchar,
-    INOUT out_is_ok varchar DEFAULT NULL
+    p_screen_code citext,
+    p_user_id     citext,
+    INOUT out_is_ok citext DEFAULT NULL
 )
 LANGUAGE plpgsql SET search_path FROM CURRENT AS $$
 DECLARE
-    v_flag varchar;
-    v_user varchar;
+    v_flag citext;
+    v_user citext;
 BEGIN
     SELECT F.CLOSE_FLAG, F.USER_ID INTO v_flag, v_user FROM GL_CLOSE_FLAG F
      WHERE F.SCREEN_CODE = p_screen_code
@@ -71,10 +71,10 @@ $$;
 -- and every account used in the year's chart. Sets the month's column of GL_CHART_DATA (every row of
 -- the branch and year; rows are added for accounts that have none) and locks the month.
 CREATE OR REPLACE FUNCTION GL03_PROCESS_MONTHLY(
-    p_branch_code varchar,
+    p_branch_code citext,
     p_acc_year    integer,
     p_acc_month   integer,
-    p_user_id     varchar
+    p_user_id     citext
 ) RETURNS void
 LANGUAGE plpgsql SET search_path FROM CURRENT AS $$
 DECLARE
@@ -143,10 +143,10 @@ $$;
 -- already there are kept) and sets next year's AC00 of every account of the year's chart for the
 -- branch to its closing balance (rows are added where missing; their months are left as they are).
 CREATE OR REPLACE FUNCTION GL06_PROCESS_YEARLY(
-    p_branch_code varchar,
+    p_branch_code citext,
     p_acc_year    integer,
     p_acc_month   integer,
-    p_user_id     varchar
+    p_user_id     citext
 ) RETURNS void
 LANGUAGE plpgsql SET search_path FROM CURRENT AS $$
 BEGIN

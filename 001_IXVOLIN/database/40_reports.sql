@@ -29,8 +29,8 @@
 -- months 1 .. emonth. One row per account having a GL_CHART_DATA row or a journal line.
 -- Its body names the other schema's GL05_FIGURES, which the first schema loaded does not hold yet.
 SET check_function_bodies = off;
-CREATE OR REPLACE FUNCTION GL05_FIGURES(p_year integer, p_bmonth integer, p_emonth integer, p_branch varchar)
-RETURNS TABLE (acc_no varchar, open_amt numeric, pre_net numeric, cur_dr numeric, cur_cr numeric,
+CREATE OR REPLACE FUNCTION GL05_FIGURES(p_year integer, p_bmonth integer, p_emonth integer, p_branch citext)
+RETURNS TABLE (acc_no citext, open_amt numeric, pre_net numeric, cur_dr numeric, cur_cr numeric,
                ytd_dr numeric, ytd_cr numeric)
 LANGUAGE sql STABLE SET search_path FROM CURRENT AS $$
     WITH D AS (
@@ -55,7 +55,7 @@ LANGUAGE sql STABLE SET search_path FROM CURRENT AS $$
            AND (coalesce(p_branch, '') IN ('', 'A') OR I.BRANCH_CODE = p_branch)
          GROUP BY I.ACC_NO
     ), F AS (
-        SELECT coalesce(D.ACC_NO, J.ACC_NO)::varchar AS ACC_NO,
+        SELECT coalesce(D.ACC_NO, J.ACC_NO)::citext AS ACC_NO,
                coalesce(D.AC00, 0.00) AS OPEN_AMT, coalesce(J.PRE_NET, 0.00) AS PRE_NET, coalesce(J.CUR_DR, 0.00) AS CUR_DR,
                coalesce(J.CUR_CR, 0.00) AS CUR_CR, coalesce(J.YTD_DR, 0.00) AS YTD_DR, coalesce(J.YTD_CR, 0.00) AS YTD_CR
           FROM D FULL JOIN J ON J.ACC_NO = D.ACC_NO
@@ -77,8 +77,8 @@ RESET check_function_bodies;
 --   BAL_DR_AMT  closing balance BEGIN_AMT + CUR_DR_AMT - CUR_CR_AMT when on the debit side, else 0
 --   BAL_CR_AMT  that closing balance, as a positive amount, when on the credit side, else 0
 -- So BEGIN + CUR_DR - CUR_CR = BAL_DR - BAL_CR, and AC00 + IN_DR - IN_CR = the same closing balance.
-CREATE OR REPLACE FUNCTION GL05A_SELECT(bmonth integer, emonth integer, year integer, branch_code varchar)
-RETURNS TABLE (acc_no varchar, acc_name_tha varchar, acc_name_eng varchar, begin_amt numeric,
+CREATE OR REPLACE FUNCTION GL05A_SELECT(bmonth integer, emonth integer, year integer, branch_code citext)
+RETURNS TABLE (acc_no citext, acc_name_tha citext, acc_name_eng citext, begin_amt numeric,
                cur_dr_amt numeric, cur_cr_amt numeric, in_dr_amt numeric, in_cr_amt numeric,
                bal_dr_amt numeric, bal_cr_amt numeric)
 LANGUAGE sql STABLE SET search_path FROM CURRENT AS $$
@@ -122,15 +122,15 @@ $$;
 -- '-PL' (a part without chart lines: its last digit + '-PL'). ACC_TYPE '0', credit side (profit
 -- positive).
 CREATE OR REPLACE FUNCTION GL05_STATEMENT(p_year integer, p_bmonth integer, p_emonth integer,
-                                          p_branch varchar, p_parts varchar[], p_profit_part integer)
-RETURNS TABLE (acc_no varchar, acc_name_tha varchar, acc_name_eng varchar, acc_type varchar,
+                                          p_branch citext, p_parts citext[], p_profit_part integer)
+RETURNS TABLE (acc_no citext, acc_name_tha citext, acc_name_eng citext, acc_type citext,
                this_col1 numeric, this_col2 numeric, prev_col1 numeric, prev_col2 numeric)
 LANGUAGE plpgsql STABLE SET search_path FROM CURRENT AS $$
 #variable_conflict use_column
 DECLARE
     r         record;
     part      integer;
-    last_post varchar;
+    last_post citext;
     lvl       integer;
     sgn       integer;
     n         integer;
@@ -236,47 +236,47 @@ $$;
 -- Balance sheet: part 1 assets (1), part 2 liabilities and owners' equity (2, 3) with the net
 -- profit (loss) of the revenue/expense accounts. THIS_COL2/PREV_COL2 are the balances at the end of
 -- emonth (this year / last year); THIS_COL1/PREV_COL1 the movements of the period.
-CREATE OR REPLACE FUNCTION GL05B_SELECT(bmonth integer, emonth integer, year integer, branch_code varchar)
-RETURNS TABLE (acc_no varchar, acc_name_tha varchar, acc_name_eng varchar, acc_type varchar,
+CREATE OR REPLACE FUNCTION GL05B_SELECT(bmonth integer, emonth integer, year integer, branch_code citext)
+RETURNS TABLE (acc_no citext, acc_name_tha citext, acc_name_eng citext, acc_type citext,
                this_col1 numeric, this_col2 numeric, prev_col1 numeric, prev_col2 numeric)
 LANGUAGE sql STABLE SET search_path FROM CURRENT AS $$
-    SELECT * FROM GL05_STATEMENT($3, $1, $2, $4, ARRAY['1', '23']::varchar[], 2)
+    SELECT * FROM GL05_STATEMENT($3, $1, $2, $4, ARRAY['1', '23']::citext[], 2)
 $$;
 
 -- Income statement: revenue, cost of production, selling and administrative expenses, other
 -- income and expenses (4..7) as one part; the chart's closing total line gives the net profit.
 -- THIS_COL1/PREV_COL1 the period (this year / last year), THIS_COL2/PREV_COL2 the balance at the
 -- end of emonth (AC00 + the year to date).
-CREATE OR REPLACE FUNCTION GL05C_SELECT(bmonth integer, emonth integer, year integer, branch_code varchar)
-RETURNS TABLE (acc_no varchar, acc_name_tha varchar, acc_name_eng varchar, acc_type varchar,
+CREATE OR REPLACE FUNCTION GL05C_SELECT(bmonth integer, emonth integer, year integer, branch_code citext)
+RETURNS TABLE (acc_no citext, acc_name_tha citext, acc_name_eng citext, acc_type citext,
                this_col1 numeric, this_col2 numeric, prev_col1 numeric, prev_col2 numeric)
 LANGUAGE sql STABLE SET search_path FROM CURRENT AS $$
-    SELECT * FROM GL05_STATEMENT($3, $1, $2, $4, ARRAY['4567']::varchar[], 0)
+    SELECT * FROM GL05_STATEMENT($3, $1, $2, $4, ARRAY['4567']::citext[], 0)
 $$;
 
 -- Cost of production statement: the cost of production accounts (5). Columns as GL05C.
-CREATE OR REPLACE FUNCTION GL05D_SELECT(bmonth integer, emonth integer, year integer, branch_code varchar)
-RETURNS TABLE (acc_no varchar, acc_name_tha varchar, acc_name_eng varchar, acc_type varchar,
+CREATE OR REPLACE FUNCTION GL05D_SELECT(bmonth integer, emonth integer, year integer, branch_code citext)
+RETURNS TABLE (acc_no citext, acc_name_tha citext, acc_name_eng citext, acc_type citext,
                this_col1 numeric, this_col2 numeric, prev_col1 numeric, prev_col2 numeric)
 LANGUAGE sql STABLE SET search_path FROM CURRENT AS $$
-    SELECT * FROM GL05_STATEMENT($3, $1, $2, $4, ARRAY['5']::varchar[], 0)
+    SELECT * FROM GL05_STATEMENT($3, $1, $2, $4, ARRAY['5']::citext[], 0)
 $$;
 
 -- Selling and administrative expenses statement: the accounts of 6. Columns as GL05C.
-CREATE OR REPLACE FUNCTION GL05E_SELECT(bmonth integer, emonth integer, year integer, branch_code varchar)
-RETURNS TABLE (acc_no varchar, acc_name_tha varchar, acc_name_eng varchar, acc_type varchar,
+CREATE OR REPLACE FUNCTION GL05E_SELECT(bmonth integer, emonth integer, year integer, branch_code citext)
+RETURNS TABLE (acc_no citext, acc_name_tha citext, acc_name_eng citext, acc_type citext,
                this_col1 numeric, this_col2 numeric, prev_col1 numeric, prev_col2 numeric)
 LANGUAGE sql STABLE SET search_path FROM CURRENT AS $$
-    SELECT * FROM GL05_STATEMENT($3, $1, $2, $4, ARRAY['6']::varchar[], 0)
+    SELECT * FROM GL05_STATEMENT($3, $1, $2, $4, ARRAY['6']::citext[], 0)
 $$;
 
 -- Retained earnings statement: the owners' equity lines (3) and the net profit (loss) of the
 -- revenue/expense accounts. THIS_COL1 = the period's change (the period's profit on its line), THIS_COL2
 -- = the balance at the end of emonth (the profit line: AC00 + the year to date); the balance brought
 -- forward of a line is THIS_COL2 - THIS_COL1. PREV_* the same for last year.
-CREATE OR REPLACE FUNCTION GL05F_SELECT(bmonth integer, emonth integer, year integer, branch_code varchar)
-RETURNS TABLE (acc_no varchar, acc_name_tha varchar, acc_name_eng varchar, acc_type varchar,
+CREATE OR REPLACE FUNCTION GL05F_SELECT(bmonth integer, emonth integer, year integer, branch_code citext)
+RETURNS TABLE (acc_no citext, acc_name_tha citext, acc_name_eng citext, acc_type citext,
                this_col1 numeric, this_col2 numeric, prev_col1 numeric, prev_col2 numeric)
 LANGUAGE sql STABLE SET search_path FROM CURRENT AS $$
-    SELECT * FROM GL05_STATEMENT($3, $1, $2, $4, ARRAY['3']::varchar[], 1)
+    SELECT * FROM GL05_STATEMENT($3, $1, $2, $4, ARRAY['3']::citext[], 1)
 $$;

@@ -132,6 +132,24 @@ Public Class JournalTests
     End Sub
 
     <Fact>
+    Public Sub EditFindsTheVoucherTypedInAnotherLetterCase()
+        Setup(2044, 4)
+        Voucher(2044, 4, "JV-0001", "51101", "1", 70D, "52101", "2", 70D)
+        Dim found As String = ""
+        Ui.Run(Sub()
+                   Dim screen = OpenJournal("U")
+                   Try
+                       Type(screen, screen.TbxTRANS_NO, "jv-0001")
+                       found = screen.TbxTRANS_NO.Text & " " & screen.LueACNo2.Text & " " & screen.TbxAmount2.Text
+                   Finally
+                       screen.Close()
+                   End Try
+               End Sub)
+        Assert.Empty(Ui.Messages)
+        Assert.Equal("JV-0001 52101 70.00", found)
+    End Sub
+
+    <Fact>
     Public Sub DeleteRemovesTheVoucherButNotInALockedMonth()
         Setup(2047, 7)
         Voucher(2047, 7, "GJ4701", "51101", "1", 10D, "52101", "2", 10D)
