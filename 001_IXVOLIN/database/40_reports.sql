@@ -55,7 +55,7 @@ LANGUAGE sql STABLE SET search_path FROM CURRENT AS $$
            AND (coalesce(p_branch, '') IN ('', 'A') OR I.BRANCH_CODE = p_branch)
          GROUP BY I.ACC_NO
     ), F AS (
-        SELECT coalesce(D.ACC_NO, J.ACC_NO)::citext AS ACC_NO,
+        SELECT coalesce(D.ACC_NO, J.ACC_NO) AS ACC_NO,
                coalesce(D.AC00, 0.00) AS OPEN_AMT, coalesce(J.PRE_NET, 0.00) AS PRE_NET, coalesce(J.CUR_DR, 0.00) AS CUR_DR,
                coalesce(J.CUR_CR, 0.00) AS CUR_CR, coalesce(J.YTD_DR, 0.00) AS YTD_DR, coalesce(J.YTD_CR, 0.00) AS YTD_CR
           FROM D FULL JOIN J ON J.ACC_NO = D.ACC_NO

@@ -428,6 +428,7 @@ namespace DevExpress.XtraEditors
             if (Appearance.Options.UseBackColor)
                 using (var brush = new SolidBrush(Appearance.BackColor)) e.Graphics.FillRectangle(brush, ClientRectangle);
         }
+
         public new BorderStyles BorderStyle { get; set; } = BorderStyles.Default;
 
         // None and Vertical keep the designer's width; Default and Horizontal grow with the text.

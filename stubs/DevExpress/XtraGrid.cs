@@ -100,15 +100,8 @@ namespace DevExpress.XtraGrid
 
         internal ColumnView View => mainView as ColumnView;
 
-        // The bound rows; a DataSet table named by DataMember may be added after DataSource is set.
-        internal DataView List
-        {
-            get
-            {
-                if (list == null && dataSource != null && ResolveList() != null) Bind();
-                return list;
-            }
-        }
+        // The bound rows (a DataSet table added after DataSource is set is bound by TablesChanged).
+        internal DataView List => list;
 
         // A designer may end the DataSet's initialization, which adds its tables, after the grid's.
         private void TablesChanged(object sender, CollectionChangeEventArgs e) { Bind(); }

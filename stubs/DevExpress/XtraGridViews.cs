@@ -91,7 +91,7 @@ namespace DevExpress.XtraGrid.Views.Base
 
         public int FocusedRowHandle
         {
-            get { _ = List; return focused; }
+            get => focused;
             set
             {
                 SetFocus(value >= 0 && value < RowCount ? value : GridControl.InvalidRowHandle);
