@@ -19,9 +19,15 @@ Module Configuration
     Public Function ConfigLoader(ByVal inipath As String) As ArrayList
         Dim m_HostEntry As System.Net.IPHostEntry = System.Net.Dns.GetHostEntry(System.Environment.MachineName)
         Dim aryIPAddress() As System.Net.IPAddress = m_HostEntry.AddressList
-        ' Only the first address the DNS lookup returns is compared against the configured
-        ' prefixes.
+        ' The first non-loopback IPv4 address the DNS lookup returns is compared against the
+        ' configured prefixes; the first address is used when there is none.
         Dim m_strIPAddress As String = aryIPAddress(0).ToString()
+        For Each addr As System.Net.IPAddress In aryIPAddress
+            If addr.AddressFamily = System.Net.Sockets.AddressFamily.InterNetwork AndAlso Not System.Net.IPAddress.IsLoopback(addr) Then
+                m_strIPAddress = addr.ToString()
+                Exit For
+            End If
+        Next
         Dim m_Array As New ArrayList
         Dim objIni As IniFile = New IniFile(inipath)
         Dim tmpArray As New ArrayList
@@ -48,7 +54,7 @@ Module Configuration
         Dim _dbindex As Integer = 0
         Dim sbstring As String
         For i As Integer = 0 To tmpArray.Count - 1
-            sbstring = m_strIPAddress.Substring(0, tmpArray.Item(i).ToString.Length)
+            sbstring = m_strIPAddress.Substring(0, Math.Min(m_strIPAddress.Length, tmpArray.Item(i).ToString.Length))
 
             If String.Compare(tmpArray.Item(i).ToString, sbstring) = 0 Then
                 ' Stores the 1-based section number, so it can be fed straight back into the
