@@ -74,9 +74,6 @@ Public Class GL00
         'Global ACC_MONTH, ACC_YEAR เปลี่ยนค่า
         'Form main menu ใส่ AcMonthYear
 
-        ACC_MONTH = Val(TbxNewMonth.Text)
-        ACC_YEAR = Val(TbxNewYear.Text)
-
         Try
             sqlconn.Open()
 
@@ -98,9 +95,13 @@ Public Class GL00
 
         Catch ex As Exception
             MsgBox(ex.Message)
+            Exit Sub
         Finally
             sqlconn.Close()
         End Try
+
+        ACC_MONTH = Val(TbxNewMonth.Text)
+        ACC_YEAR = Val(TbxNewYear.Text)
 
 
         MainMenu.AcMonthYear1.LblMonth.Text = ACC_MONTH
