@@ -169,9 +169,9 @@ Partial Public Class GL02A
             End If
         End If
 
-        ' Val takes the leading number, so an empty or non-numeric day counts as 0 and passes. The
+        ' Val takes the leading number, so an empty or non-numeric day counts as 0 and is rejected. The
         ' limit follows the accounting month, e.g. month 2 of a non-leap year allows up to 28.
-        If Val(TbxBOOK_DATE.Text) > Date.DaysInMonth(ACC_YEAR, ACC_MONTH) Then
+        If Val(TbxBOOK_DATE.Text) < 1 Or Val(TbxBOOK_DATE.Text) > Date.DaysInMonth(ACC_YEAR, ACC_MONTH) Then
             MsgBox("กรุณากรอกวันให้ถูกต้อง")
             TbxBOOK_DATE.Focus()
             Return Success
@@ -179,9 +179,11 @@ Partial Public Class GL02A
 
         If TbxREF2.Text.Trim <> "" Then
             ' REF2 is read as a two-digit day followed by "/MM/yyyy" of the accounting period.
-            ' Because the two tests are joined by And, the value is rejected only when the day is
-            ' too large and the suffix also differs from the period.
-            If Val(TbxREF2.Text.Substring(0, 2)) > Date.DaysInMonth(ACC_YEAR, ACC_MONTH) And _
+            ' The value is rejected when it is too short, when the day is out of range, or when
+            ' the suffix differs from the period.
+            If TbxREF2.Text.Length < 2 OrElse _
+                Val(TbxREF2.Text.Substring(0, 2)) < 1 OrElse _
+                Val(TbxREF2.Text.Substring(0, 2)) > Date.DaysInMonth(ACC_YEAR, ACC_MONTH) OrElse _
                 TbxREF2.Text.Substring(2, TbxREF2.Text.Length - 2) <> ("/" & ACC_MONTH.ToString("00") & "/" & ACC_YEAR.ToString) Then
                 MsgBox("กรุณากรอกวันที่ให้ถูกต้อง")
                 TbxREF2.Focus()
