@@ -189,6 +189,7 @@ Partial Public Class GL02A
         Else
             MsgBox("ยังไม่ได้เลือกสมุด")
             Me.Close()
+            Exit Sub
         End If
         ClearForm()
         Dim sqlcmd As SqlCommand
