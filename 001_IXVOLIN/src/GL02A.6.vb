@@ -210,12 +210,13 @@ Partial Public Class GL02A
                 ' failing row.
                 trans.Rollback()
                 MsgBox(ex.Message)
+                Exit Sub
             Finally
                 sqlconn.Close()
             End Try
 
-            ' This is reached after a commit and after a caught error alike, so the form is
-            ' cleared in both cases. Only the validation exits above skip it.
+            ' This is reached only after a commit, so the form is cleared only then. The
+            ' validation exits and a caught error above skip it.
             ClearForm()
             GetLastTransNo()
             Me.TbxTRANS_NO.Focus()
@@ -319,7 +320,13 @@ Partial Public Class GL02A
         paramFields.Add(ParameterFields(5))
 
         Me.CrystalReportViewer1.ParameterFieldInfo = paramFields
+        Dim OldReport As ReportDocument = TryCast(Me.CrystalReportViewer1.ReportSource, ReportDocument)
         Me.CrystalReportViewer1.ReportSource = MyReport
+        If OldReport IsNot Nothing AndAlso OldReport IsNot MyReport Then
+            OldReport.Close()
+            OldReport.Dispose()
+        End If
+        cryRpt.Dispose()
 
     End Sub
 

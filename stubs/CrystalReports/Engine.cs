@@ -26,6 +26,13 @@ namespace CrystalDecisions.CrystalReports.Engine
             parameterValues[name] = value;
         }
 
+        // Closes the report: the parameter values it holds are dropped.
+        public void Close()
+        {
+            parameterNames.Clear();
+            parameterValues.Clear();
+        }
+
         // Checks the report's tables against their database; a report without a layout has no tables.
         public void VerifyDatabase()
         {
