@@ -63,7 +63,9 @@ Public Class GL02D
 
     Private Sub clearControl()
         tbxCustCodeFrom.Text = ""
+        tbxCustNameFrom.Text = ""
         tbxCustCodeTo.Text = ""
+        tbxCustNameTo.Text = ""
         tbxPattern.Text = ""
         ' 1 is the spin editor's minimum.
         spinDigit.Value = 1
@@ -121,6 +123,7 @@ Public Class GL02D
                 tbxCustNameFrom.Text = reader("CUST_NAME").ToString
             Else
                 MsgBox("ไม่พบ CUSTOMER นี้ ในระบบ")
+                tbxCustNameFrom.Text = ""
                 ' Focus goes back to the code box so the unknown code can be corrected.
                 tbxCustCodeFrom.Focus()
             End If
@@ -146,6 +149,7 @@ Public Class GL02D
                 tbxCustNameTo.Text = reader("CUST_NAME").ToString
             Else
                 MsgBox("ไม่พบ CUSTOMER นี้ ในระบบ")
+                tbxCustNameTo.Text = ""
                 tbxCustCodeTo.Focus()
             End If
         Catch ex As Exception
