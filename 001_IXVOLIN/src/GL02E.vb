@@ -31,6 +31,8 @@ Public Class GL02E
     Private Sub clearControl()
         tbxCustCodeFrom.Text = ""
         tbxCustCodeTo.Text = ""
+        tbxCustNameFrom.Text = ""
+        tbxCustNameTo.Text = ""
 
         tbxPattern.Text = ""
         ' 1 is spinDigit's minimum value.
@@ -139,9 +141,9 @@ Public Class GL02E
             If sqlRD.Read Then
                 tbxCustNameFrom.Text = sqlRD("CUST_NAME").ToString
             Else
+                tbxCustNameFrom.Text = ""
                 MsgBox("ไม่พบ CUSTOMER นี้ ในระบบ")
-                ' An unknown code sends focus back to the code box and leaves the name box
-                ' unchanged.
+                ' An unknown code blanks the name box and sends focus back to the code box.
                 tbxCustCodeFrom.Focus()
                 Exit Sub
             End If
@@ -172,6 +174,7 @@ Public Class GL02E
             If sqlRD.Read Then
                 tbxCustNameTo.Text = sqlRD("CUST_NAME").ToString
             Else
+                tbxCustNameTo.Text = ""
                 MsgBox("ไม่พบ CUSTOMER นี้ ในระบบ")
                 tbxCustCodeTo.Focus()
                 Exit Sub
