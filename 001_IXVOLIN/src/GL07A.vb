@@ -328,10 +328,11 @@ Public Class GL07A
                                 " 	ACC_DESC2 = @ACC_DESC2, " & _
                                 " 	USER_ID = @USER_ID, " & _
                                 " 	UPDATE_DATE = getdate() " & _
-                                " where	ACC_NO = @ACC_NO "
+                                " where	ACC_NO = @ACC_NO and ACC_YEAR = @ACC_YEAR "
 
 
             MyCom.Parameters.AddWithValue("@ACC_NO", TbxCH_ACNO.Text)
+            MyCom.Parameters.AddWithValue("@ACC_YEAR", ACC_YEAR)
             MyCom.Parameters.AddWithValue("@ACC_NAME_THA", TbxCH_NA1.Text)
             MyCom.Parameters.AddWithValue("@ACC_NAME_ENG", TbxCH_NA2.Text)
             MyCom.Parameters.AddWithValue("@ACC_TYPE", TbxCH_TY.Text)
@@ -472,6 +473,7 @@ Public Class GL07A
 
         Catch ex As Exception
             MsgBox(ex.Message)
+            Exit Sub
 
         Finally
             sqlconn.Close()
