@@ -250,7 +250,7 @@ Partial Class GL07C
         Me.TbxCH_AC00.Name = "TbxCH_AC00"
         Me.TbxCH_AC00.Properties.LookAndFeel.SkinName = "Money Twins 2"
         Me.TbxCH_AC00.Properties.LookAndFeel.UseDefaultLookAndFeel = False
-        Me.TbxCH_AC00.Properties.Mask.EditMask = "[1-9][0-9]{3}"
+        Me.TbxCH_AC00.Properties.Mask.EditMask = "-?[0-9]+(\.[0-9]+)?"
         Me.TbxCH_AC00.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.RegEx
         Me.TbxCH_AC00.Size = New System.Drawing.Size(124, 20)
         Me.TbxCH_AC00.TabIndex = 23
