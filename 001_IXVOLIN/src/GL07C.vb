@@ -119,6 +119,8 @@ Public Class GL07C
         Catch ex As Exception
             MsgBox(ex.Message)
             Return False
+        Finally
+            sqlconn.Close()
         End Try
 
     End Function
@@ -185,7 +187,10 @@ Public Class GL07C
             sqlcom.Parameters.AddWithValue("@USER_ID", LoginUser)
             sqlcom.Parameters.AddWithValue("@ACC_YEAR", ACC_YEAR.ToString)
             sqlcom.Parameters.AddWithValue("@BRANCH_CODE", CF_ACC_BRANCH_CODE.ToString)
-            sqlcom.ExecuteNonQuery()
+            If sqlcom.ExecuteNonQuery() = 0 Then
+                MsgBox("ไม่พบข้อมูลของเลขที่บัญชีนี้ สำหรับปีและสาขาปัจจุบัน")
+                Exit Sub
+            End If
             MsgBox("บันทึกข้อมูลเรียบร้อยแล้ว")
             CompletedSaving = True
         Catch ex As Exception
