@@ -218,9 +218,12 @@ Public Class GL09B
             cmd.Parameters.AddWithValue("@DISPLAY3", TbxDISPLAY3.Text)
             cmd.Parameters.AddWithValue("@USER_ID", LoginUser)
 
-            cmd.ExecuteNonQuery()
-            MsgBox("บันทึกข้อมูลเรียบร้อยแล้ว")
-            status = True
+            If cmd.ExecuteNonQuery() > 0 Then
+                MsgBox("บันทึกข้อมูลเรียบร้อยแล้ว")
+                status = True
+            Else
+                MsgBox("ไม่พบสมุดเลขที่ " & TbxBK_NO.Text & " ในระบบ")
+            End If
         Catch ex As Exception
             MsgBox(ex.Message)
         Finally
