@@ -126,7 +126,12 @@ Public Class GL17F
             rptdoc.SetParameterValue("YEAR", TbxYear.Text.Trim)
             rptdoc.SetParameterValue("EMONTH", TbxMonthTo.Text.Trim)
             rptdoc.SetParameterValue("BMONTH", TbxMonthFrom.Text.Trim)
+            Dim prevDoc As ReportDocument = TryCast(CrystalReportViewer1.ReportSource, ReportDocument)
             CrystalReportViewer1.ReportSource = rptdoc
+            If prevDoc IsNot Nothing Then
+                prevDoc.Close()
+                prevDoc.Dispose()
+            End If
 
         Catch ex As Exception
             MsgBox(ex.Message)
