@@ -109,7 +109,12 @@ Public Class GL18A
 
             report.SetParameterValue("@LANG", Me.RdoLang.EditValue)
 
+            Dim oldReport As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(Me.CrystalReportViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
             Me.CrystalReportViewer1.ReportSource = report
+            If oldReport IsNot Nothing Then
+                oldReport.Close()
+                oldReport.Dispose()
+            End If
 
         Catch ex As Exception
             MsgBox(ex.Message)
