@@ -47,17 +47,19 @@ Public Class GLLOCK
         Me.sqlconn.ConnectionString = Configuration.GetSqlConnString
         Me.sqlconn.Open()
         Dim year As String = ""
-        Dim cmd As SqlCommand = Me.sqlconn.CreateCommand()
-        cmd.CommandText = "select DISTINCT LOCK_YEAR from GL_YEARMONTH_LOCK ORDER BY LOCK_YEAR ASC"
-        Dim dr As SqlDataReader = cmd.ExecuteReader()
+        Try
+            Dim cmd As SqlCommand = Me.sqlconn.CreateCommand()
+            cmd.CommandText = "select DISTINCT LOCK_YEAR from GL_YEARMONTH_LOCK ORDER BY LOCK_YEAR ASC"
+            Dim dr As SqlDataReader = cmd.ExecuteReader()
 
-        ' The rows come back in ascending order, so the last one read is the highest year. An
-        ' empty table leaves the empty string.
-        While dr.Read
-            year = dr(0)
-        End While
-
-        Me.sqlconn.Close()
+            ' The rows come back in ascending order, so the last one read is the highest year. An
+            ' empty table leaves the empty string.
+            While dr.Read
+                year = dr(0)
+            End While
+        Finally
+            Me.sqlconn.Close()
+        End Try
         Return year
     End Function
     ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
@@ -332,9 +334,9 @@ Public Class GLLOCK
 
     ''' <summary>
     ''' Compares the box with the stored state for one month and returns one summary line. Each
-    ''' ElseIf queries the database again, so a month can cost up to three lookups. Unchecking a
-    ''' month that has no row writes nothing. An unlock keeps the row with a NULL flag, so that
-    ''' month later reads as 2.
+    ''' ElseIf queries the database again, and a lock, unlock or insert is read back, so a month can
+    ''' cost up to four lookups. Unchecking a month that has no row writes nothing. An unlock keeps
+    ''' the row with a NULL flag, so that month later reads as 2.
     ''' </summary>
     Private Function doQuery(ByVal checkCtrl As DevExpress.XtraEditors.CheckEdit, ByVal monthVal As Integer, ByVal yearVal As String) As String
         Dim msg As String = String.Empty
@@ -344,15 +346,21 @@ Public Class GLLOCK
                 msg = "เดือน : " & monthVal & " ไม่มีการเปลี่ยนแปลงใดๆ " & vbNewLine
             ElseIf (checkStatus(monthVal, yearVal) = 2) Then
                 Me.updateToLock(monthVal, yearVal)
-                msg = "เดือน : " & monthVal & " เปลี่ยนสู่สถานะล็อค" & vbNewLine
+                If Me.checkStatus(monthVal, yearVal) = 1 Then
+                    msg = "เดือน : " & monthVal & " เปลี่ยนสู่สถานะล็อค" & vbNewLine
+                End If
             ElseIf (checkStatus(monthVal, yearVal) = 3) Then
                 Me.insertNew(monthVal, yearVal)
-                msg = "เดือน : " & monthVal & " เพิ่มใหม่ลงในระบบ" & vbNewLine
+                If Me.checkStatus(monthVal, yearVal) = 1 Then
+                    msg = "เดือน : " & monthVal & " เพิ่มใหม่ลงในระบบ" & vbNewLine
+                End If
             End If
         Else
             If Me.checkStatus(monthVal, yearVal) = 1 Then
                 Me.updateToNull(monthVal, yearVal)
-                msg = "เดือน : " & monthVal & " เปลี่ยนสู่สถานะปลดล็อค" & vbNewLine
+                If Me.checkStatus(monthVal, yearVal) = 2 Then
+                    msg = "เดือน : " & monthVal & " เปลี่ยนสู่สถานะปลดล็อค" & vbNewLine
+                End If
             ElseIf Me.checkStatus(monthVal, yearVal) = 2 Then
                 msg = "เดือน : " & monthVal & " ไม่มีการเปลี่ยนแปลงใดๆ " & vbNewLine
             ElseIf Me.checkStatus(monthVal, yearVal) = 3 Then
