@@ -183,8 +183,8 @@ Public Class ReportCtl
             myTable.ApplyLogOnInfo(myTableLogonInfo)
 
             ' Tables whose name contains "proc" in any case get the database name and ".dbo." put
-            ' in front of their location, so "X" becomes "DB.dbo.X".
-            If myTable.Name.IndexOf("proc", StringComparison.OrdinalIgnoreCase) > -1 Then
+            ' in front of their location unless it is already there, so "X" becomes "DB.dbo.X".
+            If myTable.Name.IndexOf("proc", StringComparison.OrdinalIgnoreCase) > -1 AndAlso Not myTable.Location.StartsWith(myConnectionInfo.DatabaseName + ".dbo.", StringComparison.OrdinalIgnoreCase) Then
                 myTable.Location = myConnectionInfo.DatabaseName + ".dbo." + myTable.Location
             End If
 
