@@ -140,7 +140,12 @@ Public Class GL17A
             rptView.SetParameterValue("EMONTH", TbxMonthTo.Text.Trim())
             rptView.SetParameterValue("BMONTH", TbxMonthFrom.Text.Trim())
 
+            Dim oldReport As ReportDocument = TryCast(CrystalReportViewer1.ReportSource, ReportDocument)
             CrystalReportViewer1.ReportSource = rptView
+            If oldReport IsNot Nothing Then
+                oldReport.Close()
+                oldReport.Dispose()
+            End If
 
 
         Catch ex As Exception

@@ -90,7 +90,12 @@ Public Class GL18B
             Next
             r.SetParameterValue("@LANG", RdoLang.EditValue)
             r.SetParameterValue("@BRANCHCODE", TbxBranchCode.EditValue)
+            Dim oldReport As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(Me.CrystalReportViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
             Me.CrystalReportViewer1.ReportSource = r
+            If oldReport IsNot Nothing Then
+                oldReport.Close()
+                oldReport.Dispose()
+            End If
         Catch ex As Exception
             MsgBox(ex.Message)
         Finally
