@@ -93,8 +93,12 @@ Public Class AutoJournalTests
         Ui.Run(Sub()
                    Dim screen = Menu.Open(Of GL02D)(Menu.Main.navGL02D)
                    Try
+                       Ui.Type(screen.tbxCustCodeFrom, "TCD1")
+                       Ui.Type(screen.tbxCustCodeTo, "TCD4")
+                       ' An unknown code replaces the found one: its name must not stay behind.
                        Ui.Type(screen.tbxCustCodeFrom, "TCZZ")
-                       Ui.Type(screen.tbxPattern, "")
+                       Ui.Type(screen.tbxPattern, "TCS")
+                       Ui.Click(screen.btnExecute)
                        Ui.Type(screen.tbxCustCodeFrom, "TCD1")
                        Ui.Type(screen.tbxCustCodeTo, "TCD4")
                        Ui.Type(screen.tbxPattern, "")
@@ -106,11 +110,11 @@ Public Class AutoJournalTests
                        screen.Close()
                    End Try
                End Sub)
-        Assert.Equal(3, Ui.Messages.Count)
-        Assert.Equal("ไม่พบ CUSTOMER นี้ ในระบบ", Ui.Messages(0))
-        Assert.Equal("ต้องกรอกรูปแบบการสร้างรหัส.", Ui.Messages(1))
+        Assert.Equal(5, Ui.Messages.Count)
+        ' The click on Execute leaves the unknown code's box once more.
+        Assert.Equal({"ไม่พบ CUSTOMER นี้ ในระบบ", "ไม่พบ CUSTOMER นี้ ในระบบ", "ต้องกรอกข้อมูลรหัสลูกค้าเริ่มต้น.", "ต้องกรอกรูปแบบการสร้างรหัส."}, Ui.Messages.Take(4).ToArray())
         Assert.True(enabledAfterCheck)
-        Assert.Contains("ไม่พบบัญชีลูกหนี้ของลูกค้า TCD4 ปี 2051", Ui.Messages(2))
+        Assert.Contains("ไม่พบบัญชีลูกหนี้ของลูกค้า TCD4 ปี 2051", Ui.Messages(4))
         Assert.Empty(Items(2051, 2))
         Assert.Equal(0, CInt(Db.Scalar("SELECT count(*) FROM GL_SALES_JOURNAL_HISTORY WHERE ACC_YEAR = 2051")))
     End Sub

@@ -18,7 +18,10 @@ Public Class ConfigurationTests
 
     <Fact>
     Public Sub ConfigLoaderPicksTheSectionMatchingThisMachine()
-        Dim address As String = System.Net.Dns.GetHostEntry(Environment.MachineName).AddressList(0).ToString()
+        ' The program compares the first IPv4 address that is not a loopback one, else the first address.
+        Dim addresses = System.Net.Dns.GetHostEntry(Environment.MachineName).AddressList
+        Dim address As String = addresses.Where(Function(a) a.AddressFamily = Net.Sockets.AddressFamily.InterNetwork AndAlso Not Net.IPAddress.IsLoopback(a)).
+            DefaultIfEmpty(addresses(0)).First().ToString()
         Dim prefix As String = address.Substring(0, address.LastIndexOf("."c))
         Dim path = WriteIni("[GENERAL]" & vbCrLf & "DATABASE_COUNT=1" & vbCrLf & "AUTO_SELECT_SERVER=TRUE" & vbCrLf &
                             "[database_01]" & vbCrLf & "DESCRIPTION = Main books" & vbCrLf & "IPFORMAT=" & prefix & vbCrLf &
@@ -30,6 +33,11 @@ Public Class ConfigurationTests
         Assert.Equal("LORROZA_ACCOUNT", Configuration.CFDatabase)
         Assert.Equal("u", Configuration.CFUser)
         Assert.Equal("p", Configuration.CFPasswd)
+
+        ' A prefix longer than the address matches nothing.
+        path = WriteIni("[GENERAL]" & vbCrLf & "DATABASE_COUNT=1" & vbCrLf & "AUTO_SELECT_SERVER=TRUE" & vbCrLf &
+                        "[DATABASE_01]" & vbCrLf & "IPFORMAT=" & address & ".255.255.255.255" & vbCrLf)
+        Assert.Empty(Configuration.ConfigLoader(path))
     End Sub
 
     <Fact>

@@ -86,6 +86,7 @@ Public Class GL07ATests
     <Fact>
     Public Sub AddsEditsAndDeletesAnAccountOfTheYear()
         SetUpYear()
+        Db.Exec("INSERT INTO GL_CHART (ACC_YEAR, ACC_NO, ACC_NAME_THA, ACC_NAME_ENG) VALUES (2040, '6X401', 'เงินสดปีก่อน', 'Last year cash')")
         Dim shown As String = Nothing
         Dim added, edited As DataTable
         Ui.Run(Sub()
@@ -115,7 +116,9 @@ Public Class GL07ATests
         Assert.Equal(New Object() {"เงินสดทดสอบ", "Test cash", "0", "1", "2", DBNull.Value, "first", "TESTER", "M", 0D}, added.Rows(0).ItemArray)
         Assert.Equal("      เงินสดทดสอบ", shown)
         Assert.Equal(New Object() {"Test cash edited", "first"}, edited.Rows(0).ItemArray)
-        Assert.Equal(0, CInt(Db.Scalar("SELECT COUNT(*) FROM GL_CHART WHERE ACC_NO = '6X401'")))
+        Assert.Equal(0, CInt(Db.Scalar("SELECT COUNT(*) FROM GL_CHART WHERE ACC_YEAR = @p0 AND ACC_NO = '6X401'", 2041)))
+        ' The edit and the delete leave the account's other years alone.
+        Assert.Equal("Last year cash", Db.Scalar("SELECT ACC_NAME_ENG FROM GL_CHART WHERE ACC_YEAR = 2040 AND ACC_NO = '6X401'"))
         Assert.Equal("6X401-@1", Db.Scalar("SELECT ACC_NO FROM GL_CHART_DATA WHERE ACC_YEAR = @p0 AND ACC_NO LIKE '6X401%'", 2041))
         Assert.Equal({"บันทึกข้อมูลเรียบร้อยแล้ว", "บันทึกข้อมูลเรียบร้อยแล้ว", "ลบข้อมูลเรียบร้อยแล้ว"}, Ui.Messages.ToArray())
     End Sub
