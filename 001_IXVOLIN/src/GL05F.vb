@@ -17,9 +17,9 @@ Public Class GL05F
         param.Add("@EMONTH", ACC_MONTH.ToString)
         param.Add("@BRANCH_CODE", CF_ACC_BRANCH_CODE.ToString)
 
-        Dim StiReport As New GL05F_Report
+        Dim rpt As New GL05F_Report
         ReportCtl1.AddHiddenParameter("ReportID", "GL05F")
-        ReportCtl1.InitReport(res, StiReport, "GL05F", param)
+        ReportCtl1.InitReport(res, rpt, "GL05F", param)
     End Sub
 
 End Class

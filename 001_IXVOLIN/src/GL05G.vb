@@ -15,8 +15,8 @@ Public Class GL05G
         param.Add("BOOKMONTH", ACC_MONTH.ToString)
         param.Add("BRANCHCODE", CF_ACC_BRANCH_CODE.ToString)
 
-        Dim StiReport As New GL05G_Report
-        ReportCtl1.InitReport(res, StiReport, "GL05G", param)
+        Dim rpt As New GL05G_Report
+        ReportCtl1.InitReport(res, rpt, "GL05G", param)
 
     End Sub
 

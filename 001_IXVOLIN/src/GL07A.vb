@@ -307,7 +307,7 @@ Public Class GL07A
 
     Private Sub BtnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSave.Click
 
-        Dim logEveFbn As Boolean = False
+        Dim completed As Boolean = False
 
         If Not ValidationCheckOK() Then
             Exit Sub
@@ -345,7 +345,7 @@ Public Class GL07A
             MyCom.Parameters.AddWithValue("@USER_ID", LoginUser)
             MyCom.ExecuteNonQuery()
             MsgBox("บันทึกข้อมูลเรียบร้อยแล้ว")
-            logEveFbn = True
+            completed = True
 
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -354,7 +354,7 @@ Public Class GL07A
         End Try
 
         ' The grid is reloaded and the saved account refocused only after a successful update.
-        If logEveFbn = True Then
+        If completed = True Then
 
             FillGrid()
             FindGridRow(GridControl1, GridView1, "ACC_NO", TbxCH_ACNO.Text)
@@ -364,7 +364,7 @@ Public Class GL07A
 
     Private Sub BtnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAdd.Click
 
-        Dim logfbn As Boolean = False
+        Dim completed As Boolean = False
 
         If Not ValidationCheckOK() Then
             Exit Sub
@@ -424,7 +424,7 @@ Public Class GL07A
 
             MyTrans.Commit()
             MsgBox("บันทึกข้อมูลเรียบร้อยแล้ว")
-            logfbn = True
+            completed = True
 
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -434,7 +434,7 @@ Public Class GL07A
 
         End Try
 
-        If logfbn = True Then
+        If completed = True Then
 
             FillGrid()
             FindGridRow(GridControl1, GridView1, "ACC_NO", TbxCH_ACNO.Text)
@@ -446,7 +446,7 @@ Public Class GL07A
 
     Private Sub BtnDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDel.Click
 
-        Dim logfbn As Boolean = False
+        Dim completed As Boolean = False
 
         If TbxCH_ACNO.Text = "" Then
             MsgBox("กรุณากรอก ACCOUNT NO ก่อน")
@@ -516,7 +516,7 @@ Public Class GL07A
 
             MyTrans.Commit()
             MsgBox("ลบข้อมูลเรียบร้อยแล้ว")
-            logfbn = True
+            completed = True
 
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -526,7 +526,7 @@ Public Class GL07A
 
         End Try
 
-        If logfbn = True Then
+        If completed = True Then
 
             FillGrid()
 

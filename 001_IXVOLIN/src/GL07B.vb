@@ -12,7 +12,7 @@ Public Class GL07B
         Dim RptPara As New Hashtable
         ' The report receives the current accounting year as text.
         RptPara.Add("ACCYEAR", ACC_YEAR.ToString)
-        Dim ds As New GL07B_Report
-        ReportCtl1.InitReport(dt, ds, "GL07B", RptPara)
+        Dim rpt As New GL07B_Report
+        ReportCtl1.InitReport(dt, rpt, "GL07B", RptPara)
     End Sub
 End Class

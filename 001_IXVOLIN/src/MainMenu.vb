@@ -20,18 +20,18 @@ Public Class MainMenu
     End Sub
 
     Private Sub MainMenu_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        Dim _technamesG As ArrayList
+        Dim matchingServers As ArrayList
 
         '<LOOK UP SERVER>
-        _technamesG = ConfigLoader(INIPATH)
+        matchingServers = ConfigLoader(INIPATH)
         ' The menu stays hidden during server selection and login. It is shown again only after
         ' authentication passes, and End stops the process otherwise.
         Hide()
         ' With exactly one configured server the picker is skipped. Zero or several entries open
         ' it with the INI path and the list that was loaded.
-        If _technamesG.Count = 0 Or _technamesG.Count > 1 Then
+        If matchingServers.Count = 0 Or matchingServers.Count > 1 Then
             FormSelectserver.inipath = INIPATH
-            FormSelectserver.FiltedServerList = _technamesG
+            FormSelectserver.FiltedServerList = matchingServers
             FormSelectserver.ShowDialog()
         End If
         ' This is set after the picker closes, so the login dialog shows the server that was
