@@ -232,15 +232,11 @@ Partial Public Class GL02A
     ''' parameters. The parameter names must match those defined in GL02A_Report.
     ''' </summary>
     Private Sub showReport()
-        Dim BookYear As Integer
-        Dim BookMonth As Integer
         Dim MyReport As New GL02A_Report()
 
-        Dim TableLogOnInfos As New TableLogOnInfos
         Dim TableLogOnInfo As New TableLogOnInfo
 
         Dim ConInfo As New ConnectionInfo
-        Dim cryRpt As New ReportDocument
 
         Dim paramFields As New ParameterFields
 
@@ -262,42 +258,33 @@ Partial Public Class GL02A
             CrTable.ApplyLogOnInfo(TableLogOnInfo)
         Next
 
-        Dim Label1forshow As String
-        Dim Label2forshow As String
-        Dim Label4forshow As String
-        Dim TbxTRANS_NOforshow As String
-
         ' The first three parameters take the screen's label captions, so report headings follow
         ' the labels. Label4, not Label3, feeds P_DISPLAY_3.
         ParameterFields(0) = New ParameterField
         ParameterFields(0).ParameterFieldName = "P_DISPLAY_1"
         pv(0) = New ParameterDiscreteValue
-        Label1forshow = Me.Label1.Text
-        pv(0).Value = Label1forshow
+        pv(0).Value = Me.Label1.Text
         ParameterFields(0).CurrentValues.Add(pv(0))
         paramFields.Add(ParameterFields(0))
 
         ParameterFields(1) = New ParameterField
         ParameterFields(1).ParameterFieldName = "P_DISPLAY_2"
         pv(1) = New ParameterDiscreteValue
-        Label2forshow = Me.Label2.Text
-        pv(1).Value = Label2forshow
+        pv(1).Value = Me.Label2.Text
         ParameterFields(1).CurrentValues.Add(pv(1))
         paramFields.Add(ParameterFields(1))
 
         ParameterFields(2) = New ParameterField
         ParameterFields(2).ParameterFieldName = "P_DISPLAY_3"
         pv(2) = New ParameterDiscreteValue
-        Label4forshow = Me.Label4.Text
-        pv(2).Value = Label4forshow
+        pv(2).Value = Me.Label4.Text
         ParameterFields(2).CurrentValues.Add(pv(2))
         paramFields.Add(ParameterFields(2))
 
         ParameterFields(3) = New ParameterField
         ParameterFields(3).ParameterFieldName = "P_TRANS_NO"
         pv(3) = New ParameterDiscreteValue
-        TbxTRANS_NOforshow = Me.TbxTRANS_NO.Text
-        pv(3).Value = TbxTRANS_NOforshow
+        pv(3).Value = Me.TbxTRANS_NO.Text
         ParameterFields(3).CurrentValues.Add(pv(3))
         paramFields.Add(ParameterFields(3))
 
@@ -306,27 +293,24 @@ Partial Public Class GL02A
         ParameterFields(4) = New ParameterField
         ParameterFields(4).ParameterFieldName = "P_BOOK_YEAR"
         pv(4) = New ParameterDiscreteValue
-        BookYear = GlobalFunction.ACC_YEAR
-        pv(4).Value = BookYear
+        pv(4).Value = GlobalFunction.ACC_YEAR
         ParameterFields(4).CurrentValues.Add(pv(4))
         paramFields.Add(ParameterFields(4))
 
         ParameterFields(5) = New ParameterField
         ParameterFields(5).ParameterFieldName = "P_BOOK_MONTH"
         pv(5) = New ParameterDiscreteValue
-        BookMonth = GlobalFunction.ACC_MONTH
-        pv(5).Value = BookMonth
+        pv(5).Value = GlobalFunction.ACC_MONTH
         ParameterFields(5).CurrentValues.Add(pv(5))
         paramFields.Add(ParameterFields(5))
 
         Me.CrystalReportViewer1.ParameterFieldInfo = paramFields
         Dim OldReport As ReportDocument = TryCast(Me.CrystalReportViewer1.ReportSource, ReportDocument)
         Me.CrystalReportViewer1.ReportSource = MyReport
-        If OldReport IsNot Nothing AndAlso OldReport IsNot MyReport Then
+        If OldReport IsNot Nothing Then
             OldReport.Close()
             OldReport.Dispose()
         End If
-        cryRpt.Dispose()
 
     End Sub
 

@@ -16,7 +16,7 @@ Public Class GL02D
         sqlconn.ConnectionString = Configuration.GetSqlConnString
 
         'check month year
-        If Configuration.checkMonthYear(GlobalFunction.ACC_MONTH.ToString, GlobalFunction.ACC_YEAR.ToString) = False Then
+        If Configuration.checkMonthYear(GlobalFunction.ACC_MONTH, GlobalFunction.ACC_YEAR) = False Then
             ' When the selected month is not open, generation is blocked from the start.
             btnExecute.Enabled = False
         End If

@@ -21,7 +21,7 @@ Public Class GL02E
         sqlconn.ConnectionString = GetSqlConnString()
 
         ' Execute stays disabled unless the current month and year pass checkMonthYear.
-        If Not checkMonthYear(ACC_MONTH.ToString, ACC_YEAR.ToString) Then
+        If Not checkMonthYear(ACC_MONTH, ACC_YEAR) Then
             btnExecute.Enabled = False
         End If
 

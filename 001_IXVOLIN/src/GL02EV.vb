@@ -12,9 +12,9 @@ Public Class GL02EV
     End Sub
 
     Private Sub GL02EV_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        sqlconn.ConnectionString = CStr(GetSqlConnString())
+        sqlconn.ConnectionString = GetSqlConnString()
         ' Execute starts disabled when checkMonthYear rejects the current ACC_MONTH and ACC_YEAR.
-        If Not checkMonthYear(CInt(ACC_MONTH.ToString), CInt(ACC_YEAR.ToString)) Then
+        If Not checkMonthYear(ACC_MONTH, ACC_YEAR) Then
             btnExecute.Enabled = False
         End If
     End Sub

@@ -93,9 +93,7 @@ Public Class GLLOCK
             ColIndex = View.LocateByValue(0, GridCol, SearchText)
             GridViewCtr.FocusedRowHandle = ColIndex
         Catch ex As Exception
-            Dim objException As System.Exception
-            objException = ex
-            MsgBox(objException.Message)
+            MsgBox(ex.Message)
         End Try
         Return ColIndex
 
@@ -114,9 +112,7 @@ Public Class GLLOCK
             LOCKTable.Clear()
             da.Fill(Me.LOCKTable)
         Catch ex As Exception
-            Dim objException As System.Exception
-            objException = ex
-            MsgBox(objException.Message)
+            MsgBox(ex.Message)
         Finally
             Me.sqlconn.Close()
         End Try
@@ -183,9 +179,7 @@ Public Class GLLOCK
             End If
 
         Catch ex As Exception
-            Dim objException As System.Exception
-            objException = ex
-            MsgBox(objException.Message)
+            MsgBox(ex.Message)
         Finally
             sqlconn.Close()
         End Try
@@ -382,9 +376,7 @@ Public Class GLLOCK
             cmd.Parameters.AddWithValue("@USER", Configuration.LoginUser)
             cmd.ExecuteNonQuery()
         Catch ex As Exception
-            Dim objException As System.Exception
-            objException = ex
-            MsgBox(objException.Message)
+            MsgBox(ex.Message)
         Finally
             sqlconn.Close()
         End Try
@@ -403,9 +395,7 @@ Public Class GLLOCK
             cmd.Parameters.AddWithValue("@USER", Configuration.LoginUser)
             cmd.ExecuteNonQuery()
         Catch ex As Exception
-            Dim objException As System.Exception
-            objException = ex
-            MsgBox(objException.Message)
+            MsgBox(ex.Message)
         Finally
             sqlconn.Close()
         End Try
@@ -423,9 +413,7 @@ Public Class GLLOCK
             cmd.Parameters.AddWithValue("@USER", Configuration.LoginUser)
             cmd.ExecuteNonQuery()
         Catch ex As Exception
-            Dim objException As System.Exception
-            objException = ex
-            MsgBox(objException.Message)
+            MsgBox(ex.Message)
         Finally
             sqlconn.Close()
         End Try

@@ -1,6 +1,6 @@
 Module GlobalFunction
-    Public ACC_MONTH As Integer = CInt(Date.Today.Month.ToString)
-    Public ACC_YEAR As Integer = CInt(Date.Today.Year.ToString(New System.Globalization.CultureInfo("en-US")))
+    Public ACC_MONTH As Integer = Date.Today.Month
+    Public ACC_YEAR As Integer = Date.Today.Year
 
     Public Function ThaiDate2DBDate(ByVal ThaiDate As String) As String
         If ThaiDate = "" Then

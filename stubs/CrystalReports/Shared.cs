@@ -26,10 +26,6 @@ namespace CrystalDecisions.Shared
         public ConnectionInfo ConnectionInfo { get; set; } = new ConnectionInfo();
     }
 
-    public class TableLogOnInfos
-    {
-    }
-
     // Marks an element of DataDefinition.ParameterFields.
     public interface IParameterField
     {
