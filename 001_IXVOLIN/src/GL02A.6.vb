@@ -305,12 +305,7 @@ Partial Public Class GL02A
         paramFields.Add(ParameterFields(5))
 
         Me.CrystalReportViewer1.ParameterFieldInfo = paramFields
-        Dim OldReport As ReportDocument = TryCast(Me.CrystalReportViewer1.ReportSource, ReportDocument)
-        Me.CrystalReportViewer1.ReportSource = MyReport
-        If OldReport IsNot Nothing Then
-            OldReport.Close()
-            OldReport.Dispose()
-        End If
+        ReplaceReport(Me.CrystalReportViewer1, MyReport)
 
     End Sub
 

@@ -140,12 +140,7 @@ Public Class GL17A
             rptView.SetParameterValue("EMONTH", TbxMonthTo.Text.Trim())
             rptView.SetParameterValue("BMONTH", TbxMonthFrom.Text.Trim())
 
-            Dim oldReport As ReportDocument = TryCast(CrystalReportViewer1.ReportSource, ReportDocument)
-            CrystalReportViewer1.ReportSource = rptView
-            If oldReport IsNot Nothing Then
-                oldReport.Close()
-                oldReport.Dispose()
-            End If
+            ReplaceReport(CrystalReportViewer1, rptView)
 
 
         Catch ex As Exception

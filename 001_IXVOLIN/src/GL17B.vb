@@ -137,12 +137,7 @@ Public Class GL17B
             rptdoc.SetParameterValue("EMONTH", TbxMonthTo.Text.Trim)
             rptdoc.SetParameterValue("BMONTH", TbxMonthFrom.Text.Trim)
 
-            Dim oldReport As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CrystalReportViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
-            CrystalReportViewer1.ReportSource = rptdoc
-            If oldReport IsNot Nothing Then
-                oldReport.Close()
-                oldReport.Dispose()
-            End If
+            ReplaceReport(CrystalReportViewer1, rptdoc)
 
         Catch ex As Exception
             MsgBox(ex.Message)

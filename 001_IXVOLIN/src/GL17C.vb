@@ -4,12 +4,7 @@ Public Class GL17C
     Dim sqlconn As New SqlConnection
     Private Sub GL17C_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         MainMenu.NavGL17C.Enabled = True
-        Dim lastDocument As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CrystalReportViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
-        If lastDocument IsNot Nothing Then
-            CrystalReportViewer1.ReportSource = Nothing
-            lastDocument.Close()
-            lastDocument.Dispose()
-        End If
+        ReplaceReport(CrystalReportViewer1, Nothing)
     End Sub
 
     Private Sub GL17C_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
@@ -131,12 +126,7 @@ Public Class GL17C
             rptDocument.SetParameterValue("EMONTH", TbxMonthTo.Text.Trim)
             rptDocument.SetParameterValue("BMONTH", TbxMonthFrom.Text.Trim)
 
-            Dim oldDocument As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CrystalReportViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
-            CrystalReportViewer1.ReportSource = rptDocument
-            If oldDocument IsNot Nothing Then
-                oldDocument.Close()
-                oldDocument.Dispose()
-            End If
+            ReplaceReport(CrystalReportViewer1, rptDocument)
 
         Catch ex As Exception
             ' If anything fails, rows already inserted stay in GL05C until the next run deletes

@@ -5,11 +5,7 @@ Public Class GL17D
     Dim sqlconn As New SqlConnection
     Private Sub GL17D_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         MainMenu.NavGL17D.Enabled = True
-        Dim rpt As ReportDocument = TryCast(CrystalReportViewer1.ReportSource, ReportDocument)
-        If rpt IsNot Nothing Then
-            rpt.Close()
-            rpt.Dispose()
-        End If
+        ReplaceReport(CrystalReportViewer1, Nothing)
     End Sub
 
     Private Sub GL17D_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -139,12 +135,7 @@ Public Class GL17D
             crpt.SetParameterValue("EMONTH", TbxMonthTo.Text.Trim())
             crpt.SetParameterValue("BMONTH", TbxMonthFrom.Text.Trim())
 
-            Dim oldRpt As ReportDocument = TryCast(CrystalReportViewer1.ReportSource, ReportDocument)
-            CrystalReportViewer1.ReportSource = crpt
-            If oldRpt IsNot Nothing Then
-                oldRpt.Close()
-                oldRpt.Dispose()
-            End If
+            ReplaceReport(CrystalReportViewer1, crpt)
         Catch ex As Exception
             MsgBox(ex.Message)
         Finally

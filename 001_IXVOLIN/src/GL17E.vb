@@ -146,12 +146,7 @@ Public Class GL17E
             oRpt.SetParameterValue("EMONTH", TbxMonthTo.Text.Trim)
             oRpt.SetParameterValue("BMONTH", TbxMonthFrom.Text.Trim)
 
-            Dim oldReport As ReportDocument = TryCast(CrystalReportViewer1.ReportSource, ReportDocument)
-            CrystalReportViewer1.ReportSource = oRpt
-            If oldReport IsNot Nothing Then
-                oldReport.Close()
-                oldReport.Dispose()
-            End If
+            ReplaceReport(CrystalReportViewer1, oRpt)
             '******************************************************************************
         Catch ex As Exception
             MsgBox(ex.Message)

@@ -126,12 +126,7 @@ Public Class GL17F
             rptdoc.SetParameterValue("YEAR", TbxYear.Text.Trim)
             rptdoc.SetParameterValue("EMONTH", TbxMonthTo.Text.Trim)
             rptdoc.SetParameterValue("BMONTH", TbxMonthFrom.Text.Trim)
-            Dim prevDoc As ReportDocument = TryCast(CrystalReportViewer1.ReportSource, ReportDocument)
-            CrystalReportViewer1.ReportSource = rptdoc
-            If prevDoc IsNot Nothing Then
-                prevDoc.Close()
-                prevDoc.Dispose()
-            End If
+            ReplaceReport(CrystalReportViewer1, rptdoc)
 
         Catch ex As Exception
             MsgBox(ex.Message)

@@ -109,12 +109,7 @@ Public Class GL18A
 
             report.SetParameterValue("@LANG", Me.RdoLang.EditValue)
 
-            Dim oldReport As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(Me.CrystalReportViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
-            Me.CrystalReportViewer1.ReportSource = report
-            If oldReport IsNot Nothing Then
-                oldReport.Close()
-                oldReport.Dispose()
-            End If
+            ReplaceReport(Me.CrystalReportViewer1, report)
 
         Catch ex As Exception
             MsgBox(ex.Message)

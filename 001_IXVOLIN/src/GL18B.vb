@@ -90,12 +90,7 @@ Public Class GL18B
             Next
             r.SetParameterValue("@LANG", RdoLang.EditValue)
             r.SetParameterValue("@BRANCHCODE", TbxBranchCode.EditValue)
-            Dim oldReport As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(Me.CrystalReportViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
-            Me.CrystalReportViewer1.ReportSource = r
-            If oldReport IsNot Nothing Then
-                oldReport.Close()
-                oldReport.Dispose()
-            End If
+            ReplaceReport(Me.CrystalReportViewer1, r)
         Catch ex As Exception
             MsgBox(ex.Message)
         Finally

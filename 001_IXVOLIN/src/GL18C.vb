@@ -6,12 +6,7 @@ Public Class GL18C
     Private Sub GL18C_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' Re-enables the menu entry for this screen.
         MainMenu.NavGL18C.Enabled = True
-        Dim lastDoc As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CrystalReportViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
-        If lastDoc IsNot Nothing Then
-            CrystalReportViewer1.ReportSource = Nothing
-            lastDoc.Close()
-            lastDoc.Dispose()
-        End If
+        ReplaceReport(CrystalReportViewer1, Nothing)
     End Sub
 
     Private Sub GL18C_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -118,12 +113,7 @@ Public Class GL18C
             ' Passes "1" for Thai or "2" for English, the values of the RdoLang items.
             rptDoc.SetParameterValue("@LANG", RdoLang.EditValue)
 
-            Dim oldDoc As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CrystalReportViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
-            CrystalReportViewer1.ReportSource = rptDoc
-            If oldDoc IsNot Nothing Then
-                oldDoc.Close()
-                oldDoc.Dispose()
-            End If
+            ReplaceReport(CrystalReportViewer1, rptDoc)
 
         Catch ex As Exception
             MsgBox(ex.Message)

@@ -99,12 +99,7 @@ Public Class GL18D
             ' The value is the item key, "1" or "2", not the index.
             myReport.SetParameterValue("@LANG", RdoLang.EditValue)
 
-            Dim oldReport As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CrystalReportViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
-            CrystalReportViewer1.ReportSource = myReport
-            If oldReport IsNot Nothing Then
-                oldReport.Close()
-                oldReport.Dispose()
-            End If
+            ReplaceReport(CrystalReportViewer1, myReport)
         Catch ex As Exception
             MsgBox(ex.Message)
         Finally

@@ -132,12 +132,7 @@ Public Class GL18E
             objRpt.SetParameterValue("@LANG", RdoLang.EditValue)
             objRpt.SetParameterValue("@BRANCHCODE", TbxBranchCode.EditValue)
             ' Bound only after all months are inserted.
-            Dim oldReport As ReportDocument = TryCast(CrystalReportViewer1.ReportSource, ReportDocument)
-            CrystalReportViewer1.ReportSource = objRpt
-            If oldReport IsNot Nothing Then
-                oldReport.Close()
-                oldReport.Dispose()
-            End If
+            ReplaceReport(CrystalReportViewer1, objRpt)
 
         Catch ex As Exception
             MsgBox(ex.Message)

@@ -8,16 +8,7 @@ Public Class GL18F
 
     Private Sub GL18F_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         MainMenu.NavGL18F.Enabled = True
-        CloseShownReport()
-    End Sub
-
-    Private Sub CloseShownReport()
-        Dim oldReport As ReportDocument = TryCast(CrystalReportViewer1.ReportSource, ReportDocument)
-        CrystalReportViewer1.ReportSource = Nothing
-        If oldReport IsNot Nothing Then
-            oldReport.Close()
-            oldReport.Dispose()
-        End If
+        ReplaceReport(CrystalReportViewer1, Nothing)
     End Sub
 
     Private Sub GL18F_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -111,7 +102,7 @@ Public Class GL18F
                 Next
             Next
 
-            CloseShownReport()
+            ReplaceReport(CrystalReportViewer1, Nothing)
             report = New GL18F_Report
 
             connInfo = New ConnectionInfo

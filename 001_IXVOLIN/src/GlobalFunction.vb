@@ -2,6 +2,19 @@ Module GlobalFunction
     Public ACC_MONTH As Integer = Date.Today.Month
     Public ACC_YEAR As Integer = Date.Today.Year
 
+    ''' <summary>
+    ''' Shows report in the viewer (Nothing empties it), then closes and disposes the report document
+    ''' the viewer showed before, so report-engine jobs do not pile up as views are repeated.
+    ''' </summary>
+    Public Sub ReplaceReport(ByVal viewer As CrystalDecisions.Windows.Forms.CrystalReportViewer, ByVal report As Object)
+        Dim oldReport As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(viewer.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
+        viewer.ReportSource = report
+        If oldReport IsNot Nothing Then
+            oldReport.Close()
+            oldReport.Dispose()
+        End If
+    End Sub
+
     Public Function ThaiDate2DBDate(ByVal ThaiDate As String) As String
         If ThaiDate = "" Then
             Return ""
