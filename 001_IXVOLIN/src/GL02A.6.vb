@@ -245,8 +245,8 @@ Partial Public Class GL02A
 
         ConInfo.ServerName = Configuration.CFDataSource
         ConInfo.DatabaseName = Configuration.CFDatabase
-        ConInfo.UserID = "sa"
-        ConInfo.Password = "YOUR_DB_PASSWORD"
+        ConInfo.UserID = Configuration.CFUser
+        ConInfo.Password = Configuration.CFPasswd
 
         ' Each report table carries its own connection, so logon info is applied table by table. A
         ' table left out would keep the connection stored in the report.
