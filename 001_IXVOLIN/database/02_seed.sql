@@ -28,7 +28,6 @@ SELECT 'SYSDATA', NULL, V.ITEM_NAME, V.ITEM_VALUE, 'SYSTEM', localtimestamp
  WHERE NOT EXISTS (SELECT 1 FROM GL_LOV_MASTER L
                     WHERE L.TYPE = 'SYSDATA' AND L.SUBTYPE IS NULL AND L.ITEM_NAME = V.ITEM_NAME);
 
--- GLLOCK cannot open on an empty GL_YEARMONTH_LOCK (it adds one to the highest year found).
 -- One open (unlocked) row for the month before the load-time period: the lock screen then lists
 -- that month's year, where the user can lock the month that GL03 requires locked before it closes
 -- the first working month.

@@ -120,9 +120,10 @@ Public Class GLLOCK
         ' getLatestYear returns the highest recorded year, so LatestYear is one past it and
         ' NextYear is two past it. For example, if 2010 is the highest recorded year, rows 2011
         ' and 2012 are appended. These two rows are not in the table until a month in them is
-        ' locked. With an empty table, getLatestYear returns an empty string and CInt of that
-        ' throws.
-        Dim LatestYear As Integer = CInt(CStr(CInt(getLatestYear()) + 1))
+        ' locked. With an empty table, getLatestYear returns an empty string, and the rows are
+        ' the working year (ACC_YEAR) and the one after it.
+        Dim recordedYear As String = getLatestYear()
+        Dim LatestYear As Integer = If(recordedYear = "", ACC_YEAR, CInt(recordedYear) + 1)
         Dim NextYear As String = CStr(LatestYear + 1)
 
         Dim rowNew As DataRow

@@ -65,6 +65,33 @@ Public Class GLLOCKTests
         Assert.Contains("เดือน : 3 ไม่มีการเปลี่ยนแปลงใดๆ ", Ui.Messages(1))
     End Sub
 
+    ' A database that has locked no month yet: the screen lists the working year and the next.
+    <Fact>
+    Public Sub OpensOnAnEmptyLockTableWithTheWorkingYear()
+        Db.Use(Db.Ev)
+        GlobalFunction.ACC_YEAR = 2042
+        Dim kept = Db.Query("SELECT LOCK_YEAR, LOCK_MONTH, GL_LOCK_FLAG, USER_ID, UPDATE_DATE FROM GL_YEARMONTH_LOCK")
+        Db.Exec("DELETE FROM GL_YEARMONTH_LOCK")
+        Ui.Reset()
+        Dim years As String = Nothing
+        Try
+            Ui.Run(Sub()
+                       Dim screen = Menu.Open(Of GLLOCK)(Menu.Main.NavGLLOCK)
+                       Try
+                           years = String.Join(",", screen.LOCKTable.Rows.Cast(Of DataRow)().Select(Function(r) r("LOCK_YEAR").ToString()))
+                       Finally
+                           screen.Close()
+                       End Try
+                   End Sub)
+        Finally
+            For Each r As DataRow In kept.Rows
+                Db.Exec("INSERT INTO GL_YEARMONTH_LOCK VALUES (@p0, @p1, @p2, @p3, @p4)", r.ItemArray)
+            Next
+        End Try
+        Assert.Equal("2042,2043", years)
+        Assert.Empty(Ui.Messages)
+    End Sub
+
     ' The year's lock rows as month, flag ("-" for none) and user, by month.
     Private Function LockRows(ByVal year As Integer) As String
         Return String.Join(",", Db.Rows("", "SELECT LOCK_MONTH, coalesce(GL_LOCK_FLAG, '-'), USER_ID FROM GL_YEARMONTH_LOCK WHERE LOCK_YEAR = @p0 ORDER BY LOCK_MONTH", year))
