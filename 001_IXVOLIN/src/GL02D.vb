@@ -26,8 +26,8 @@ Public Class GL02D
     End Sub
 
     Private Sub loadCustomer()
-        sqlconn.Open()
         Try
+            sqlconn.Open()
             Dim sqlCmd As SqlCommand = sqlconn.CreateCommand
             sqlCmd.CommandText = "SELECT TOP 1 CUST_CODE, CUST_NAME FROM CS_CUSTOMER ORDER BY CUST_CODE ASC"
             Dim reader As SqlDataReader = sqlCmd.ExecuteReader

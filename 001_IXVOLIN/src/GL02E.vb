@@ -44,8 +44,8 @@ Public Class GL02E
     End Sub
 
     Private Sub loadCustomer()
-        sqlconn.Open()
         Try
+            sqlconn.Open()
             Dim sqlcmd1 As SqlCommand
             Dim sqlreader1 As SqlDataReader
             sqlcmd1 = sqlconn.CreateCommand

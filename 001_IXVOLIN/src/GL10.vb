@@ -30,8 +30,8 @@ Public Class GL10
     End Sub
 
     Private Sub fillGrid()
-        sqlconn.Open()
         Try
+            sqlconn.Open()
             '-- Connect to Database via SqlCommand
 
             '------------------------------------------
@@ -118,9 +118,9 @@ Public Class GL10
 
         ' One open connection serves every existence check and write in the loop. There is no
         ' transaction, so rows written before a failing statement stay written.
-        sqlconn.Open()
-
         Try
+            sqlconn.Open()
+
             ' Every row with a customer code is written on each save, changed or not, because
             ' RowState is not consulted. Rows with a blank code are skipped.
             For i As Integer = 0 To GL_SALES_JOURNAL_MAPPING.Rows.Count - 1

@@ -151,6 +151,25 @@ Public Class AutoJournalTests
                      Db.Rows(" ", "SELECT CUST_CODE, TRANS_NO, TOTAL_AMT, TOTAL_VAT FROM GL_SALES_JOURNAL_HISTORY WHERE ACC_YEAR = 2052 ORDER BY CUST_CODE"))
     End Sub
 
+    ' A server that cannot be reached: GL02D and GL02E open showing the error of the month check and of
+    ' the customer list.
+    <Fact>
+    Public Sub GL02D_GL02E_ShowTheErrorWhenTheServerCannotBeReached()
+        Db.Use(Db.Main)
+        Ui.Reset()
+        Try
+            Ui.Run(Sub()
+                       Dim links = {Menu.Main.navGL02D, Menu.Main.navGL02E}
+                       Configuration.CFDataSource = "127.0.0.1,1"
+                       Menu.Open(Of GL02D)(links(0)).Close()
+                       Menu.Open(Of GL02E)(links(1)).Close()
+                   End Sub)
+        Finally
+            Db.Use(Db.Main)
+        End Try
+        Assert.Equal(4, Ui.Messages.Count)
+    End Sub
+
     <Fact>
     Public Sub GL02F_ListsAVendorWithoutMappingThenPostsOnceMapped()
         Db.Use(Db.Main, "USER1")

@@ -318,4 +318,26 @@ Public Class GL10Tests
         Assert.Equal({"ไม่พบข้อมูลหมายเลขบัญชีสำหรับปี 2044 (GL_CHART on 2044 was not found)", "ไม่พบรหัสลูกค้าดังกล่าว",
                       "กรุณากรอกรหัสลูกค้าก่อน", "มีรหัสลูกค้านี้อยู่แล้วในรายการ"}, Ui.Messages.ToArray())
     End Sub
+
+    ' A server that cannot be reached: loading and saving show the error, and the screen stays open.
+    <Fact>
+    Public Sub ShowsTheErrorWhenTheServerCannotBeReached()
+        SetUpYear(2045)
+        Try
+            Ui.Run(Sub()
+                       Dim link = Menu.Main.navGL10
+                       Configuration.CFDataSource = "127.0.0.1,1"
+                       Dim screen = Menu.Open(Of GL10)(link)
+                       Try
+                           Ui.Click(screen.btnSAVE)
+                       Finally
+                           screen.Close()
+                       End Try
+                   End Sub)
+        Finally
+            Db.Use(Db.Main)
+        End Try
+        Assert.Equal(3, Ui.Messages.Count)
+        Assert.StartsWith("- ไม่พบข้อมูลหมายเลขบัญชีสำหรับปี 2045", Ui.Messages(1))
+    End Sub
 End Class
