@@ -319,7 +319,7 @@ Public Class GL10Tests
                       "กรุณากรอกรหัสลูกค้าก่อน", "มีรหัสลูกค้านี้อยู่แล้วในรายการ"}, Ui.Messages.ToArray())
     End Sub
 
-    ' A server that cannot be reached: loading and saving show the error, and the screen stays open.
+    ' A server that cannot be reached: loading and saving show the error instead of throwing.
     <Fact>
     Public Sub ShowsTheErrorWhenTheServerCannotBeReached()
         SetUpYear(2045)
